@@ -1,0 +1,76 @@
+Namespace RALLEREX
+Partial Class frmEngineering
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblAmbTemp As System.Windows.Forms.Label
+    Friend WithEvents Label41 As System.Windows.Forms.Label
+    Friend WithEvents btnResetAllRecords As System.Windows.Forms.Button
+    Friend WithEvents btnTempSave As RallerexControlLibrary.RallerexButton
+    Friend WithEvents btnNetworkApply As RallerexControlLibrary.RallerexButton
+    Friend WithEvents chModeSymbolAuthorisation As System.Windows.Forms.CheckBox
+    Friend WithEvents MenuItem1 As System.Windows.Forms.MenuItem
+    Friend WithEvents mItmEnableLog As System.Windows.Forms.MenuItem
+    Friend WithEvents mItmLog As System.Windows.Forms.MenuItem
+    Friend WithEvents btnEraseDSP As System.Windows.Forms.Button
+    Friend WithEvents chResetLensTemp As System.Windows.Forms.CheckBox
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents numTempColWord0 As RallerexControlLibrary.RallerexSpinner
+    Friend WithEvents numTempColWord2 As RallerexControlLibrary.RallerexSpinner
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label42 As System.Windows.Forms.Label
+    Friend WithEvents Label44 As System.Windows.Forms.Label
+    Friend WithEvents Label45 As System.Windows.Forms.Label
+    Friend WithEvents numTempColWord3 As RallerexControlLibrary.RallerexSpinner
+    Friend WithEvents numTempColWord1 As RallerexControlLibrary.RallerexSpinner
+    Friend WithEvents txtDeadPixelSummary As System.Windows.Forms.RichTextBox
+    Friend WithEvents grpAuthorisation As System.Windows.Forms.GroupBox
+    Friend WithEvents Label69 As System.Windows.Forms.Label
+    Friend WithEvents lblCalTemp As System.Windows.Forms.Label
+    Friend WithEvents chResetSensorTemp As System.Windows.Forms.CheckBox
+    Friend WithEvents chResetColdStarts As System.Windows.Forms.CheckBox
+    Friend WithEvents btnGenInitFile As System.Windows.Forms.Button
+    Friend WithEvents btnLoadInitFile As System.Windows.Forms.Button
+    Friend WithEvents chIRColourSchemeAuthorisation As System.Windows.Forms.CheckBox
+    Friend WithEvents chIRImageScrollAuthorisation As System.Windows.Forms.CheckBox
+    Friend WithEvents grpShowOnCameraDisplay As System.Windows.Forms.GroupBox
+    Friend WithEvents grpTempUnits As System.Windows.Forms.GroupBox
+    Friend WithEvents grpScreenColourSettings As System.Windows.Forms.GroupBox
+    Friend WithEvents lblColourTheme As System.Windows.Forms.Label
+    Friend WithEvents lblTextColour As System.Windows.Forms.Label
+    Friend WithEvents lblBrightness As System.Windows.Forms.Label
+    Friend WithEvents chAuthZoomx4 As System.Windows.Forms.CheckBox
+    Friend WithEvents chZoomx4 As System.Windows.Forms.CheckBox
+    Friend WithEvents PicFlagOther As System.Windows.Forms.PictureBox
+    Friend WithEvents PicFlagGerman As System.Windows.Forms.PictureBox
+    Friend WithEvents PicFlagFrench As System.Windows.Forms.PictureBox
+    Friend WithEvents PicFlagEnglish As System.Windows.Forms.PictureBox
+    Friend WithEvents optLanguageOther As System.Windows.Forms.RadioButton
+    Friend WithEvents optLanguageGerman As System.Windows.Forms.RadioButton
+    Friend WithEvents optLanguageEnglish As System.Windows.Forms.RadioButton
+    Friend WithEvents optLanguageFrench As System.Windows.Forms.RadioButton
+    Friend WithEvents grpCameraLanguage As System.Windows.Forms.GroupBox
+    Friend WithEvents btnNewDspCode As System.Windows.Forms.Button
+    Friend WithEvents btnSaveCustomerSplash As System.Windows.Forms.Button
+    Friend WithEvents lblOnsetTemperatures As System.Windows.Forms.Label
+    Friend WithEvents MenuItem2 As System.Windows.Forms.MenuItem
+    Friend WithEvents numLower As RallerexControlLibrary.RallerexSpinner
+    Friend WithEvents numUpper As RallerexControlLibrary.RallerexSpinner
+    Friend WithEvents lblLower As System.Windows.Forms.Label
+    Friend WithEvents lblUpper As System.Windows.Forms.Label
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label50 As System.Windows.Forms.Label
+    Friend WithEvents Label52 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox6 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Label53 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox7 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label70 As System.Windows.Forms.Label
+    Friend WithEvents Label71 As System.Windows.Forms.Label
+    Friend WithEvents Label72 As System.Windows.Forms.Label
+    Friend WithEvents Label73 As System.Windows.Forms.Label
+    Friend WithEvents Label75 As System.Windows.Forms.Label
+    Friend WithEvents Label74 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox11 As System.Windows.Forms.GroupBox
+    Friend WithEvents numMinDynamicRange As RallerexControlLibrary.RallerexSpinner
+End Class
+End Namespace
