@@ -1,18 +1,6 @@
-Namespace RALLEREX
+Namespace TIC
 Partial Public Class ColourPalette
 
-#Region "Locale Resource Managers"
-    ''' <summary>
-    ''' getColourThemeString uses this without a check, so it must be assigned before that call.
-    ''' </summary>
-    Private LocRM As Resources.ResourceManager
-#End Region
-
-
-    ''' <summary>
-    ''' Until ColourTheme is set this holds GREYSCALE_WHITEHOT, the member with value 0.
-    ''' </summary>
-    Private m_colTheme As COLOUR_THEMES
 
 #Region "Public Enumerations"
 #Region "Colour Themes"

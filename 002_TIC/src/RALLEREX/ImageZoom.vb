@@ -41,7 +41,7 @@ Public Class ImageZoom
         ' The menu holds the same thumb, and True is passed as this is the zoom view.
         thumbMenu = New ThumbMenu(thumb, True)
 
-        Dim imgZoom As RallerexImage = thumb.getImage()
+        Dim imgZoom As TicImage = thumb.getImage()
         Me.picBox.Image = imgZoom.ImageforDisplay
         Me.picBox.ContextMenu = Me.thumbMenu
 

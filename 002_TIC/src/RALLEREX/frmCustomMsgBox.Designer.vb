@@ -16,7 +16,7 @@ Namespace RALLEREX
     Friend WithEvents btnNo As System.Windows.Forms.Button
     Friend WithEvents picMsgIcon As System.Windows.Forms.PictureBox
     Friend WithEvents Label1 As System.Windows.Forms.Label
-    Friend WithEvents numCameraPowerUpWait As RallerexControlLibrary.NoCtxMnuUpDown
+    Friend WithEvents numCameraPowerUpWait As TicControlLibrary.NoCtxMnuUpDown
     Friend WithEvents lblWait As System.Windows.Forms.Label
     Friend WithEvents lblSecsMsg As System.Windows.Forms.Label
 
@@ -32,7 +32,7 @@ Namespace RALLEREX
         Me.btnNo = New System.Windows.Forms.Button
         Me.picMsgIcon = New System.Windows.Forms.PictureBox
         Me.Label1 = New System.Windows.Forms.Label
-        Me.numCameraPowerUpWait = New RallerexControlLibrary.NoCtxMnuUpDown
+        Me.numCameraPowerUpWait = New TicControlLibrary.NoCtxMnuUpDown
         Me.lblWait = New System.Windows.Forms.Label
         Me.lblSecsMsg = New System.Windows.Forms.Label
         CType(Me.numCameraPowerUpWait, System.ComponentModel.ISupportInitialize).BeginInit()

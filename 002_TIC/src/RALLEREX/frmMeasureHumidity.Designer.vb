@@ -12,9 +12,9 @@ Partial Class frmMeasureHumidity
         End If
         MyBase.Dispose(disposing)
     End Sub
-    Friend WithEvents btnPass As RallerexControlLibrary.RallerexButton
+    Friend WithEvents btnPass As TicControlLibrary.TicButton
     Friend WithEvents Label1 As System.Windows.Forms.Label
-    Friend WithEvents btnFail As RallerexControlLibrary.RallerexButton
+    Friend WithEvents btnFail As TicControlLibrary.TicButton
 
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
@@ -25,9 +25,9 @@ Partial Class frmMeasureHumidity
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Dim resources As System.Resources.ResourceManager = New System.Resources.ResourceManager(GetType(frmMeasureHumidity))
-        Me.btnPass = New RallerexControlLibrary.RallerexButton
+        Me.btnPass = New TicControlLibrary.TicButton
         Me.Label1 = New System.Windows.Forms.Label
-        Me.btnFail = New RallerexControlLibrary.RallerexButton
+        Me.btnFail = New TicControlLibrary.TicButton
         Me.lblHumidityTemp = New System.Windows.Forms.Label
         Me.SuspendLayout()
         '

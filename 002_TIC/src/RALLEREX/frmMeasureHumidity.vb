@@ -26,7 +26,7 @@ Public Class frmMeasureHumidity
    
     Private Sub frmMeasureHumidity_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Read the humidity reading from the Argus.
-        Dim localRallerexBuildStatus As New RallerexBuildStatus()
+        Dim localRallerexBuildStatus As New TicBuildStatus()
 
         Dim localShort As Integer
         Dim localList As New ArrayList
@@ -37,8 +37,8 @@ Public Class frmMeasureHumidity
             tempParam.refresh()
 
             ' Next retrieve the reading.
-            Call RallerexMessage.PopupMsgBox("Reading Humidity...", 1000)
-            localList = Notify.RallerexCmdObj.getStatusReport()
+            Call TicMessage.PopupMsgBox("Reading Humidity...", 1000)
+            localList = Notify.TicCmdObj.getStatusReport()
 
             ' Item 1 of the status report is shown as the humidity. Only ValmeRixException is
             ' caught; a shorter list or a non-numeric item raises out of Load.

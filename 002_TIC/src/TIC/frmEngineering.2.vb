@@ -1,7 +1,7 @@
 Imports System.Data.SqlClient
 Imports System.Reflection
 Imports Utilities.EmailSender
-Imports TicCommands
+Imports TIC.TicCommands
 
 Namespace TIC
 Partial Public Class frmEngineering

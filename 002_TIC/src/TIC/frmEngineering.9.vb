@@ -11,7 +11,8 @@ Imports TIC.TicThread
 Imports TIC.ValmeRixException
 Imports System.ComponentModel
 Imports TIC.UsbRegistration
-Imports TIC.Utilities
+Imports Utilities
+Imports Utilities.TicBuild
 Imports System.Text
 
 
@@ -409,7 +410,7 @@ Namespace TIC
 				param.refresh()
 				' The file name is fixed, so each export overwrites the previous network file
 				' without a prompt.
-				fileName = WorkingDir & "\vellatix_Argus4_ip.ini"
+				fileName = gui.WorkingDir & "\vellatix_Argus4_ip.ini"
 				csvWriter = New StreamWriter(fileName)
 				writeHeaderCSV(csvWriter, fileName)
 				csvWriter.WriteLine()

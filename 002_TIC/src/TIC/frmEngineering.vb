@@ -78,7 +78,6 @@ Partial Public Class frmEngineering
     Friend WithEvents Label43 As System.Windows.Forms.Label
     Friend WithEvents tabMode As System.Windows.Forms.TabPage
     Friend WithEvents GroupBox37 As System.Windows.Forms.GroupBox
-    Friend WithEvents ToolTip As System.Windows.Forms.ToolTip
     Friend WithEvents ch_use_correction_tables As System.Windows.Forms.CheckBox
     Friend WithEvents ch_enable_dead_pixel_correction As System.Windows.Forms.CheckBox
     Friend WithEvents mItemRefresh As System.Windows.Forms.MenuItem

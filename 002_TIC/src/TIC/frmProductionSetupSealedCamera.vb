@@ -1,4 +1,4 @@
-Imports TicCommands
+Imports TIC.TicCommands
 Imports Utilities.Test
 Imports Utilities.TicBuild
 

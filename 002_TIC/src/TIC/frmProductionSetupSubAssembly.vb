@@ -107,7 +107,7 @@ Public Class frmProductionSetupSubAssembly
             Utilities.TicBuild.Config.blockGUIRestart = True
             ' Read before the EEPROM dialog so the comparison after the Try can detect a model
             ' change.
-            ticBuild = Utilities.TicBuild.Config.model()
+            ticBuild = Utilities.TicBuild.Config.model
 
             If runUSBsetup_OnLoad = False Then
                 frm.ShowDialog()
@@ -371,7 +371,7 @@ Public Class frmProductionSetupSubAssembly
         Else
             'make sure the SFID value is correct by getting the value readback from mode 0 in eeprom
             bUSB = Eeprom.isUSBState()
-            If bUSB = True And Utilities.TicBuild.Config.model() = "P7225" Or Utilities.TicBuild.Config.model() = "P7250" Then
+            If bUSB = True And Utilities.TicBuild.Config.model = "P7225" Or Utilities.TicBuild.Config.model = "P7250" Then
                 modeParam = New ModeParameters()
                 modeParam.refresh()
 
@@ -427,7 +427,7 @@ Public Class frmProductionSetupSubAssembly
         Dim customSplash As Image
         Dim customSplashPath As String
 
-        customSplashPath = Utilities.TicBuild.Config.customSplashScreenPath()
+        customSplashPath = Utilities.TicBuild.Config.customSplashScreenPath
 
         Try
             'See if a custom splash file exists

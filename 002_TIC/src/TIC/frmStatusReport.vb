@@ -9,7 +9,8 @@ Imports TicThreading
 
 Imports ValmeRix.TicComms
 Imports ValmeRix.ArgusLibrary
-Imports ValmeRix.ArgusLibrary.Utilities.Conversion
+Imports Utilities.Conversion
+Imports TIC.Version
 Imports ConnectionState = ValmeRix.TicComms.Connection.State
 Imports ValmeRix.ArgusLibrary.ExceptionHandling
 

@@ -115,10 +115,10 @@ Partial Public Class gui
         ' whether logging is on.
         If mItmToolsLogEnabled.Checked Then
             mItmToolsLogEnabled.Checked = False
-            TicTrace.Log.Enabled = False
+            Log.Enabled = False
         Else
             mItmToolsLogEnabled.Checked = True
-            TicTrace.Log.Enabled = True
+            Log.Enabled = True
         End If
     End Sub
 

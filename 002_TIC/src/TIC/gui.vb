@@ -44,7 +44,7 @@ Namespace TIC
         ''' events. Assigning a new LinkLabel here moves those handlers to the new instance.
         ''' </summary>
         Private WithEvents cancel As LinkLabel = New LinkLabel
-        Private formatTimer As TIC.TicControlLibrary.TicTimer
+        Private formatTimer As TicControlLibrary.TicTimer
         Friend sbcProgressBar As StatusBarChild
         Friend sbcProgInfo As StatusBarChild
         Friend sbcProgCancel As StatusBarChild
@@ -83,7 +83,7 @@ Namespace TIC
         Friend WithEvents mItmHelp As System.Windows.Forms.MenuItem
         Friend WithEvents mItmToolsImageDownloadBaudRate115k2 As System.Windows.Forms.MenuItem
         Friend WithEvents btnDelImg As System.Windows.Forms.Button
-        Friend WithEvents ImgNum As TIC.TicControlLibrary.NoCtxMnuUpDown
+        Friend WithEvents ImgNum As TicControlLibrary.NoCtxMnuUpDown
         Friend WithEvents btnLiveCam As System.Windows.Forms.Button
         Friend WithEvents mItmSettingsDatetime As System.Windows.Forms.MenuItem
         Friend WithEvents btnDelAll As System.Windows.Forms.Button
@@ -106,11 +106,11 @@ Namespace TIC
         Friend WithEvents mnuItemFinalTestLite As System.Windows.Forms.MenuItem
         Friend WithEvents mnuItemChangeVideoPlayer As System.Windows.Forms.MenuItem
         Friend WithEvents picLogoFactory As System.Windows.Forms.PictureBox
-        Friend WithEvents btnClrThumbs As TIC.TicControlLibrary.TicButton
+        Friend WithEvents btnClrThumbs As TicControlLibrary.TicButton
         Friend WithEvents grpImageMode As System.Windows.Forms.GroupBox
         Friend WithEvents picLogoHR320 As System.Windows.Forms.PictureBox
         Friend WithEvents MenuItem1 As System.Windows.Forms.MenuItem
-        Friend WithEvents btnClrSelectedThumb As TIC.TicControlLibrary.TicButton
+        Friend WithEvents btnClrSelectedThumb As TicControlLibrary.TicButton
         Friend WithEvents mItmUsbSettings As System.Windows.Forms.MenuItem
         Friend WithEvents lblCameraImg1 As System.Windows.Forms.Label
         Friend WithEvents backgroundblack As System.Windows.Forms.PictureBox

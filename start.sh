@@ -1,0 +1,8 @@
+#!/usr/bin/env bash
+# Builds the program if needed and starts it under Mono (under Xvfb when there is no display).
+set -euo pipefail
+cd "$(dirname "$0")"
+export MONO_IOMAP=all
+dotnet build 002_TIC/src/App.vbproj -nologo -v q
+cd 002_TIC/src/bin/Debug/net48
+if [ -z "${DISPLAY:-}" ]; then exec xvfb-run -a mono App.exe "$@"; else exec mono App.exe "$@"; fi
