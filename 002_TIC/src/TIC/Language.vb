@@ -1,0 +1,48 @@
+Imports System.Globalization
+Imports System.Threading
+
+Namespace TIC
+''' <summary>
+''' The language of the user interface. The choice is kept between runs in the program's
+''' settings; load applies it to the calling thread, so TIC.LanguageStrings answers in it.
+''' </summary>
+Public Class Language
+
+    Enum supportedLanguages
+        ENGLISH
+        FRENCH
+        GERMAN
+    End Enum
+
+    Private m_chosen As supportedLanguages = supportedLanguages.ENGLISH
+
+    Public Property chosenLanguage() As supportedLanguages
+        Get
+            Return m_chosen
+        End Get
+        Set(ByVal Value As supportedLanguages)
+            m_chosen = Value
+        End Set
+    End Property
+
+    Public Sub save()
+        SaveSetting("TIC", "Settings", "Language", m_chosen.ToString())
+    End Sub
+
+    Public Sub load()
+        Dim saved As String = GetSetting("TIC", "Settings", "Language", supportedLanguages.ENGLISH.ToString())
+        If Not [Enum].TryParse(saved, m_chosen) Then
+            m_chosen = supportedLanguages.ENGLISH
+        End If
+        Select Case m_chosen
+            Case supportedLanguages.FRENCH
+                Thread.CurrentThread.CurrentUICulture = New CultureInfo("fr-FR")
+            Case supportedLanguages.GERMAN
+                Thread.CurrentThread.CurrentUICulture = New CultureInfo("de-DE")
+            Case Else
+                Thread.CurrentThread.CurrentUICulture = New CultureInfo("en-GB")
+        End Select
+    End Sub
+
+End Class
+End Namespace
