@@ -31,10 +31,19 @@ Public Class frmCustomMsgBox
         ' Stays empty unless Yes or No is clicked.
         m_btnPressed = ""
 
-        filename = "%SystemRoot%\system32\user32.dll"
-        ExtractIconEx(filename, 1, largeIcon, smallIcon, 1)
+        filename = Environment.ExpandEnvironmentVariables("%SystemRoot%\system32\user32.dll")
+        ' Where the system has no shell32.dll or no such icon, the standard warning icon is shown.
+        Try
+            ExtractIconEx(filename, 1, largeIcon, smallIcon, 1)
+        Catch ex As DllNotFoundException
+        Catch ex As EntryPointNotFoundException
+        End Try
 
-        picMsgIcon.Image = System.Drawing.Icon.FromHandle(largeIcon).ToBitmap
+        If largeIcon <> IntPtr.Zero Then
+            picMsgIcon.Image = System.Drawing.Icon.FromHandle(largeIcon).ToBitmap
+        Else
+            picMsgIcon.Image = SystemIcons.Warning.ToBitmap
+        End If
     End Sub
 
     Protected Overrides ReadOnly Property CreateParams() As CreateParams

@@ -186,13 +186,16 @@ Partial Public Class frmEngineering
 
     Private Sub btnBootloader_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnBootloader.Click
         If (MsgBox("Enter Bootloader Mode?", MsgBoxStyle.Exclamation + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, "Are you sure?") = MsgBoxResult.Yes) Then
+            ' The programmer's path is a setting: TIC_PIC_PROGRAMMER, else its usual install path.
+            Dim picProgrammer As String = Environment.GetEnvironmentVariable("TIC_PIC_PROGRAMMER")
+            If picProgrammer = "" Then picProgrammer = "C:\Program Files\P1618QP\P1618QP.exe"
             Try
                 ' The external programmer is launched only if it is not already running. If its
                 ' executable is missing, Shell throws FileNotFoundException. The handler below
                 ' then runs before setBootloaderMode, so the camera is not switched and the flag
                 ' stays False.
                 If Not GuiFactory.getInstance.IsProcessRunning("P1618QP") Then
-                    Shell("C:\Program Files\P1618QP\P1618QP.exe", AppWinStyle.MinimizedFocus)
+                    Shell(picProgrammer, AppWinStyle.MinimizedFocus)
                 Else
                     TicMessage.PopupMsgBox("Already running PIC18F/PIC16F Quick Programmer", 1000)
                 End If
@@ -205,7 +208,7 @@ Partial Public Class frmEngineering
                 Utilities.TicBuild.Config.enteredBootloaderMode = True
 
             Catch FileNotFoundEx As FileNotFoundException
-                MsgBox("PIC18F/PIC16F Quick Programmer could not be executed from C:\Program Files\P1618QP\P1618QP.exe", MsgBoxStyle.Exclamation, "File not Found")
+                MsgBox("PIC18F/PIC16F Quick Programmer could not be executed from " & picProgrammer, MsgBoxStyle.Exclamation, "File not Found")
 
             Catch ex As ValmeRixException
                 System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default

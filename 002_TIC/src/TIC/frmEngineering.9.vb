@@ -224,8 +224,11 @@ Namespace TIC
 #End Region
 
 		Private Sub cmbDisplaySettings_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbDisplaySettings.SelectedIndexChanged
-			' Read from the eeprom or from the default array base of user selection.
-			readDisplaySettings(Nothing, IIf(cmbDisplaySettings.SelectedIndex = 1, True, False))
+			' Read from the eeprom or from the default array base of user selection. Load selects
+			' the first set before any camera is known, so nothing is read without a camera link.
+			If Not (Notify.TicCmdObj Is Nothing) Then
+				readDisplaySettings(Nothing, IIf(cmbDisplaySettings.SelectedIndex = 1, True, False))
+			End If
 		End Sub
 
 		Private Sub mItmEnableLog_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mItmEnableLog.Click
