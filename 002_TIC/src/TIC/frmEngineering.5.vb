@@ -53,6 +53,11 @@ Namespace TIC
         End Sub
 
         ''' <summary>
+        ''' The colour themes the P7225 and P7250 offer, in the order of their combo items.
+        ''' </summary>
+        Private availableThemes As New ArrayList
+
+        ''' <summary>
         ''' Populate the combos with the enum values of the colours available
         ''' </summary>
         ''' <remarks></remarks>
@@ -68,9 +73,7 @@ Namespace TIC
             'restrict the colour Themes on the P7225 and P7250
             If TicBuild.Config.model = "P7225" Or TicBuild.Config.model = "P7250" Then
                 ' The combo lists themes in the order added here, not in enum order, so a combo
-                ' index is not an enum value. The four removals below also shift indexes on the
-                ' other models.
-                Dim availableThemes As New ArrayList
+                ' index is not an enum value; display reads and writes map it through availableThemes.
                 availableThemes.Add(ColourPalette.COLOUR_THEMES.GREYSCALE_WHITEHOT)
                 availableThemes.Add(ColourPalette.COLOUR_THEMES.GREYSCALE_BLACKHOT)
 

@@ -286,10 +286,14 @@ Partial Public Class frmEngineering
             optLanguageOther.Checked = IIf(settings.CameraLanguage = DisplaySettings.CAMERA_LANGUAGES.OTHER, True, False)
 
             ' The colour theme value is used directly as the combo index, so the combo items must
-            ' follow the camera's theme numbering.
-            cmbColourThemes.SelectedIndex = settings.ColourTheme
-            ' Any text colour other than black shows as index 1.
-            cmbTextColour.SelectedIndex = IIf(settings.TextColour = DisplaySettings.COLOUR.BLACK, 0, 1)
+            ' follow the camera's theme numbering; the P7225 and P7250 list availableThemes instead.
+            If Config.model = "P7225" Or Config.model = "P7250" Then
+                cmbColourThemes.SelectedIndex = availableThemes.IndexOf(settings.ColourTheme)
+            Else
+                cmbColourThemes.SelectedIndex = settings.ColourTheme
+            End If
+            ' The combo lists the colours in enum order: white is index 0 and black index 1.
+            cmbTextColour.SelectedIndex = IIf(settings.TextColour = DisplaySettings.COLOUR.BLACK, 1, 0)
             ' On the P7225 and P7250 the camera's brightness value is one-based and the combo
             ' index is zero-based. A stored 3 shows as index 2. writeDisplaySettings adds the 1
             ' back.
@@ -404,7 +408,11 @@ Partial Public Class frmEngineering
             Else
                 settings.Brightness = cmbBrightness.SelectedIndex
             End If
-            settings.ColourTheme = cmbColourThemes.SelectedIndex
+            If Not (Config.model = "P7225" Or Config.model = "P7250") Then
+                settings.ColourTheme = cmbColourThemes.SelectedIndex
+            ElseIf cmbColourThemes.SelectedIndex >= 0 Then
+                settings.ColourTheme = availableThemes(cmbColourThemes.SelectedIndex)
+            End If
             settings.CustomSplash = chSplash.Checked
             settings.DateFormatUS = chUSDate.Checked
             settings.DateTime = chDateTimeVisible.Checked
@@ -422,8 +430,8 @@ Partial Public Class frmEngineering
             Else
                 settings.CameraLanguage = DisplaySettings.CAMERA_LANGUAGES.ENGLISH
             End If
-            ' Index 1 is white and any other index, including none, is black.
-            settings.TextColour = IIf(cmbTextColour.SelectedIndex = 1, DisplaySettings.COLOUR.WHITE, DisplaySettings.COLOUR.BLACK)
+            ' Index 1 is black and any other index, including none, is white.
+            settings.TextColour = IIf(cmbTextColour.SelectedIndex = 1, DisplaySettings.COLOUR.BLACK, DisplaySettings.COLOUR.WHITE)
             settings.ZoomX2Authorisation = Not chZoomx2.Checked
             settings.ZoomX4Authorisation = Not chZoomx4.Checked
             ' Zoom levels are always sent as off, whatever the zoom checkboxes show.
