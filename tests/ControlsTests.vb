@@ -1,0 +1,68 @@
+Imports TicControlLibrary
+Imports Utilities.Conversion
+
+Public Class ControlsTests
+
+    <Fact>
+    Public Sub SpinnerShowsValuesOutsideItsLimits()
+        ' As the engineering form sets the serial number spinner: wide designer range, real limits.
+        Dim spinner As New TicSpinner
+        spinner.Minimum = Integer.MinValue
+        spinner.Maximum = Integer.MaxValue
+        Dim normal As Color = spinner.BackColor
+        spinner.UpperLimit = 65535
+        spinner.LowerLimit = 1
+
+        spinner.Value = 0
+        Assert.True(spinner.IsOutofRange)
+        Assert.NotEqual(normal, spinner.BackColor)
+        spinner.Value = 65535
+        Assert.False(spinner.IsOutofRange)
+        Assert.Equal(normal, spinner.BackColor)
+        spinner.Value = 65536
+        Assert.True(spinner.IsOutofRange)
+    End Sub
+
+    <Fact>
+    Public Sub TrackerIsOutOfRangeWhenCountsGiveMillivoltsOutsideItsLimits()
+        ' As the temperature tab sets the Ulis reference tracker: 1535 to 2077 mV.
+        Dim tracker As New VoltageTracker
+        tracker.ConversionType = New UlisRefPoint
+        tracker.MilliVoltsMax = 2077
+        tracker.MilliVoltsMin = 1535
+
+        tracker.Counts = 512
+        Assert.False(tracker.IsOutofRange)
+        tracker.Counts = 700
+        Assert.True(tracker.IsOutofRange)
+
+        tracker.FIDIni()
+        tracker.ConversionType = New Fid
+        tracker.VoltsValue = 4001
+        Assert.True(tracker.IsOutofRange)
+        tracker.VoltsValue = 4000
+        Assert.False(tracker.IsOutofRange)
+    End Sub
+
+    <Fact>
+    Public Sub TrackerConvertsCountsAndMillivoltsForEachConversion()
+        ' conversion, counts from the camera, millivolts shown, millivolts entered, counts sent
+        Dim cases As Object()() = {
+            New Object() {New Fid, 8191, 2000, 1000, 4096},
+            New Object() {New Skimming, 0, 3300, 5500, 16383},
+            New Object() {New Peltier, 16383, 3300, 1000, 4965},
+            New Object() {New UlisRefPoint, 512, 1610, 2077, 661}}
+
+        For Each c As Object() In cases
+            Dim tracker As New VoltageTracker
+            tracker.ConversionType = c(0)
+            tracker.Counts = c(1)
+            Assert.Equal(CInt(c(2)), tracker.VoltsValue)
+            ' The camera's counts stay as they came while the millivolts are not changed.
+            Assert.Equal(CInt(c(1)), tracker.Counts)
+            tracker.VoltsValue = c(3)
+            Assert.Equal(CInt(c(4)), tracker.Counts)
+        Next
+    End Sub
+
+End Class
