@@ -1,6 +1,10 @@
 Imports TicControlLibrary
 Imports Utilities.Conversion
 
+' Mono's WinForms breaks (hangs, double frees) when test classes build controls on several threads
+' at once, so the test classes of this assembly run one after another.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 Public Class ControlsTests
 
     <Fact>
