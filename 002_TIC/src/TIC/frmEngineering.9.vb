@@ -442,8 +442,8 @@ Namespace TIC
 			End If
 			' The header title is the bare file name. For example, "C:\a\cam.csv" gives start 5,
 			' finish 8 and the title "cam". The name must have an extension after its last
-			' backslash.
-			Dim start As Integer = fileName.LastIndexOf("\") + 1
+			' backslash or slash.
+			Dim start As Integer = fileName.LastIndexOfAny(New Char() {"\"c, "/"c}) + 1
 			Dim finish As Integer = fileName.LastIndexOf(".")
 			fileWrite.WriteLine(fileName.Substring(start, finish - start) & camtype & " Initialisation file,")
 			fileWrite.WriteLine("Copyright vellatix technologies (UK) limited (" & timeNow.Year & "),")

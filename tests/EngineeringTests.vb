@@ -1,0 +1,627 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Runtime.ExceptionServices
+Imports TIC
+
+''' <summary>
+''' The engineering jobs E1-E29: frmEngineering opened as the main window's Engineering menu opens
+''' it (New, ShowDialog), driven through its own controls against the camera stand-in, and left
+''' through File > Exit Engineering. Modal questions are answered from a timer, in order, by the
+''' answers each test queues; every message box and popup shown is kept in seen.
+''' </summary>
+<Collection("Camera link")>
+Public Class EngineeringTests
+    Implements IDisposable
+
+    Private link As UsbValmeRix
+    Private ReadOnly answers As New Queue(Of Object)
+    Private ReadOnly seen As New List(Of String)
+    Private WithEvents answerTimer As New Timer With {.Interval = 50}
+    Private form As frmEngineering
+    Private ReadOnly dir As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
+
+    ''' <summary>
+    ''' Opens the link to the stand-in as Notify.connect does (until the main window can be built).
+    ''' </summary>
+    Public Sub New()
+        link = New UsbValmeRix
+        link.open()
+        link.setBaud(115200)
+        Notify.TicCmdObj = New TicCommands(New UsbIOWrapper(link))
+        Notify.TicCmdObj.getBuildStatus()
+        ConnectionState.CurrentState = ConnectionState.State.connected
+        Utilities.TicBuild.Config.model = "P7130"
+        GetType(gui).GetField("m_workingDir", BindingFlags.Static Or BindingFlags.NonPublic).SetValue(Nothing, dir)
+        answerTimer.Start()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        answerTimer.Stop()
+        If form IsNot Nothing Then form.Dispose()
+        link.close()
+        Directory.Delete(dir, True)
+        SaveSettingsPending.State = False
+    End Sub
+
+#Region "Driving the form"
+
+    ''' <summary>
+    ''' Opens the engineering form modally and runs the job once it is shown; the job's failure is
+    ''' thrown here after the form has been left.
+    ''' </summary>
+    Private Sub engineering(ByVal job As Action)
+        Dim start As New Timer With {.Interval = 100}
+        Dim failure As ExceptionDispatchInfo = Nothing
+        form = New frmEngineering
+        AddHandler start.Tick, Sub()
+                                   start.Stop()
+                                   Try
+                                       job()
+                                       If form.Visible Then menu("MenuItem2")
+                                       Assert.False(form.Visible, "Exit Engineering left the form open")
+                                   Catch ex As Exception
+                                       failure = ExceptionDispatchInfo.Capture(ex)
+                                       form.Hide()
+                                   End Try
+                               End Sub
+        start.Start()
+        form.ShowDialog()
+        If failure IsNot Nothing Then failure.Throw()
+    End Sub
+
+    Private Function ctl(Of T)(ByVal name As String) As T
+        Return CType(GetType(frmEngineering).GetProperty(name, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(form), T)
+    End Function
+
+    Private Sub click(ByVal button As String)
+        ctl(Of Button)(button).PerformClick()
+    End Sub
+
+    Private Sub menu(ByVal item As String)
+        ctl(Of MenuItem)(item).PerformClick()
+    End Sub
+
+    Private Sub check(ByVal box As String, ByVal value As Boolean)
+        ctl(Of CheckBox)(box).Checked = value
+    End Sub
+
+    Private Sub number(ByVal spinner As String, ByVal value As Integer)
+        ctl(Of NumericUpDown)(spinner).Value = value
+    End Sub
+
+    ''' <summary>
+    ''' Raises a control's event as the user's mouse or click would (OnMouseUp, OnClick ...).
+    ''' </summary>
+    Private Shared Sub raise(ByVal target As Control, ByVal handler As String, ByVal e As EventArgs)
+        target.GetType().GetMethod(handler, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(target, New Object() {e})
+    End Sub
+
+    Private Sub showTab(ByVal tab As String)
+        ctl(Of TabControl)("engineeringTab").SelectedTab = ctl(Of TabPage)(tab)
+    End Sub
+
+    ''' <summary>
+    ''' The texts of the popups still on the screen, which are then closed.
+    ''' </summary>
+    Private Function popups() As String
+        Dim texts As String = ""
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+            If Not f.ControlBox AndAlso f.Controls.Count = 1 AndAlso TypeOf f.Controls(0) Is Label Then
+                texts &= f.Controls(0).Text & "|"
+                f.Close()
+            End If
+        Next
+        Return texts
+    End Function
+
+    ''' <summary>
+    ''' Answers the topmost modal dialog with the next queued answer: a button caption, a file name
+    ''' for a file dialog, or an action on the dialog. With nothing queued a message box is answered
+    ''' No (or OK) and any other dialog is closed.
+    ''' </summary>
+    Private Sub answerTimer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles answerTimer.Tick
+        Dim dialog As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Modal AndAlso f.Visible AndAlso f IsNot form)
+        If dialog Is Nothing Then Exit Sub
+        Dim text As FieldInfo = dialog.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
+        seen.Add(If(text Is Nothing, dialog.Text, CStr(text.GetValue(dialog))))
+        Dim answer As Object = If(answers.Count > 0, answers.Dequeue(), Nothing)
+        Dim buttons = dialog.Controls.OfType(Of Button)()
+        If TypeOf answer Is String AndAlso Not CStr(answer).Contains("/") AndAlso Not buttons.Any(Function(b) b.Text.Replace("&", "") = CStr(answer)) Then
+            seen.Add("no " & CStr(answer) & " button")
+            answer = Nothing
+        End If
+        If TypeOf answer Is Action(Of Form) Then
+            CType(answer, Action(Of Form))(dialog)
+        ElseIf TypeOf answer Is String AndAlso CStr(answer).Contains("/") Then
+            dialog.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = CStr(answer)
+            buttons.First(Function(b) b.Text = "Save" OrElse b.Text = "Open").PerformClick()
+        ElseIf answer IsNot Nothing Then
+            buttons.First(Function(b) b.Text.Replace("&", "") = CStr(answer)).PerformClick()
+        Else
+            Dim button As Button = buttons.FirstOrDefault(Function(b) b.Text = "No" OrElse b.Text = "OK")
+            If button Is Nothing Then dialog.Close() Else button.PerformClick()
+        End If
+    End Sub
+
+#End Region
+
+#Region "Camera"
+
+    Private Shared ReadOnly Property cmd() As TicCommands
+        Get
+            Return Notify.TicCmdObj
+        End Get
+    End Property
+
+    Private Shared Function modes() As ModeParameters
+        modes = New ModeParameters
+        modes.refresh()
+    End Function
+
+    Private Shared Function dsp() As DSPParameters
+        dsp = New DSPParameters
+        dsp.refresh()
+    End Function
+
+    Private Shared Function calibration() As CalibrationParameters
+        calibration = New CalibrationParameters
+        calibration.refresh()
+    End Function
+
+    Private Shared Function temperatures() As TemperatureParameters
+        temperatures = New TemperatureParameters
+        temperatures.refresh()
+    End Function
+
+    Private Shared Sub manualSensitivity()
+        cmd.setAutoSensitivity(False, True, True)
+    End Sub
+
+#End Region
+
+    <Fact>
+    Public Sub E01_ReadsFillTheShownTabAndCameraRefreshRereadsIt()
+        engineering(Sub()
+                        Assert.Equal("Currently in Mode " & modes().CurrentMode, ctl(Of Label)("lblCurrentMode").Text)
+                        showTab("tabDSP")
+                        Assert.Equal(dsp().Min_Dynamic_Range, CInt(ctl(Of NumericUpDown)("numMinDynamicRange").Value))
+                        cmd.setDynamicCalRate(7, 8, 9, 10)
+                        showTab("tabCalibration")
+                        Assert.Equal(14, CInt(ctl(Of NumericUpDown)("numDynCalRate1").Value))
+                        cmd.setDynamicCalRate(11, 8, 9, 10)
+                        menu("mItemRefresh")
+                        Assert.Equal(22, CInt(ctl(Of NumericUpDown)("numDynCalRate1").Value))
+                        Assert.Contains("Settings read from the Camera.", popups())
+                        SaveSettingsPending.State = False
+                    End Sub)
+        Assert.Empty(seen)
+    End Sub
+
+    <Fact>
+    Public Sub E02_AutoSensitivityWithDspPollingAndResetReachesTheCamera()
+        engineering(Sub()
+                        check("chFactAutoMode", False)
+                        click("btnCalAutoSense")
+                        Assert.False(modes().Sensitivity_mode_auto)
+                        Assert.True(ctl(Of GroupBox)("grpFactCal").Enabled)
+                        showTab("tabMode")
+                        check("chSensitivity_mode_auto", True)
+                        check("chDspPolling", False)
+                        check("chDspReset", True)
+                        click("btnModesSensitivity")
+                        Assert.True(modes().Sensitivity_mode_auto)
+                        Assert.False(cmd.getBuildStatus().DspPollingActive)
+                        Assert.True(cmd.getBuildStatus().DspAutoReset)
+                        Assert.True(SaveSettingsPending.State)
+                        SaveSettingsPending.State = False
+                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub E03_ChangeModeSwitchesTheCameraMode()
+        manualSensitivity()
+        engineering(Sub()
+                        ctl(Of ComboBox)("cmbModeChange").SelectedIndex = 1
+                        click("btnChangeMode")
+                        Assert.Equal(1, modes().CurrentMode)
+                        Assert.Equal("Currently in Mode 1", ctl(Of Label)("lblCurrentMode").Text)
+                        showTab("tabMode")
+                        ctl(Of ComboBox)("cmbModes").SelectedIndex = 2
+                        click("btnModesApply")
+                        Assert.Equal(2, modes().CurrentMode)
+                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub E04_BiasAndIntegrationForTheCurrentModeAndForAllModes()
+        manualSensitivity()
+        cmd.setCameraMode(0)
+        engineering(Sub()
+                        ctl(Of TicControlLibrary.VoltageTracker)("numVfid").Counts = 9000
+                        ctl(Of RadioButton)("optCalIntLong").Checked = True
+                        click("btnCalibVoltsWrite")
+                        Assert.Equal(9000, modes().Vfid_mode0)
+                        Assert.True(modes().Long_integration_mode_0)
+                        showTab("tabMode")
+                        ctl(Of TicControlLibrary.VoltageTracker)("SkimMode1").Counts = 5000
+                        click("btnModeWrite")
+                        Assert.Equal(5000, modes().Vskimming_mode1)
+                        ctl(Of TicControlLibrary.VoltageTracker)("FidMode1").Counts = 20000
+                        click("btnModeWrite")
+                        Assert.Equal("Cannot Proceed Value(s) Out of Range", ctl(Of TicControlLibrary.TicButton)("btnModeWrite").BalloonTitle)
+                        Assert.NotEqual(20000, modes().Vfid_mode1)
+                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub E05_FactoryCalibrationStoresTheTemperaturesAndReportsDeadPixels()
+        manualSensitivity()
+        For Each answer As String In {"OK", "OK", "OK", "OK", "OK", "No"}
+            answers.Enqueue(answer)
+        Next
+        engineering(Sub()
+                        number("numCalibColdTemp", 15)
+                        number("numCalibHotTemp", 45)
+                        click("btnFactoryCal")
+                    End Sub)
+        Assert.Equal(15, temperatures().Target_temp_first_point)
+        Assert.Equal(45, temperatures().Target_temp_second_point)
+        Assert.Contains(seen, Function(text) text.StartsWith("Dead Pixel Count = "))
+    End Sub
+
+    <Fact>
+    Public Sub E06_DynamicCalibrationRatesInSecondsAndForceNow()
+        engineering(Sub()
+                        number("numDynCalRate1", 10)
+                        number("numDynCalRate4", 40)
+                        click("btnUpdateDynCalRate")
+                        Assert.Equal(5, calibration().Dynamic_rate_one)
+                        Assert.Equal(20, calibration().Dynamic_rate_four)
+                        number("numDynCalRate1", 11)
+                        click("btnUpdateDynCalRate")
+                        Assert.Equal(5, calibration().Dynamic_rate_one)
+                        Assert.StartsWith("Cannot Proceed Rate(s) must be in steps of 2", ctl(Of TicControlLibrary.TicButton)("btnUpdateDynCalRate").BalloonTitle)
+                        click("btnDynamicCal")
+                        Assert.Contains("Acknowledged by Camera.", popups())
+                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub E07_CalibrationHistogramShownAndRemoved()
+        engineering(Sub()
+                        click("btnDisplayHistogram")
+                        Assert.Contains("Histogram Displayed", popups())
+                        click("btnRemoveHistogram")
+                        Assert.Contains("Histogram Removed", popups())
+                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub E08_ShutterMotorTypeIsWrittenToTheCamera()
+        engineering(Sub()
+                        ctl(Of RadioButton)("radbtnShutterMotorPiezo").Checked = True
+                        click("btnPiezoMotorControl")
+                        Assert.Equal(1, calibration().ShutterMotor)
+                        ctl(Of RadioButton)("radbtnShutterMotorSolenoid").Checked = True
+                        click("btnPiezoMotorControl")
+                        Assert.Equal(0, calibration().ShutterMotor)
+                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub E09_DspImageProcessingParametersAreWritten()
+        engineering(Sub()
+                        showTab("tabDSP")
+                        number("numMinDynamicRange", 7)
+                        number("numTempColWord2", 1234)
+                        check("ch_GammaFilterEnabled", Not ctl(Of CheckBox)("ch_GammaFilterEnabled").Checked)
+                        Dim gamma As Boolean = ctl(Of CheckBox)("ch_GammaFilterEnabled").Checked
+                        click("btnDspWrite")
+                        Assert.Equal(7, dsp().Min_Dynamic_Range)
+                        Assert.Equal(1234, dsp().ColourTempParameterWord2)
+                        Assert.Equal(gamma, dsp().GammaFilterEnabled)
+                        number("numMinDynamicRange", 25)
+                        click("btnDspWrite")
+                        Assert.Equal(7, dsp().Min_Dynamic_Range)
+                        Assert.Equal("Cannot Proceed Value(s) Out of Range", ctl(Of TicControlLibrary.TicButton)("btnDspWrite").BalloonTitle)
+                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub E11_DisplaySettingsWrittenCopiedAndRestored()
+        engineering(Sub()
+                        showTab("tabDisplaySettings")
+                        check("chTempBarVisible", Not ctl(Of CheckBox)("chTempBarVisible").Checked)
+                        Dim tempBar As Boolean = ctl(Of CheckBox)("chTempBarVisible").Checked
+                        check("chAuthSpot", False)
+                        click("btnDisplayTempWrite")
+                        Assert.Equal(tempBar, cmd.getDisplaySettings(False).TempBar)
+                        Assert.False(cmd.getDisplaySettings(False).SpotSensorAuthorisation)
+                        click("btnCopyDisplaySettings")
+                        Assert.Equal(tempBar, cmd.getDisplaySettings(True).TempBar)
+                        ctl(Of ComboBox)("cmbDisplaySettings").SelectedIndex = 1
+                        ctl(Of ComboBox)("cmbTextColour").SelectedItem = "Black"
+                        click("btnDisplayPermWrite")
+                        Assert.Equal(DisplaySettings.COLOUR.BLACK, cmd.getDisplaySettings(True).TextColour)
+                        Assert.Equal("Black", ctl(Of ComboBox)("cmbTextColour").Text)
+                        click("btnDisplayRestoreDefault")
+                        Assert.True(cmd.getDisplaySettings(False).SpotSensorAuthorisation)
+                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub E12_CsvAndNetworkIniAreGeneratedAndLoadedBack()
+        Dim csv As String = Path.Combine(dir, "settings.csv")
+        Dim bad As String = Path.Combine(dir, "bad.csv")
+        File.WriteAllText(bad, "Group - Show on Camera Display," & vbLf & "Training Bar,perhaps," & vbLf)
+        answers.Enqueue(csv)
+        answers.Enqueue(csv)
+        answers.Enqueue(bad)
+        engineering(Sub()
+                        showTab("tabDisplaySettings")
+                        Dim tempBar As Boolean = ctl(Of CheckBox)("chTempBarVisible").Checked
+                        click("btnGenInitFile")
+                        Assert.Contains("Training Bar," & tempBar & ",", File.ReadAllText(csv))
+                        Assert.Contains("IP," & String.Join(".", New Integer() {dsp().IP_address_byte0_MSB, dsp().IP_address_byte1, dsp().IP_address_byte2, dsp().IP_address_byte3_LSB}) & ",", File.ReadAllText(Path.Combine(dir, "vellatix_Argus4_ip.ini")))
+                        check("chTempBarVisible", Not tempBar)
+                        click("btnLoadInitFile")
+                        Assert.Equal(tempBar, ctl(Of CheckBox)("chTempBarVisible").Checked)
+                        Assert.Contains("Saved", popups())
+                        click("btnLoadInitFile")
+                        Assert.Equal(tempBar, ctl(Of CheckBox)("chTempBarVisible").Checked)
+                    End Sub)
+        Assert.StartsWith("Cannot load this line of " & bad, seen.Last())
+    End Sub
+
+    <Fact>
+    Public Sub E13_SettingsSavedAsXmlAndOpenedBack()
+        Dim xml As String = Path.Combine(dir, "engineering.xml")
+        Dim notXml As String = Path.Combine(dir, "engineering.txt")
+        File.WriteAllText(notXml, "not settings")
+        cmd.setDynamicCalRate(12, 8, 9, 10)
+        answers.Enqueue(xml)
+        answers.Enqueue("OK")
+        answers.Enqueue(xml)
+        answers.Enqueue("OK")
+        answers.Enqueue(notXml)
+        answers.Enqueue("OK")
+        engineering(Sub()
+                        menu("mItemSaveFile")
+                        cmd.setDynamicCalRate(13, 8, 9, 10)
+                        menu("mItemOpenFile")
+                        Assert.Equal(24, CInt(ctl(Of NumericUpDown)("numDynCalRate1").Value))
+                        menu("mItemOpenFile")
+                        SaveSettingsPending.State = False
+                    End Sub)
+        Assert.Equal({"Settings Saved.", "Settings Loaded.", "Could not open selected file"}, seen.Where(Function(t) t.StartsWith("Settings") OrElse t.StartsWith("Could")).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub E14_PixelCorrectionMovesKillsRestoresAndListsPixels()
+        answers.Enqueue("Yes")
+        engineering(Sub()
+                        showTab("tabPixel")
+                        click("cmdEnterCorrection")
+                        Assert.True(ctl(Of Button)("cmdExitCorrection").Enabled)
+                        Assert.True(ctl(Of GroupBox)("grpEdit").Enabled)
+                        number("numRows", 10)
+                        number("numCols", 20)
+                        raise(ctl(Of Panel)("pnlEast"), "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+                        Assert.Equal(21, CInt(ctl(Of NumericUpDown)("numCols").Value))
+                        click("btnKillPixel")
+                        Dim killed As DataGrid = ctl(Of DataGrid)("killPixDataGrid")
+                        Assert.Equal(New Object() {10, 21}, {killed.Item(0, 1), killed.Item(0, 2)})
+                        Dim cell As Rectangle = killed.GetCellBounds(0, 1)
+                        raise(killed, "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, cell.X + 2, cell.Y + 2, 0))
+                        ctl(Of MenuItem)("mnuRestore").PerformClick()
+                        Assert.Equal(0, cmd.getKilledPixels().Count)
+                        click("readDeadpix")
+                        Assert.Contains("Dead Pixels successfully read.", popups())
+                        Assert.NotNull(ctl(Of DataGrid)("deadPixDataGrid").DataSource)
+                        click("cmdExitCorrection")
+                        Assert.False(ctl(Of GroupBox)("grpEdit").Enabled)
+                    End Sub)
+        Assert.Equal({"Reading Dead Pixels may take a while..."}, seen)
+    End Sub
+
+    <Fact>
+    Public Sub E15_TemperatureAndHumidityThresholds()
+        engineering(Sub()
+                        showTab("tabTemp")
+                        number("numPeltier_too_hot_temp", 60)
+                        number("numHeatsink_too_hot_temp", 70)
+                        number("numHumidityWarningThreshold", 80)
+                        number("numHumidityResetThreshold", 65)
+                        click("btnApplyTempSettings")
+                        Assert.Equal({60, 70, 80, 65}, {temperatures().Peltier_too_hot_temp, temperatures().Heatsink_too_hot_temp, temperatures().HumidityWarningThreshold, temperatures().HumidityResetThreshold})
+                        number("numHumidityWarningThreshold", 150)
+                        click("btnApplyTempSettings")
+                        Assert.Equal(80, temperatures().HumidityWarningThreshold)
+                        Assert.Equal("Cannot Proceed Value(s) Out of Range", ctl(Of TicControlLibrary.TicButton)("btnApplyTempSettings").BalloonTitle)
+                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub E16_CameraDateAndTimeAreSent()
+        engineering(Sub()
+                        showTab("tabTimeDate")
+                        check("chUpdate", False)
+                        ctl(Of MonthCalendar)("monthCalendar").SetDate(New Date(2031, 5, 17))
+                        number("numHours", 13)
+                        number("numMinutes", 45)
+                        click("btnSendDateTime")
+                        Dim clock As Utilities.Time.Rtc = cmd.getRTC()
+                        Assert.Equal({2031, 5, 17, 13, 45}, {clock.Years, clock.Months, clock.Days, clock.Hours, clock.Minutes})
+                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub E17_NetworkAddressAndStreamingTemporaryAndPermanent()
+        engineering(Sub()
+                        showTab("tabNetwork")
+                        number("numIPaddress_byte3_LSB", 77)
+                        click("btnTempNetworkApply")
+                        Assert.Equal(77, dsp().IP_address_byte3_LSB)
+                        number("numMACaddress_byte5_LSB", &H5A)
+                        click("btnNetworkApply")
+                        Assert.Equal(&H5A, dsp().Mac_address_byte5_LSB)
+                        check("chMPEG4StreamingVideo", True)
+                        click("btnTempStreamingVideo")
+                        Assert.True(dsp().MPEG4StreamingVideo)
+                        check("chMPEG4StreamingVideo", False)
+                        click("btnStreamingVideo")
+                        Assert.False(dsp().MPEG4StreamingVideo)
+                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub E18_SerialNumberWithItsGeneratedMacAddress()
+        answers.Enqueue(New Action(Of Form)(Sub(dialog) raise(dialog.Controls.OfType(Of CheckBox)().First(Function(c) c.Text = "HR320"), "OnClick", EventArgs.Empty)))
+        engineering(Sub()
+                        showTab("tabSystem")
+                        number("numSerialNum", &H123)
+                        click("btnSerialNumApply")
+                        Dim status As ArrayList = cmd.getStatusReport()
+                        Assert.Equal(&H123, CInt(status(12)) * 256 + CInt(status(13)))
+                        Assert.Equal({&H41, &H23}, {dsp().Mac_address_byte4, dsp().Mac_address_byte5_LSB})
+                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub E19_StoredRecordsResetSelectedOrAll()
+        engineering(Sub()
+                        showTab("tabSystem")
+                        click("btnResetRecords")
+                        Assert.Contains("No Record Selected.", popups())
+                        check("chResetColdStarts", True)
+                        click("btnResetRecords")
+                        Assert.Contains("Requested records have been reset.", popups())
+                        Assert.Equal(0, CInt(cmd.getStatusReport()(15)))
+                        click("btnResetAllRecords")
+                        Assert.Contains("All records have been reset.", popups())
+                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub E22_DspProgramMemoryErased()
+        answers.Enqueue("Yes")
+        engineering(Sub()
+                        showTab("tabSystem")
+                        click("btnEraseDSP")
+                    End Sub)
+        Assert.Equal(0, cmd.getBuildStatus().DSPChecksum)
+        Assert.Equal({"Erase the DSP’s program memory?", ""}, seen)
+    End Sub
+
+    <Fact>
+    Public Sub E23_NewDspCodeUploadedBlockByBlock()
+        Dim code As String = Path.Combine(dir, "dsp.bin")
+        Dim bytes(40000) As Byte
+        For i As Integer = 0 To bytes.Length - 1
+            bytes(i) = CByte(i Mod 251)
+        Next
+        File.WriteAllBytes(code, bytes)
+        cmd.eraseDspProgramMemory()
+        Dim uploaded As Boolean
+        answers.Enqueue(New Action(Of Form)(Sub(dialog)
+                                                uploaded = CType(dialog, frmDSPupgrade).uploadDspCode(code)
+                                                dialog.Close()
+                                            End Sub))
+        engineering(Sub()
+                        showTab("tabSystem")
+                        click("btnNewDspCode")
+                        Assert.True(form.Visible)
+                    End Sub)
+        Assert.True(uploaded)
+        Assert.Equal((bytes.Sum(Function(b) CInt(b)) + 255 * (65536 - bytes.Length)) And &HFFFF, cmd.getBuildStatus().DSPChecksum)
+    End Sub
+
+    <Fact>
+    Public Sub E24_MicroDefaultsRestored()
+        cmd.setDynamicCalRate(50, 50, 50, 50)
+        answers.Enqueue("Yes")
+        engineering(Sub()
+                        showTab("tabSystem")
+                        click("btnRestoreFactoryDefaults")
+                        Assert.Contains("Factory Defaults Restored", popups())
+                        SaveSettingsPending.State = False
+                    End Sub)
+        Assert.Equal(3, calibration().Dynamic_rate_one)
+    End Sub
+
+    <Fact>
+    Public Sub E25_LensShutterForcedClosedAndOpen()
+        engineering(Sub()
+                        showTab("tabSystem")
+                        ctl(Of RadioButton)("RadioButton2").Checked = True
+                        click("btnApplyLensState")
+                        Assert.Contains("Settings successfully applied to the Camera.", popups())
+                        ctl(Of RadioButton)("optOpenLens").Checked = True
+                        click("btnApplyLensState")
+                        Assert.Contains("Settings successfully applied to the Camera.", popups())
+                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub E26_NineHertzOperationRequested()
+        answers.Enqueue("Yes")
+        answers.Enqueue("Yes")
+        engineering(Sub()
+                        showTab("tabSystem")
+                        click("btn9Hz")
+                        Assert.Contains("9Hz Operation Request Sent.", popups())
+                        Assert.True(form.Visible)
+                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub E27_BuildStatusAndErrorReportShown()
+        engineering(Sub()
+                        showTab("tabSystem")
+                        Assert.Contains("Micro Code Version:" & vbTab & "1.06", ctl(Of RichTextBox)("txtBuildStatus").Text)
+                        Assert.NotEqual("", ctl(Of RichTextBox)("txtErrorStatus").Text)
+                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub E28_SaveSettingsAndTheSavePromptOnClose()
+        manualSensitivity()
+        answers.Enqueue("Yes")
+        engineering(Sub()
+                        click("btnSave")
+                        Assert.Contains("Saved", popups())
+                        Assert.False(SaveSettingsPending.State)
+                        click("btnCalibVoltsWrite")
+                        Assert.True(SaveSettingsPending.State)
+                    End Sub)
+        Assert.Equal({"Settings have been changed. Save them permanently to the camera?"}, seen)
+        Assert.False(SaveSettingsPending.State)
+    End Sub
+
+    <Fact>
+    Public Sub E29_LogEnabledAndViewedFromTheMenu()
+        Dim wasEnabled As Boolean = Log.Enabled
+        engineering(Sub()
+                        menu("mItmEnableLog")
+                        Assert.NotEqual(wasEnabled, Log.Enabled)
+                        menu("mItmLog")
+                        Dim viewer As Form = Application.OpenForms.OfType(Of frmViewLog)().Single()
+                        Assert.True(viewer.Visible)
+                        viewer.Close()
+                    End Sub)
+        Log.Enabled = wasEnabled
+    End Sub
+
+    <Fact>
+    Public Sub WithoutCameraTheFormOpensDisabledAndSaysSo()
+        Dim linked As TicCommands = Notify.TicCmdObj
+        Notify.TicCmdObj = Nothing
+        Try
+            engineering(Sub() Assert.False(ctl(Of TabControl)("engineeringTab").Enabled))
+        Finally
+            Notify.TicCmdObj = linked
+        End Try
+        Assert.Equal({"Camera not connected." & vbCrLf & "Functionality Disabled."}, seen)
+    End Sub
+
+End Class
