@@ -100,6 +100,14 @@ Public Class EngineeringTests
         ctl(Of TabControl)("engineeringTab").SelectedTab = ctl(Of TabPage)(tab)
     End Sub
 
+    Private Shared Sub pump(ByVal ms As Integer)
+        Dim until As Date = Now.AddMilliseconds(ms)
+        Do While Now < until
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+    End Sub
+
     ''' <summary>
     ''' The texts of the popups still on the screen, which are then closed.
     ''' </summary>
@@ -116,8 +124,9 @@ Public Class EngineeringTests
 
     ''' <summary>
     ''' Answers the topmost modal dialog with the next queued answer: a button caption, a file name
-    ''' for a file dialog, or an action on the dialog. With nothing queued a message box is answered
-    ''' No (or OK) and any other dialog is closed.
+    ''' for a file dialog, or an action run on the dialog after this tick (so that the dialogs it
+    ''' opens are answered too). With nothing queued, or a caption the dialog has not, a message box
+    ''' is answered No (or OK) and any other dialog is closed.
     ''' </summary>
     Private Sub answerTimer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles answerTimer.Tick
         Dim dialog As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Modal AndAlso f.Visible AndAlso f IsNot form)
@@ -131,7 +140,8 @@ Public Class EngineeringTests
             answer = Nothing
         End If
         If TypeOf answer Is Action(Of Form) Then
-            CType(answer, Action(Of Form))(dialog)
+            Dim act As Action(Of Form) = CType(answer, Action(Of Form))
+            dialog.BeginInvoke(New MethodInvoker(Sub() act(dialog)))
         ElseIf TypeOf answer Is String AndAlso CStr(answer).Contains("/") Then
             dialog.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = CStr(answer)
             buttons.First(Function(b) b.Text = "Save" OrElse b.Text = "Open").PerformClick()
@@ -350,6 +360,20 @@ Public Class EngineeringTests
     End Sub
 
     <Fact>
+    Public Sub E11_ScModelsShowAndWriteTheCamerasColourTheme()
+        Utilities.TicBuild.Config.model = "P7225"
+        Dim display As DisplaySettings = cmd.getDisplaySettings(False)
+        display.ColourTheme = ColourPalette.COLOUR_THEMES.HEATFINDER_RED_WHITEHOT
+        cmd.setDisplaySettings(False, display.compile())
+        engineering(Sub()
+                        showTab("tabDisplaySettings")
+                        Assert.Equal(New ColourPalette().getColourThemeString(ColourPalette.COLOUR_THEMES.HEATFINDER_RED_WHITEHOT), ctl(Of ComboBox)("cmbColourThemes").Text)
+                        click("btnDisplayTempWrite")
+                    End Sub)
+        Assert.Equal(ColourPalette.COLOUR_THEMES.HEATFINDER_RED_WHITEHOT, cmd.getDisplaySettings(False).ColourTheme)
+    End Sub
+
+    <Fact>
     Public Sub E12_CsvAndNetworkIniAreGeneratedAndLoadedBack()
         Dim csv As String = Path.Combine(dir, "settings.csv")
         Dim bad As String = Path.Combine(dir, "bad.csv")
@@ -408,6 +432,9 @@ Public Class EngineeringTests
                         number("numCols", 20)
                         raise(ctl(Of Panel)("pnlEast"), "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
                         Assert.Equal(21, CInt(ctl(Of NumericUpDown)("numCols").Value))
+                        number("numRows", 0)
+                        raise(ctl(Of Panel)("pnlNorth"), "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+                        number("numRows", 10)
                         click("btnKillPixel")
                         Dim killed As DataGrid = ctl(Of DataGrid)("killPixDataGrid")
                         Assert.Equal(New Object() {10, 21}, {killed.Item(0, 1), killed.Item(0, 2)})
@@ -450,8 +477,17 @@ Public Class EngineeringTests
                         number("numHours", 13)
                         number("numMinutes", 45)
                         click("btnSendDateTime")
+                        Assert.Contains("Saved to the camera.", popups())
                         Dim clock As Utilities.Time.Rtc = cmd.getRTC()
                         Assert.Equal({2031, 5, 17, 13, 45}, {clock.Years, clock.Months, clock.Days, clock.Hours, clock.Minutes})
+                        ctl(Of RadioButton)("optCamera").Checked = True
+                        check("chUpdate", True)
+                        pump(1500)
+                        Assert.Equal(13, CInt(ctl(Of NumericUpDown)("numHours").Value))
+                        check("chUpdate", False)
+                        ctl(Of MonthCalendar)("monthCalendar").SetDate(New Date(1999, 12, 31))
+                        click("btnSendDateTime")
+                        Assert.Contains("The date and time could not be set on the camera.", popups())
                     End Sub)
     End Sub
 
@@ -523,16 +559,25 @@ Public Class EngineeringTests
         File.WriteAllBytes(code, bytes)
         cmd.eraseDspProgramMemory()
         Dim uploaded As Boolean
+        Dim cancelled As Boolean
         answers.Enqueue(New Action(Of Form)(Sub(dialog)
                                                 uploaded = CType(dialog, frmDSPupgrade).uploadDspCode(code)
+                                                link.close()
+                                                cancelled = Not CType(dialog, frmDSPupgrade).uploadDspCode(code)
+                                                link.open()
+                                                link.setBaud(115200)
                                                 dialog.Close()
                                             End Sub))
+        answers.Enqueue("Retry Block # 1")
+        answers.Enqueue("Cancel Upload")
         engineering(Sub()
                         showTab("tabSystem")
                         click("btnNewDspCode")
                         Assert.True(form.Visible)
                     End Sub)
         Assert.True(uploaded)
+        Assert.True(cancelled)
+        Assert.Equal(3, seen.Count)
         Assert.Equal((bytes.Sum(Function(b) CInt(b)) + 255 * (65536 - bytes.Length)) And &HFFFF, cmd.getBuildStatus().DSPChecksum)
     End Sub
 

@@ -484,14 +484,15 @@ Partial Public Class frmEngineering
         If engineeringTab.SelectedTab Is tabPixel Then
 
             Try
+                ' Assigning these values raises numRows_ValueChanged or numCols_ValueChanged after
+                ' first load, which calls reviewPixel again with the updated values. The recursion
+                ' stops because an unchanged value raises no event. A pixel beyond the display's
+                ' edge throws ArgumentOutOfRangeException here, before anything is sent.
+                numRows.Value = row
+                numCols.Value = col
                 Cursor.Current = Cursors.WaitCursor
                 TicCmdObj.reviewPixel(row, col)
                 Cursor.Current = Cursors.Default
-                ' Assigning these values raises numRows_ValueChanged or numCols_ValueChanged after
-                ' first load, which calls reviewPixel again with the updated values. The recursion
-                ' stops because an unchanged value raises no event.
-                numRows.Value = row
-                numCols.Value = col
 
             Catch ex As ValmeRixException
                 MsgBox(ex.ToString, MsgBoxStyle.Exclamation, LocRM.GetString("MsgBoxStandardErrorHeader"))
