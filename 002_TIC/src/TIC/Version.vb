@@ -34,8 +34,8 @@ Namespace TIC
         End Function
 
         ''' <summary>
-        ''' Returns Nothing for combinations not listed, such as NT 5.3, NT 6.3 or non-Windows
-        ''' platforms, because those cases end without a Return.
+        ''' Returns Nothing for Windows combinations not listed, such as NT 5.3 or NT 6.3, because
+        ''' those cases end without a Return. Other platforms give the runtime's own OS text.
         ''' </summary>
         Public Shared Function GetOSVersion() As String
 
@@ -94,6 +94,8 @@ Namespace TIC
 
                 Case PlatformID.WinCE
                     Return "Win CE"
+                Case Else
+                    Return System.Environment.OSVersion.VersionString
             End Select
         End Function
 
