@@ -15,6 +15,10 @@ Public Class frmEEPROM
     Private ReadOnly modelPIDs() As String = {USB_DEVICE_PID_HR320, USB_DEVICE_PID_SC50, USB_DEVICE_PID_SC25}
 
     Private conn As UsbConnection
+    ''' <summary>
+    ''' True while the bridge's EEPROM is open; a reset closes it.
+    ''' </summary>
+    Private eepromOpened As Boolean = False
 
     Public Sub New()
         MyBase.New()
@@ -37,6 +41,7 @@ Public Class frmEEPROM
 
         Try
             conn.eepromOpen()
+            eepromOpened = True
             readIDs()
         Catch ex As ValmeRixException
             MsgBox(ex.ToString, MsgBoxStyle.Exclamation, LocRM.GetString("MsgBoxStandardErrorHeader"))
@@ -69,6 +74,9 @@ Public Class frmEEPROM
         Try
             Cursor.Current = Cursors.WaitCursor
             conn.eepromReset()
+            eepromOpened = False
+            ' The bridge is back under its programmed IDs; they decide the model from now on.
+            Eeprom.isUSBState()
             Cursor.Current = Cursors.Default
             TicMessage.PopupMsgBox(LocRM.GetString("Performed"), 1000)
         Catch ex As ValmeRixException
@@ -80,6 +88,16 @@ Public Class frmEEPROM
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
         Me.Close()
+    End Sub
+
+    Private Sub frmEEPROM_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
+        If eepromOpened Then
+            Try
+                conn.eepromClose()
+            Catch ex As ValmeRixException
+                Log.write("EEPROM close: " & ex.ToString)
+            End Try
+        End If
     End Sub
 
 #End Region
