@@ -139,11 +139,13 @@ Public Class ThumbnailPanel
     '*
     Private Sub singleDownload(ByVal imgNum As Integer)
         language.load()
-        GuiFactory.getInstance.EnableCameraFeatures(False, True)
-        GuiFactory.getInstance.getCancelLink.Visible = False
-        GuiFactory.getInstance.setCursor(Cursors.WaitCursor)
+        onWindowThread(Sub()
+                           GuiFactory.getInstance.EnableCameraFeatures(False, True)
+                           GuiFactory.getInstance.getCancelLink.Visible = False
+                           GuiFactory.getInstance.setCursor(Cursors.WaitCursor)
 
-        GuiFactory.getInstance.getProgressBar.Visible = True
+                           GuiFactory.getInstance.getProgressBar.Visible = True
+                       End Sub)
 
         '
         ' Added for single image transfer whilst connected - 
@@ -178,7 +180,6 @@ Public Class ThumbnailPanel
         Dim intExceptionError As Integer = 0
         Dim exceptionString As String
         Dim Form As frmImageDownloadRange
-        Form = New frmImageDownloadRange()
 
         language.load()
 
@@ -186,16 +187,20 @@ Public Class ThumbnailPanel
         '    Ensure WaitCursor remains visible until download is completed
         '+++
 
-        GuiFactory.getInstance.EnableCameraFeatures(False, True)
-        ' Only range downloads show the cancel link; the single download hides it.
-        GuiFactory.getInstance.getCancelLink.Visible = True
-        GuiFactory.getInstance.setCursor(Cursors.WaitCursor)
-
         ' Get total num pics
         numPics = Notify.TicCmdObj.getnumPics()
-        Form.setMaxIamges = numPics
-        Form.setCurrentImage = GuiFactory.getInstance.ImgNum.Value
-        Form.ShowDialog()
+        ' The main window's controls and the range dialog belong to the window's thread.
+        onWindowThread(Sub()
+                           GuiFactory.getInstance.EnableCameraFeatures(False, True)
+                           ' Only range downloads show the cancel link; the single download hides it.
+                           GuiFactory.getInstance.getCancelLink.Visible = True
+                           GuiFactory.getInstance.setCursor(Cursors.WaitCursor)
+
+                           Form = New frmImageDownloadRange()
+                           Form.setMaxIamges = numPics
+                           Form.setCurrentImage = GuiFactory.getInstance.ImgNum.Value
+                           Form.ShowDialog()
+                       End Sub)
 
         firstPic = Form.getImageDownloadStart
         lastPic = Form.getImageDownloadEnd
@@ -212,7 +217,7 @@ Public Class ThumbnailPanel
         'No reason for there to be more than 100 images
         If (GuiFactory.getInstance.getThumbPanel.imageCount + numPics) > 100 Then
             Call Me.cancel(False)
-            MsgBox(LocRM.GetString("CANVAS_ERR_MSG1") & vbCrLf & vbCrLf & LocRM.GetString("CANVAS_ERR_MSG2"), MsgBoxStyle.Critical, LocRM.GetString("CANVAS_ERROR_TITLE"))
+            onWindowThread(Sub() MsgBox(LocRM.GetString("CANVAS_ERR_MSG1") & vbCrLf & vbCrLf & LocRM.GetString("CANVAS_ERR_MSG2"), MsgBoxStyle.Critical, LocRM.GetString("CANVAS_ERROR_TITLE")))
             Exit Sub
         End If
 
@@ -232,7 +237,7 @@ Public Class ThumbnailPanel
 
                 Notify.TicCmdObj.isDSPReady()
 
-                GuiFactory.getInstance.getProgressBar.Visible = True
+                onWindowThread(Sub() GuiFactory.getInstance.getProgressBar.Visible = True)
 
                 image = New ImageThumbnail(Notify.TicCmdObj.getPicture(cnt), False)
 
@@ -271,6 +276,20 @@ Public Class ThumbnailPanel
 
         Next
     End Sub
+    ''' <summary>
+    ''' Runs work on the main window's thread and waits for it. The download workers change the
+    ''' window's controls and show the range dialog through this; Mono's WinForms garbles them
+    ''' (the menu bar first) when another thread does.
+    ''' </summary>
+    Private Sub onWindowThread(ByVal work As MethodInvoker)
+        Dim window As gui = GuiFactory.getInstance
+        If window.InvokeRequired Then
+            window.Invoke(work)
+        Else
+            work()
+        End If
+    End Sub
+
     '*
     ' Description: Background worker calls method to download single image
     '

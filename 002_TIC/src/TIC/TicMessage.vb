@@ -36,7 +36,9 @@ Public Class TicMessage
         AddHandler closeTimer.Tick, Sub(sender As Object, e As EventArgs)
                                         closeTimer.Stop()
                                         closeTimer.Dispose()
-                                        frm.Close()
+                                        ' Dispose, not Close: Mono ignores Close on this window
+                                        ' while a modal dialog is open, and the popup stays.
+                                        frm.Dispose()
                                     End Sub
         frm.Show()
         frm.Refresh()
