@@ -105,7 +105,6 @@ Partial Class frmImageDownloadRange
         Me.numImageSelectionCurrent.Name = "numImageSelectionCurrent"
         Me.numImageSelectionCurrent.Size = New System.Drawing.Size(40, 20)
         Me.numImageSelectionCurrent.TabIndex = 12
-        Me.numImageSelectionCurrent.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.numImageSelectionCurrent.Value = New Decimal(New Integer() {1, 0, 0, 0})
         '
         'numImageSelectionStart
@@ -115,7 +114,6 @@ Partial Class frmImageDownloadRange
         Me.numImageSelectionStart.Name = "numImageSelectionStart"
         Me.numImageSelectionStart.Size = New System.Drawing.Size(40, 20)
         Me.numImageSelectionStart.TabIndex = 13
-        Me.numImageSelectionStart.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.numImageSelectionStart.Value = New Decimal(New Integer() {1, 0, 0, 0})
         '
         'numImageSelectionEnd
@@ -125,7 +123,6 @@ Partial Class frmImageDownloadRange
         Me.numImageSelectionEnd.Name = "numImageSelectionEnd"
         Me.numImageSelectionEnd.Size = New System.Drawing.Size(40, 20)
         Me.numImageSelectionEnd.TabIndex = 14
-        Me.numImageSelectionEnd.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.numImageSelectionEnd.Value = New Decimal(New Integer() {100, 0, 0, 0})
         '
         'frmImageDownloadRange

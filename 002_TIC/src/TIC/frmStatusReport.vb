@@ -1255,9 +1255,10 @@ Public Class frmStatusReport
 
             Return True
 
-        Catch ex As Win32Exception
-            ' Only Win32Exception is reported as a missing printer; other exceptions pass to the
-            ' caller. Returning False makes Print All stop at the first failed tab.
+        Catch ex As Exception When TypeOf ex Is Win32Exception Or TypeOf ex Is InvalidPrinterException
+            ' A printer that fails (Win32Exception) or none installed (InvalidPrinterException) is
+            ' reported as a missing printer; other exceptions pass to the caller. Returning False
+            ' makes Print All stop at the first failed tab.
             MsgBox(LocRM.GetString("MsgBoxPrinterNotConnected"), MsgBoxStyle.Critical, LocRM.GetString("MsgBoxPrinterAccessErr"))
 
             Return False
