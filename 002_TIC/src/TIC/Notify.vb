@@ -120,9 +120,9 @@ Public Class Notify
             GuiFactory.getInstance.EnableCameraFeatures(connected)
         End If
         If connected Then
-            showMessage("Camera", "Camera connected", BALLOON_MS)
+            showConnection("Camera connected")
         Else
-            showMessage("Camera", "The camera does not answer", BALLOON_MS)
+            showConnection("The camera does not answer")
         End If
     End Sub
 
@@ -156,7 +156,7 @@ Public Class Notify
             open()
         Else
             closeLink()
-            showMessage("Camera", "Camera disconnected", BALLOON_MS)
+            showConnection("Camera disconnected")
         End If
     End Sub
 
@@ -179,6 +179,15 @@ Public Class Notify
 #End Region
 
 #Region "Tray"
+    ''' <summary>
+    ''' Tells of a change of the link: a tray balloon, and the same words in the connection panel
+    ''' of the main window's status bar.
+    ''' </summary>
+    Private Sub showConnection(ByVal message As String)
+        showMessage("Camera", message, BALLOON_MS)
+        GuiFactory.getInstance.statusBarConnectInfo.Text = message
+    End Sub
+
     ''' <summary>
     ''' Shows a balloon at the tray icon for timeoutMs milliseconds.
     ''' </summary>
