@@ -57,8 +57,8 @@ Public Class TicImage
 
     Public Sub clear()
         m_image.Dispose()
-        m_pictureData.Remove(m_pictureData)
-        m_rawHeader.Remove(m_rawHeader)
+        m_pictureData.Clear()
+        m_rawHeader.Clear()
     End Sub
 
 #End Region
@@ -406,8 +406,9 @@ Public Class TicImage
                 'black hot for 8 bpp images
                 For i As Integer = 0 To cp.Entries.Length - 1
                     cp.Entries(i) = Color.FromArgb(i, i, i)
-                    Return image
                 Next
+                image.Palette = cp
+                Return image
         End Select
 
         ' produce 24 bit image for viewing purposes
