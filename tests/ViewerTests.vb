@@ -63,11 +63,16 @@ End Module
 
 <Collection("UiThread")>
 Public Class ViewerTests
+    Implements IDisposable
 
     Private ReadOnly folder As String = Path.Combine(Path.GetTempPath(), "viewer-" & Guid.NewGuid().ToString("N"))
 
     Public Sub New()
         Directory.CreateDirectory(folder)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Directory.Delete(folder, True)
     End Sub
 
     ''' <summary>
@@ -128,7 +133,7 @@ Public Class ViewerTests
                          Dim g As gui = mainWindow()
                          g.clearCanvas()
                          GetType(gui).GetMethod("loadImagesFromFolder", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(g, {folder})
-                         Assert.Equal({"b", "c", "a"}, thumbs(g).Select(Function(t) Path.GetFileNameWithoutExtension(t.getImage.FilePath)).ToArray())
+                         Assert.Equal({"b", "c", "a"}, thumbs(g).Select(Function(t) t.getImage.Name).ToArray())
                      End Sub)
     End Sub
 
@@ -139,8 +144,9 @@ Public Class ViewerTests
                          Dim g As gui = mainWindow()
                          g.clearCanvas()
                          Dim drop As New DragEventArgs(New DataObject(DataFormats.FileDrop, files), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)
-                         GetType(Control).GetMethod("OnDragDrop", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(part(g, "panelDisplay"), {drop})
-                         Assert.Equal(2, g.getThumbPanel.imageCount)
+                         ' Dropped onto the thumbnail panel, which covers the display panel.
+                         GetType(Control).GetMethod("OnDragDrop", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(g.getThumbPanel, {drop})
+                         Assert.Equal({"one", "two"}, thumbs(g).Select(Function(t) t.getImage.Name).ToArray())
                      End Sub)
     End Sub
 
@@ -218,7 +224,7 @@ Public Class ViewerTests
                          Dim middle As ImageThumbnail = thumbs(g)(1)
                          middle.Selected = True
                          CType(part(g, "btnClrSelectedThumb"), Button).PerformClick()
-                         Assert.Equal({"one", "three"}, thumbs(g).Select(Function(t) Path.GetFileNameWithoutExtension(t.getImage.FilePath)).ToArray())
+                         Assert.Equal({"one", "three"}, thumbs(g).Select(Function(t) t.getImage.Name).ToArray())
 
                          CType(part(g, "btnClrThumbs"), Button).PerformClick()
                          Assert.Equal(0, g.getThumbPanel.imageCount)

@@ -92,11 +92,12 @@ Partial Public Class ColourPalette
             For grey As Integer = 0 To 63
                 Dim b As Integer = grey, g As Integer = grey, r As Integer = grey
                 If temperature >= HEATMARKER_HOT_LEVEL Then
-                    r = 63
                     If soft Then
+                        r = 63
                         b = 32 + grey \ 2
                         g = b
                     Else
+                        r = 32 + grey \ 2
                         b = 0
                         g = 0
                     End If

@@ -670,7 +670,12 @@ Namespace TIC
 
 #End Region
 
-#Region " Thumbnail clearing "
+#Region " Thumbnail buttons and drops "
+
+        Private Sub gui_LoadThumbnailButtons(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+            btnClrThumbs.Text = LocRM.GetString("GUIbtnClrThumbs")
+            btnClrSelectedThumb.Text = LocRM.GetString("GUIbtnClrSelectedThumb")
+        End Sub
 
         ''' <summary>
         ''' Clears every thumbnail, then puts an empty thumbnail panel in place of the old one.
@@ -685,6 +690,27 @@ Namespace TIC
         ''' </summary>
         Private Sub btnClrSelectedThumb_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClrSelectedThumb.Click
             savedthumbs.deleteSelection(True)
+        End Sub
+
+        ''' <summary>
+        ''' A drop goes to the control under the pointer. The thumbnail panel and its thumbnails
+        ''' cover panelDisplay, so they take drops too and hand them to panelDisplay's handlers.
+        ''' </summary>
+        Private Sub panelDisplay_ControlAdded(ByVal sender As Object, ByVal e As System.Windows.Forms.ControlEventArgs) Handles panelDisplay.ControlAdded
+            passDropsToDisplay(e.Control)
+        End Sub
+
+        Private Sub passDropsToDisplay(ByVal dropTarget As Control)
+            dropTarget.AllowDrop = True
+            RemoveHandler dropTarget.DragEnter, AddressOf panelDisplay_DragEnter
+            AddHandler dropTarget.DragEnter, AddressOf panelDisplay_DragEnter
+            RemoveHandler dropTarget.DragDrop, AddressOf panelDisplay_DragDrop
+            AddHandler dropTarget.DragDrop, AddressOf panelDisplay_DragDrop
+            RemoveHandler dropTarget.ControlAdded, AddressOf panelDisplay_ControlAdded
+            AddHandler dropTarget.ControlAdded, AddressOf panelDisplay_ControlAdded
+            For Each child As Control In dropTarget.Controls
+                passDropsToDisplay(child)
+            Next
         End Sub
 
 #End Region

@@ -223,7 +223,7 @@ Public Class TicImage
         m_ShortFileName = FullPath
         Dim FilePos As Integer
         'Find start of filename
-        FilePos = InStrRev(FullPath, "\")
+        FilePos = InStrRev(FullPath.Replace("/", "\"), "\")
         If FilePos > 0 Then
             'Chop off name at end of path
             m_ShortFileName = Mid(FullPath, FilePos + 1)
