@@ -1,3 +1,4 @@
+Imports System.Collections.Concurrent
 Imports System.Globalization
 Imports System.IO
 Imports System.Reflection
@@ -6,23 +7,21 @@ Imports System.Threading
 Imports TIC
 
 ''' <summary>
-''' The thread that owns the program's windows in the tests. It runs a message loop as the
-''' program's UI thread does; the main window (GuiFactory) is built and shown there once, as Sub
-''' Main does, and every test body that touches a window runs there.
+''' The thread that owns the program's windows in these tests: the main window (GuiFactory) is
+''' shown there once, as Sub Main shows it, and every test body that touches a window runs there.
+''' It runs no message loop, so the camera notifier's poll timer started there never ticks while
+''' other tests drive the camera stand-in.
 ''' </summary>
 Public Module UiThread
 
-    Private ready As New ManualResetEventSlim(False)
-    Private marshal As Control
-    Private owner As Thread = startOwner()
+    Private ReadOnly work As New BlockingCollection(Of Action)
+    Private ReadOnly owner As Thread = startOwner()
 
     Private Function startOwner() As Thread
         Dim t As New Thread(Sub()
-                                marshal = New Control()
-                                marshal.CreateControl()
-                                Dim h As IntPtr = marshal.Handle
-                                ready.Set()
-                                Application.Run()
+                                For Each item As Action In work.GetConsumingEnumerable()
+                                    item()
+                                Next
                             End Sub)
         t.IsBackground = True
         t.SetApartmentState(ApartmentState.STA)
@@ -31,15 +30,19 @@ Public Module UiThread
     End Function
 
     Public Sub run(ByVal body As Action)
-        ready.Wait()
         Dim failure As ExceptionDispatchInfo = Nothing
-        marshal.Invoke(New MethodInvoker(Sub()
-                                             Try
-                                                 body()
-                                             Catch ex As Exception
-                                                 failure = ExceptionDispatchInfo.Capture(ex)
-                                             End Try
-                                         End Sub))
+        Using done As New ManualResetEventSlim(False)
+            work.Add(Sub()
+                         Try
+                             body()
+                         Catch ex As Exception
+                             failure = ExceptionDispatchInfo.Capture(ex)
+                         Finally
+                             done.Set()
+                         End Try
+                     End Sub)
+            done.Wait()
+        End Using
         If failure IsNot Nothing Then failure.Throw()
     End Sub
 
@@ -200,7 +203,7 @@ Public Class ViewerTests
                          Assert.Equal(ColourPalette.COLOUR_THEMES.FULLCOLOUR2_WHITEHOT, reopened.Palette)
                          Assert.Equal(thumb.getImage.Temperature.Cast(Of Byte)(), reopened.Temperature.Cast(Of Byte)())
                          Assert.Equal(firstPixel(thumb), CType(reopened.ImageforDisplay, Bitmap).GetPixel(0, 0).ToArgb())
-                         Assert.Equal({2011, 3, 12, 10, 20, 30}, {reopened.Header.DateYears, reopened.Header.DateMonths, reopened.Header.DateDays, reopened.Header.TimeHours, reopened.Header.TimeMin, reopened.Header.TimeSecs})
+                         Assert.Equal(captureTime(thumb.getImage.Header), captureTime(reopened.Header))
 
                          thumb.getImage.getImageforExport(thumb.Description).Save(exported, Imaging.ImageFormat.Bmp)
                          Using picture As New Bitmap(exported)
@@ -258,52 +261,59 @@ Public Class ViewerTests
                      End Sub)
     End Sub
 
+    ''' <summary>
+    ''' Runs a body that starts main windows of its own (each one's Load and Closing read and
+    ''' write the program's settings), then puts the settings back as they were.
+    ''' </summary>
+    Private Shared Sub withSettingsKept(ByVal body As Action)
+        Dim language As String = GetSetting("TIC", "Settings", "Language", "")
+        Dim window As String(,) = GetAllSettings("TIC", "gui")
+        Dim culture As CultureInfo = Thread.CurrentThread.CurrentUICulture
+        Try
+            body()
+        Finally
+            SaveSetting("TIC", "Settings", "Language", If(language = "", "ENGLISH", language))
+            If window Is Nothing Then
+                DeleteSetting("TIC", "gui")
+            Else
+                For i As Integer = 0 To window.GetUpperBound(0)
+                    SaveSetting("TIC", "gui", window(i, 0), window(i, 1))
+                Next
+            End If
+            Thread.CurrentThread.CurrentUICulture = culture
+        End Try
+    End Sub
+
     <Fact>
     Public Sub TheChosenLanguageShowsOnTheNextStart()
-        UiThread.run(Sub()
-                         Dim saved As String = GetSetting("TIC", "Settings", "Language", "")
-                         Dim culture As CultureInfo = Thread.CurrentThread.CurrentUICulture
-                         Try
-                             For Each choice As Language.supportedLanguages In {Language.supportedLanguages.FRENCH, Language.supportedLanguages.GERMAN}
-                                 ' What a flag click saves after OK; the next start is a new main window.
-                                 Dim language As New Language
-                                 language.chosenLanguage = choice
-                                 language.save()
-                                 Using nextStart As New gui
-                                     nextStart.Show()
-                                     Assert.Equal(If(choice = Language.supportedLanguages.FRENCH, "Quitter", "Beenden"), CType(part(nextStart, "mItmViewerExit"), MenuItem).Text)
-                                 End Using
-                             Next
-                         Finally
-                             SaveSetting("TIC", "Settings", "Language", If(saved = "", "ENGLISH", saved))
-                             Thread.CurrentThread.CurrentUICulture = culture
-                         End Try
-                     End Sub)
+        UiThread.run(Sub() withSettingsKept(
+            Sub()
+                For Each choice As Language.supportedLanguages In {Language.supportedLanguages.FRENCH, Language.supportedLanguages.GERMAN}
+                    ' What a flag click saves after OK; the next start is a new main window.
+                    Dim language As New Language
+                    language.chosenLanguage = choice
+                    language.save()
+                    Dim nextStart As New gui
+                    nextStart.Show()
+                    Assert.Equal(If(choice = Language.supportedLanguages.FRENCH, "Quitter", "Beenden"), CType(part(nextStart, "mItmViewerExit"), MenuItem).Text)
+                    nextStart.Close()
+                Next
+            End Sub))
     End Sub
 
     <Fact>
     Public Sub TheWindowSizeIsRestoredOnTheNextStart()
-        UiThread.run(Sub()
-                         Dim saved As String(,) = GetAllSettings("TIC", "gui")
-                         Try
-                             Dim first As New gui
-                             first.Show()
-                             first.Size = New Size(900, 650)
-                             first.Close()
-                             Dim nextStart As New gui
-                             nextStart.Show()
-                             Assert.Equal(New Size(900, 650), nextStart.Size)
-                             nextStart.Close()
-                         Finally
-                             If saved Is Nothing Then
-                                 DeleteSetting("TIC", "gui")
-                             Else
-                                 For i As Integer = 0 To saved.GetUpperBound(0)
-                                     SaveSetting("TIC", "gui", saved(i, 0), saved(i, 1))
-                                 Next
-                             End If
-                         End Try
-                     End Sub)
+        UiThread.run(Sub() withSettingsKept(
+            Sub()
+                Dim first As New gui
+                first.Show()
+                first.Size = New Size(900, 650)
+                first.Close()
+                Dim nextStart As New gui
+                nextStart.Show()
+                Assert.Equal(New Size(900, 650), nextStart.Size)
+                nextStart.Close()
+            End Sub))
     End Sub
 
     <Fact>
@@ -321,17 +331,29 @@ Public Class ViewerTests
         Assert.Equal(Color.FromArgb(200, 200, 200).ToArgb(), CType(image.ImageforDisplay, Bitmap).GetPixel(0, 0).ToArgb())
     End Sub
 
+    Private Shared Function captureTime(ByVal header As TicImageHeader) As Integer()
+        Return {header.DateYears, header.DateMonths, header.DateDays, header.TimeHours, header.TimeMin, header.TimeSecs}
+    End Function
+
+    ''' <summary>
+    ''' Without a camera the PC's culture decides the date order: North American cultures get day
+    ''' and month swapped, as the camera's US date format does.
+    ''' </summary>
     <Fact>
     Public Sub HeaderReadsItsDateAndTimeFromBcdBytes()
+        Dim bytes As New ArrayList(Enumerable.Repeat(CByte(0), 36).ToArray())
+        bytes(17) = CByte(&H11) : bytes(18) = CByte(&H3) : bytes(19) = CByte(&H25)
+        bytes(21) = CByte(&H23) : bytes(22) = CByte(&H59) : bytes(23) = CByte(&H58)
+        Dim state As ConnectionState.State = ConnectionState.CurrentState
         Dim culture As CultureInfo = Thread.CurrentThread.CurrentCulture
         Try
+            ConnectionState.CurrentState = ConnectionState.State.disconnected
             Thread.CurrentThread.CurrentCulture = New CultureInfo("en-GB")
-            Dim bytes As New ArrayList(Enumerable.Repeat(CByte(0), 36).ToArray())
-            bytes(17) = CByte(&H11) : bytes(18) = CByte(&H3) : bytes(19) = CByte(&H25)
-            bytes(21) = CByte(&H23) : bytes(22) = CByte(&H59) : bytes(23) = CByte(&H58)
-            Dim header As New TicImageHeader(bytes)
-            Assert.Equal({2011, 3, 25, 23, 59, 58}, {header.DateYears, header.DateMonths, header.DateDays, header.TimeHours, header.TimeMin, header.TimeSecs})
+            Assert.Equal({2011, 3, 25, 23, 59, 58}, captureTime(New TicImageHeader(bytes)))
+            Thread.CurrentThread.CurrentCulture = New CultureInfo("en-US")
+            Assert.Equal({2011, 25, 3, 23, 59, 58}, captureTime(New TicImageHeader(bytes)))
         Finally
+            ConnectionState.CurrentState = state
             Thread.CurrentThread.CurrentCulture = culture
         End Try
     End Sub
