@@ -11,7 +11,8 @@ Module Startup
         ' from its own Load.
         Dim splash As New frmAbout(True)
         splash.Show()
-        splash.Refresh()
+        ' Lets the splash window appear and paint before the main window is built.
+        Application.DoEvents()
 
         ' The first call builds the one main window, on this (the UI) thread.
         Dim mainWindow As gui = GuiFactory.getInstance()
