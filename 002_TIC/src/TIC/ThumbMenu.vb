@@ -63,7 +63,7 @@ Public Class ThumbMenu
         End If
         zoomWindow.initialisePic(thumb)
         zoomWindow.Show()
-        zoomWindow.BringToFront()
+        zoomWindow.Activate()
     End Sub
 
     ''' <summary>

@@ -581,6 +581,7 @@ Partial Public Class gui
         frmViewLog.TopMost = True
         frmViewLog.Show()
         frmViewLog.TopMost = False
+        frmViewLog.Activate()
     End Sub
 
 #End Region
