@@ -10,7 +10,7 @@ Partial Public Class ColourPalette
     ''' <summary>
     ''' Temperature levels (0-63) from this one up are marked by a heat marker.
     ''' </summary>
-    Private Const HEATMARKER_HOT_LEVEL As Integer = 48
+    Private Const HEATMARKER_HOT_LEVEL As Integer = 40
 
     ''' <summary>
     ''' Fills every colour table before any of them is first used. A flat table holds 256 entries
