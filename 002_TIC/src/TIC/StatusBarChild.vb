@@ -26,8 +26,7 @@ Public Class StatusBarChild
         For i As Integer = 0 To panelIndex - 1
             left += bar.Panels(i).Width
         Next
-        child.Location = New Point(left + margin, margin)
-        child.Height = bar.Height - 2 * margin
+        child.Bounds = New Rectangle(left + margin, margin, bar.Panels(panelIndex).Width - 2 * margin, bar.Height - 2 * margin)
         child.BringToFront()
     End Sub
 

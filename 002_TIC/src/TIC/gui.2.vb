@@ -180,7 +180,6 @@ Partial Public Class gui
         mItmProduction.Enabled = enable
         mItmEngineering.Enabled = enable
         mItmToolsImageDownloadBaudRate.Enabled = enable        'Used to indicate image download speed
-        mItmToolsLogView.Enabled = enable
 
         btnLiveCam.Enabled = enable
         btnShowSplash.Enabled = enable
