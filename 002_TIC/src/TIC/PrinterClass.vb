@@ -30,8 +30,8 @@ Public Class PrinterClass
 #Region "Print"
 
     ''' <summary>
-    ''' Draws the column headers and as many rows as fit between y and the bottom margin of the
-    ''' document's page, starting at x. y comes back below the last row drawn. Returns True when
+    ''' Draws the column headers and as many rows as fit between y and the foot of the page's
+    ''' printable area, starting at x. y comes back below the last row drawn. Returns True when
     ''' rows are left for another page.
     ''' </summary>
     Public Function Print(ByVal g As Graphics, ByRef x As Single, ByRef y As Single) As Boolean
@@ -40,7 +40,7 @@ Public Class PrinterClass
             Return False
         End If
 
-        Dim pageBottom As Single = m_document.DefaultPageSettings.Bounds.Bottom - m_document.DefaultPageSettings.Margins.Bottom
+        Dim pageBottom As Single = g.VisibleClipBounds.Bottom
         Dim font As Font = m_grid.Font
         Dim headerFont As New Font(font, FontStyle.Bold)
         Dim rowHeight As Single = font.GetHeight(g) + 2 * CELL_PADDING
