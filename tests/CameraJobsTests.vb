@@ -73,10 +73,12 @@ Public Class CameraJobsTests
     End Function
 
     ''' <summary>
-    ''' Raises Click on a designer control or menu item, as a user's click does.
+    ''' Raises Click on a designer control or menu item, as a user's click does. A download worker
+    ''' the click starts reports back to the window's thread.
     ''' </summary>
     Private Shared Sub click(ByVal owner As Object, ByVal name As String)
         Dim target As Object = part(owner, name)
+        SynchronizationContext.SetSynchronizationContext(New WindowThreadContext)
         If TypeOf target Is MenuItem Then
             CType(target, MenuItem).PerformClick()
         Else
@@ -128,6 +130,17 @@ Public Class CameraJobsTests
         Loop
         Assert.True(done())
     End Sub
+
+    ''' <summary>
+    ''' Posts to the main window's thread, the one UI thread of the program. (Mono's WinForms
+    ''' context posts to the thread that used WinForms first, in a test run maybe another test's.)
+    ''' </summary>
+    Private Class WindowThreadContext
+        Inherits SynchronizationContext
+        Public Overrides Sub Post(ByVal d As SendOrPostCallback, ByVal state As Object)
+            GuiFactory.getInstance.BeginInvoke(d, state)
+        End Sub
+    End Class
 
     ''' <summary>
     ''' The main window connected to the stand-in, which then holds no pictures.

@@ -9,12 +9,8 @@ Imports TIC
 Public Class LinkTests
 
     Private Shared Function connectMainWindowNotifier() As Notify
-        Dim notifier As Notify = Nothing
-        ' The main window belongs to the window thread of the tests (UiThread), as to Sub Main's.
-        UiThread.run(Sub()
-                         notifier = GuiFactory.getInstance().getNotifier
-                         notifier.connect(True)
-                     End Sub)
+        Dim notifier As Notify = GuiFactory.getInstance().getNotifier
+        notifier.connect(True)
         Return notifier
     End Function
 
