@@ -13,32 +13,39 @@ Imports TIC
 Public Class EngineeringTests
     Implements IDisposable
 
-    Private link As UsbValmeRix
     Private ReadOnly answers As New Queue(Of Object)
     Private ReadOnly seen As New List(Of String)
-    Private WithEvents answerTimer As New Timer With {.Interval = 50}
     Private form As frmEngineering
     Private ReadOnly dir As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
+    Private Shared ReadOnly workingDir As FieldInfo = GetType(gui).GetField("m_workingDir", BindingFlags.Static Or BindingFlags.NonPublic)
+    Private ReadOnly programDir As String
+    Private ReadOnly windowsBefore As New List(Of Form)
 
     ''' <summary>
-    ''' Opens the link to the stand-in as Notify.connect does (until the main window can be built).
+    ''' The program as a user meets it: the main window shown as Sub Main shows it, connected to
+    ''' the camera stand-in, working in the test's own folder (with its log file, as the window's Load
+    ''' starts one).
     ''' </summary>
     Public Sub New()
-        link = New UsbValmeRix
-        link.open()
-        link.setBaud(115200)
-        Notify.TicCmdObj = New TicCommands(New UsbIOWrapper(link))
-        Notify.TicCmdObj.getBuildStatus()
-        ConnectionState.CurrentState = ConnectionState.State.connected
-        Utilities.TicBuild.Config.model = "P7130"
-        GetType(gui).GetField("m_workingDir", BindingFlags.Static Or BindingFlags.NonPublic).SetValue(Nothing, dir)
-        answerTimer.Start()
+        UiThread.run(Sub()
+                         Dim g As gui = mainWindow()
+                         If ConnectionState.CurrentState <> ConnectionState.State.connected Then g.getNotifier.connect(True)
+                         windowsBefore.AddRange(Application.OpenForms.Cast(Of Form)())
+                     End Sub)
+        programDir = CStr(workingDir.GetValue(Nothing))
+        workingDir.SetValue(Nothing, dir)
+        Log.createLog()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        answerTimer.Stop()
-        If form IsNot Nothing Then form.Dispose()
-        link.close()
+        ' The windows the test opened (forms, popups, the log viewer) go, as the program's end would
+        ' take them.
+        UiThread.run(Sub()
+                         For Each f As Form In Application.OpenForms.Cast(Of Form)().Except(windowsBefore).ToArray()
+                             f.Dispose()
+                         Next
+                     End Sub)
+        workingDir.SetValue(Nothing, programDir)
         Directory.Delete(dir, True)
         SaveSettingsPending.State = False
     End Sub
@@ -46,31 +53,40 @@ Public Class EngineeringTests
 #Region "Driving the form"
 
     ''' <summary>
-    ''' Opens the engineering form modally and runs the job once it is shown; the job's failure is
-    ''' thrown here after the form has been left.
+    ''' Opens the engineering form through the main window's Engineering menu and runs the job once
+    ''' it is shown; the job's failure is thrown here after the form has been left.
     ''' </summary>
     Private Sub engineering(ByVal job As Action)
-        Dim start As New Timer With {.Interval = 100}
-        Dim failure As ExceptionDispatchInfo = Nothing
-        form = New frmEngineering
-        AddHandler start.Tick, Sub()
-                                   start.Stop()
-                                   Try
-                                       job()
-                                       If form.Visible Then menu("MenuItem2")
-                                       Assert.False(form.Visible, "Exit Engineering left the form open")
-                                   Catch ex As Exception
-                                       failure = ExceptionDispatchInfo.Capture(ex)
-                                       form.Hide()
-                                   End Try
-                               End Sub
-        start.Start()
-        form.ShowDialog()
-        If failure IsNot Nothing Then failure.Throw()
+        UiThread.run(Sub()
+                         Dim g As gui = mainWindow()
+                         Dim answerTimer As New Timer With {.Interval = 50}
+                         Dim start As New Timer With {.Interval = 100}
+                         Dim failure As ExceptionDispatchInfo = Nothing
+                         AddHandler answerTimer.Tick, AddressOf answer
+                         AddHandler start.Tick, Sub()
+                                                    start.Stop()
+                                                    form = CType(GetType(gui).GetField("frmEngineering", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(g), frmEngineering)
+                                                    Try
+                                                        job()
+                                                        If form.Visible Then menu("MenuItem2")
+                                                        Assert.False(form.Visible, "Exit Engineering left the form open")
+                                                    Catch ex As Exception
+                                                        failure = ExceptionDispatchInfo.Capture(ex)
+                                                        form.Hide()
+                                                    End Try
+                                                End Sub
+                         answerTimer.Start()
+                         start.Start()
+                         CType(part(g, "mItmEngineering"), MenuItem).PerformClick()
+                         start.Dispose()
+                         answerTimer.Dispose()
+                         If failure IsNot Nothing Then failure.Throw()
+                         Assert.True(g.Visible AndAlso g.Enabled, "the main window is not back")
+                     End Sub)
     End Sub
 
     Private Function ctl(Of T)(ByVal name As String) As T
-        Return CType(GetType(frmEngineering).GetProperty(name, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(form), T)
+        Return CType(part(form, name), T)
     End Function
 
     Private Sub click(ByVal button As String)
@@ -128,8 +144,8 @@ Public Class EngineeringTests
     ''' opens are answered too). With nothing queued, or a caption the dialog has not, a message box
     ''' is answered No (or OK) and any other dialog is closed.
     ''' </summary>
-    Private Sub answerTimer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles answerTimer.Tick
-        Dim dialog As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Modal AndAlso f.Visible AndAlso f IsNot form)
+    Private Sub answer(ByVal sender As Object, ByVal e As EventArgs)
+        Dim dialog As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Modal AndAlso f.Visible AndAlso Not TypeOf f Is frmEngineering)
         If dialog Is Nothing Then Exit Sub
         Dim text As FieldInfo = dialog.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
         seen.Add(If(text Is Nothing, dialog.Text, CStr(text.GetValue(dialog))))
@@ -361,15 +377,20 @@ Public Class EngineeringTests
 
     <Fact>
     Public Sub E11_ScModelsShowAndWriteTheCamerasColourTheme()
-        Utilities.TicBuild.Config.model = "P7225"
+        Dim model As String = Utilities.TicBuild.Config.model
         Dim display As DisplaySettings = cmd.getDisplaySettings(False)
         display.ColourTheme = ColourPalette.COLOUR_THEMES.HEATFINDER_RED_WHITEHOT
         cmd.setDisplaySettings(False, display.compile())
-        engineering(Sub()
-                        showTab("tabDisplaySettings")
-                        Assert.Equal(New ColourPalette().getColourThemeString(ColourPalette.COLOUR_THEMES.HEATFINDER_RED_WHITEHOT), ctl(Of ComboBox)("cmbColourThemes").Text)
-                        click("btnDisplayTempWrite")
-                    End Sub)
+        Utilities.TicBuild.Config.model = "P7225"
+        Try
+            engineering(Sub()
+                            showTab("tabDisplaySettings")
+                            Assert.Equal(New ColourPalette().getColourThemeString(ColourPalette.COLOUR_THEMES.HEATFINDER_RED_WHITEHOT), ctl(Of ComboBox)("cmbColourThemes").Text)
+                            click("btnDisplayTempWrite")
+                        End Sub)
+        Finally
+            Utilities.TicBuild.Config.model = model
+        End Try
         Assert.Equal(ColourPalette.COLOUR_THEMES.HEATFINDER_RED_WHITEHOT, cmd.getDisplaySettings(False).ColourTheme)
     End Sub
 
@@ -561,6 +582,7 @@ Public Class EngineeringTests
         Dim uploaded As Boolean
         Dim cancelled As Boolean
         answers.Enqueue(New Action(Of Form)(Sub(dialog)
+                                                Dim link As UsbConnection = mainWindow().getNotifier.USBConnectionObj
                                                 uploaded = CType(dialog, frmDSPupgrade).uploadDspCode(code)
                                                 link.close()
                                                 cancelled = Not CType(dialog, frmDSPupgrade).uploadDspCode(code)
@@ -650,7 +672,7 @@ Public Class EngineeringTests
                         menu("mItmEnableLog")
                         Assert.NotEqual(wasEnabled, Log.Enabled)
                         menu("mItmLog")
-                        Dim viewer As Form = Application.OpenForms.OfType(Of frmViewLog)().Single()
+                        Dim viewer As Form = CType(GetType(frmEngineering).GetField("frmViewLog", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(form), Form)
                         Assert.True(viewer.Visible)
                         viewer.Close()
                     End Sub)
@@ -660,13 +682,38 @@ Public Class EngineeringTests
     <Fact>
     Public Sub WithoutCameraTheFormOpensDisabledAndSaysSo()
         Dim linked As TicCommands = Notify.TicCmdObj
-        Notify.TicCmdObj = Nothing
-        Try
-            engineering(Sub() Assert.False(ctl(Of TabControl)("engineeringTab").Enabled))
-        Finally
-            Notify.TicCmdObj = linked
-        End Try
+        UiThread.run(Sub()
+                         Dim answerTimer As New Timer With {.Interval = 50}
+                         AddHandler answerTimer.Tick, AddressOf answer
+                         answerTimer.Start()
+                         Notify.TicCmdObj = Nothing
+                         Try
+                             form = New frmEngineering
+                             form.Show()
+                             Application.DoEvents()
+                             Assert.False(ctl(Of TabControl)("engineeringTab").Enabled)
+                         Finally
+                             Notify.TicCmdObj = linked
+                             answerTimer.Dispose()
+                         End Try
+                     End Sub)
         Assert.Equal({"Camera not connected." & vbCrLf & "Functionality Disabled."}, seen)
+    End Sub
+
+    <Fact>
+    Public Sub AnUnpluggedCameraIsReportedAtTheNextRead()
+        engineering(Sub()
+                        Environment.SetEnvironmentVariable("TIC_CAMERA", "none")
+                        Try
+                            mainWindow().getNotifier.connect(True)
+                            showTab("tabDSP")
+                            Assert.Contains(frmConnect.CAMERA_DISCONNECTED, popups())
+                            Assert.False(ctl(Of TabPage)("tabDSP").Enabled)
+                        Finally
+                            Environment.SetEnvironmentVariable("TIC_CAMERA", Nothing)
+                            mainWindow().getNotifier.connect(True)
+                        End Try
+                    End Sub)
     End Sub
 
 End Class

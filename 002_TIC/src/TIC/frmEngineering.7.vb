@@ -253,10 +253,9 @@ Partial Public Class frmEngineering
             End If
         End If
 
-        ' The form is never closed, only hidden, so the same instance and its state are reused the
-        ' next time it is shown. This runs after a successful save and after No.
-        e.Cancel = True
-        Me.Hide()
+        ' After a successful save and after No the close goes ahead. The form is shown as a dialog,
+        ' which closing only hides, so the same instance and its state can be shown again; unlike a
+        ' dialog hidden by hand, a closed one gives back the windows it disabled.
 
     End Sub
 
