@@ -560,6 +560,60 @@ Public Class EngineeringTests
     End Sub
 
     <Fact>
+    Public Sub E20_MicroResetWaitsForThePowerUpAndDropsUnsavedSettings()
+        cmd.setDynamicCalRate(21, 8, 9, 10)
+        cmd.saveCurrentSettings()
+        cmd.setDynamicCalRate(22, 8, 9, 10)
+        Dim icon As Image = Nothing
+        answers.Enqueue(New Action(Of Form)(Sub(dialog)
+                                                icon = CType(part(dialog, "picMsgIcon"), PictureBox).Image
+                                                CType(part(dialog, "numCameraPowerUpWait"), NumericUpDown).Value = 1
+                                                CType(part(dialog, "btnYes"), Button).PerformClick()
+                                            End Sub))
+        engineering(Sub()
+                        showTab("tabSystem")
+                        click("btnResetMicro")
+                        Assert.Contains("Micro Reset.", popups())
+                        SaveSettingsPending.State = False
+                    End Sub)
+        Assert.NotNull(icon)
+        Assert.Equal({"Are you sure?", ""}, seen)
+        Assert.Equal(21, calibration().Dynamic_rate_one)
+    End Sub
+
+    <Fact>
+    Public Sub E21_BootloaderStartsThePicProgrammerThenSwitchesTheCamera()
+        Dim programmer As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "stubs", "picprogrammer", "P1618QP"))
+        Dim started As String = Path.Combine(dir, "programmer.log")
+        Environment.SetEnvironmentVariable("TIC_PIC_PROGRAMMER_LOG", started)
+        answers.Enqueue("Yes")
+        answers.Enqueue("OK")
+        answers.Enqueue("Yes")
+        Try
+            engineering(Sub()
+                            showTab("tabSystem")
+                            Environment.SetEnvironmentVariable("TIC_PIC_PROGRAMMER", Path.Combine(dir, "P1618QP.exe"))
+                            click("btnBootloader")
+                            Assert.False(Utilities.TicBuild.Config.enteredBootloaderMode)
+                            Environment.SetEnvironmentVariable("TIC_PIC_PROGRAMMER", programmer)
+                            click("btnBootloader")
+                            Assert.Contains("Successfully Entered Bootloader Mode", popups())
+                            Assert.True(Utilities.TicBuild.Config.enteredBootloaderMode)
+                        End Sub)
+            Dim limit As Date = Now.AddSeconds(5)
+            Do Until File.Exists(started) OrElse Now > limit
+                Threading.Thread.Sleep(50)
+            Loop
+            Assert.Contains("P1618QP started", File.ReadAllText(started))
+            Assert.Equal("PIC18F/PIC16F Quick Programmer could not be executed from " & Path.Combine(dir, "P1618QP.exe"), seen(1))
+        Finally
+            Utilities.TicBuild.Config.enteredBootloaderMode = False
+            Environment.SetEnvironmentVariable("TIC_PIC_PROGRAMMER", Nothing)
+            Environment.SetEnvironmentVariable("TIC_PIC_PROGRAMMER_LOG", Nothing)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub E22_DspProgramMemoryErased()
         answers.Enqueue("Yes")
         engineering(Sub()
