@@ -93,7 +93,8 @@ Public Class Notify
     ''' <summary>
     ''' Opens the link and asks the camera for its build status: a camera that answers is
     ''' connected, one that does not is connected_no_response, a failed open is a problem. The
-    ''' model comes from the bridge's VID/PID (Eeprom.isUSBState).
+    ''' model comes from the bridge's VID/PID (Eeprom.isUSBState); a connected camera is asked for
+    ''' its image download speed.
     ''' </summary>
     Private Sub open()
         Dim conn As New UsbValmeRix
@@ -116,6 +117,9 @@ Public Class Notify
         End Try
 
         Dim connected As Boolean = (ConnectionState.CurrentState = ConnectionState.State.connected)
+        If connected Then
+            getImageDownloadBaudRate()
+        End If
         If Not Utilities.TicBuild.Config.blockGUIRestart Then
             GuiFactory.getInstance.EnableCameraFeatures(connected)
         End If
