@@ -699,7 +699,7 @@ Public Class EngineeringTests
     Public Sub E27_BuildStatusAndErrorReportShown()
         engineering(Sub()
                         showTab("tabSystem")
-                        Assert.Contains("Micro Code Version:" & vbTab & "1.06", ctl(Of RichTextBox)("txtBuildStatus").Text)
+                        Assert.Equal("Micro Code Version:" & vbTab & "1.06", ctl(Of RichTextBox)("txtBuildStatus").Lines(1))
                         Assert.NotEqual("", ctl(Of RichTextBox)("txtErrorStatus").Text)
                     End Sub)
     End Sub

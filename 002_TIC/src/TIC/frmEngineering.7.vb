@@ -591,20 +591,20 @@ Partial Public Class frmEngineering
             Sys_status = TicCmdObj.getBuildStatus()
             txtBuildStatus.Clear()
             ' After Clear, each SelectedText assignment inserts at the caret, so the lines build
-            ' up in order. vbCr separates the lines.
+            ' up in order. vbCrLf separates the lines (a lone vbCr is no line break on every system).
             txtBuildStatus.SelectedText = "Current Camera Mode :" & vbTab
-            txtBuildStatus.SelectedText = Sys_status.currentMode.ToString() & vbCr
+            txtBuildStatus.SelectedText = Sys_status.currentMode.ToString() & vbCrLf
             txtBuildStatus.SelectedText = "Micro Code Version:" & vbTab
             ' Major and minor versions are joined with a dot and no padding, so 2 and 5 show as
             ' "2.5".
-            txtBuildStatus.SelectedText = Sys_status.microCodeMajorVersion.ToString() & "." & Sys_status.microCodeMinorVersion & vbCr
+            txtBuildStatus.SelectedText = Sys_status.microCodeMajorVersion.ToString() & "." & Sys_status.microCodeMinorVersion & vbCrLf
             txtBuildStatus.SelectedText = "Micro Checksum:" & vbTab & vbTab
             ' The checksum is shown in upper-case hex, so 2748 shows as "ABC".
-            txtBuildStatus.SelectedText = Sys_status.microChecksum.ToString("x").ToUpper() & vbCr
+            txtBuildStatus.SelectedText = Sys_status.microChecksum.ToString("x").ToUpper() & vbCrLf
             txtBuildStatus.SelectedText = "DSP Code Version:" & vbTab
-            txtBuildStatus.SelectedText = Sys_status.DSPCodeMajorVersion.ToString() & "." & Sys_status.DSPCodeMinorVersion & vbCr
+            txtBuildStatus.SelectedText = Sys_status.DSPCodeMajorVersion.ToString() & "." & Sys_status.DSPCodeMinorVersion & vbCrLf
             txtBuildStatus.SelectedText = "DSP Checksum:" & vbTab & vbTab
-            txtBuildStatus.SelectedText = Sys_status.DSPChecksum.ToString("x").ToUpper() & vbCr
+            txtBuildStatus.SelectedText = Sys_status.DSPChecksum.ToString("x").ToUpper() & vbCrLf
             txtBuildStatus.SelectedText = "FPGA Code Version:" & vbTab
             txtBuildStatus.SelectedText = Sys_status.FPGACodeVersion.ToString()
 
