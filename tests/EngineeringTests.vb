@@ -23,8 +23,8 @@ Public Class EngineeringTests
 
     ''' <summary>
     ''' The program as a user meets it: the main window shown as Sub Main shows it, connected to
-    ''' the camera stand-in, working in the test's own folder (with its log file, as the window's Load
-    ''' starts one).
+    ''' the camera stand-in, working in the test's own folder (with its log file, as the window's
+    ''' Load starts one).
     ''' </summary>
     Public Sub New()
         UiThread.run(Sub()
