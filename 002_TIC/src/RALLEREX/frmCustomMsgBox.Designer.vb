@@ -81,7 +81,7 @@ Namespace RALLEREX
         Me.numCameraPowerUpWait.Name = "numCameraPowerUpWait"
         Me.numCameraPowerUpWait.Size = New System.Drawing.Size(32, 20)
         Me.numCameraPowerUpWait.TabIndex = 68
-        Me.numCameraPowerUpWait.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.numCameraPowerUpWait.TextAlign = System.Windows.Forms.HorizontalAlignment.Left
         Me.numCameraPowerUpWait.Value = New Decimal(New Integer() {8, 0, 0, 0})
         '
         'lblWait

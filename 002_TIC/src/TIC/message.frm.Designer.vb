@@ -33,7 +33,7 @@ Partial Public Class frmUserMessageSecondsTimeout
         Me.lblMsg.Font = New System.Drawing.Font("Microsoft Sans Serif", 15.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblMsg.Location = New System.Drawing.Point(8, 8)
         Me.lblMsg.Name = "lblMsg"
-        Me.lblMsg.Size = New System.Drawing.Size(376, 24)
+        Me.lblMsg.Size = New System.Drawing.Size(376, 28)
         Me.lblMsg.TabIndex = 0
         Me.lblMsg.Text = "Please wait for MEMORY to erase ..."
         '
@@ -43,7 +43,7 @@ Partial Public Class frmUserMessageSecondsTimeout
         Me.lblSecsCount.ForeColor = System.Drawing.Color.Red
         Me.lblSecsCount.Location = New System.Drawing.Point(384, 8)
         Me.lblSecsCount.Name = "lblSecsCount"
-        Me.lblSecsCount.Size = New System.Drawing.Size(88, 24)
+        Me.lblSecsCount.Size = New System.Drawing.Size(88, 28)
         Me.lblSecsCount.TabIndex = 1
         Me.lblSecsCount.Text = "20 Secs"
         '
