@@ -211,8 +211,9 @@ Public Class frmProductionTicBuildType
                 settings.Brightness = CInt(paramSetting)
 
             Case "Text Colour"
-                ' Only "0" gives black; any other value, including an empty one, gives white.
-                settings.TextColour = IIf(paramSetting = "0", DisplaySettings.COLOUR.BLACK, DisplaySettings.COLOUR.WHITE)
+                ' The value is the COLOUR number the engineering export writes: "0" gives white;
+                ' any other value gives black.
+                settings.TextColour = IIf(paramSetting = "0", DisplaySettings.COLOUR.WHITE, DisplaySettings.COLOUR.BLACK)
 
         End Select
 
