@@ -1,0 +1,223 @@
+Imports System.IO
+Imports System.Reflection
+Imports TIC
+
+''' <summary>
+''' The production jobs through their forms as the Production menu opens them, against the camera
+''' stand-in; the operator's answers to each dialog come from DialogAnswers.
+''' </summary>
+<Collection("Camera link")>
+Public Class ProductionTests
+
+    ''' <summary>
+    ''' Answers the modal dialogs a job opens, from a timer that runs inside their message loops.
+    ''' Each answer names the dialog (part of its name or caption, "" for any) and the button to
+    ''' press ("" closes it), after an optional fill-in. A dialog that is not the next answer's is
+    ''' closed and recorded in Unexpected, so no test waits on a dialog.
+    ''' </summary>
+    Private Class DialogAnswers
+        Implements IDisposable
+
+        Private WithEvents ticker As New Timer
+        Private ReadOnly answers As New Queue(Of Tuple(Of String, String, Action(Of Form)))
+        Private waited As Integer
+        Private pressing As Boolean
+        Public ReadOnly Unexpected As New List(Of String)
+
+        Public Sub New()
+            ticker.Interval = 100
+            ticker.Start()
+        End Sub
+
+        Public Function Answer(dialog As String, button As String, Optional fill As Action(Of Form) = Nothing) As DialogAnswers
+            answers.Enqueue(Tuple.Create(dialog, button, fill))
+            Return Me
+        End Function
+
+        Public ReadOnly Property AllUsed As Boolean
+            Get
+                Return answers.Count = 0 And Unexpected.Count = 0
+            End Get
+        End Property
+
+        Private Sub ticker_Tick(sender As Object, e As EventArgs) Handles ticker.Tick
+            If pressing Then Return
+            Dim top As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Visible And f.Modal)
+            If top Is Nothing Then Return
+            Dim nextAnswer = If(answers.Count > 0, answers.Peek(), Nothing)
+            If nextAnswer Is Nothing OrElse Not (top.Name & "|" & top.Text).Contains(nextAnswer.Item1) Then
+                Unexpected.Add(top.Name & " '" & top.Text & "'")
+                top.Close()
+                Return
+            End If
+            Dim target As Button = If(nextAnswer.Item2 = "", Nothing, findButton(top, nextAnswer.Item2))
+            If nextAnswer.Item2 <> "" AndAlso (target Is Nothing OrElse Not target.Enabled) Then
+                ' The dialog may still be busy; one that never offers the button is given up.
+                waited += 1
+                If waited > 100 Then
+                    Unexpected.Add(top.Name & " without " & nextAnswer.Item2)
+                    top.Close()
+                End If
+                Return
+            End If
+            waited = 0
+            answers.Dequeue()
+            If nextAnswer.Item3 IsNot Nothing Then nextAnswer.Item3.Invoke(top)
+            ' Posted, so that the dialogs the press opens run after this tick (Mono holds a timer
+            ' while its tick runs).
+            pressing = True
+            top.BeginInvoke(New MethodInvoker(Sub()
+                                                  pressing = False
+                                                  If target Is Nothing Then top.Close() Else target.PerformClick()
+                                              End Sub))
+        End Sub
+
+        Private Shared Function findButton(parent As Control, text As String) As Button
+            For Each c As Control In parent.Controls
+                Dim b As Button = TryCast(c, Button)
+                If b IsNot Nothing AndAlso b.Visible AndAlso b.Text.Replace("&", "").Trim() = text Then Return b
+                Dim inner As Button = findButton(c, text)
+                If inner IsNot Nothing Then Return inner
+            Next
+            Return Nothing
+        End Function
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            ticker.Stop()
+            ticker.Dispose()
+        End Sub
+    End Class
+
+    Private Shared ReadOnly playerLog As String = Path.Combine(Path.GetTempPath(), "tic-videoplayer-test.log")
+
+    ''' <summary>
+    ''' Connects the main window's notifier to the stand-in and chooses the video player stand-in.
+    ''' </summary>
+    Private Shared Function connect() As TicCommands
+        GuiFactory.getInstance().getNotifier.connect(True)
+        Assert.Equal(ConnectionState.State.connected, ConnectionState.CurrentState)
+        Dim dir As New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
+        While Not Directory.Exists(Path.Combine(dir.FullName, "stubs"))
+            dir = dir.Parent
+        End While
+        VideoPlayer.Player = Path.Combine(dir.FullName, "stubs", "videoplayer", "videoplayer.sh")
+        Environment.SetEnvironmentVariable("TIC_VIDEOPLAYER_LOG", playerLog)
+        File.Delete(playerLog)
+        Return Notify.TicCmdObj
+    End Function
+
+    Private Shared Function ctl(form As Form, name As String) As Button
+        Return CType(form.GetType().GetProperty(name, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(form), Button)
+    End Function
+
+    ''' <summary>
+    ''' Presses a step's button with the answers its dialogs need and returns the text of its
+    ''' result button.
+    ''' </summary>
+    Private Shared Function runStep(form As Form, button As String, result As String, answers As DialogAnswers) As String
+        Using answers
+            ctl(form, button).PerformClick()
+            Assert.True(answers.AllUsed, button & ": " & String.Join(", ", answers.Unexpected))
+        End Using
+        Return ctl(form, result).Text
+    End Function
+
+    <Fact>
+    Public Sub CameraFirstSetupRunsEachStepToPass()
+        Dim cmd As TicCommands = connect()
+        Dim form As New frmProductionSetupSubAssembly
+        form.Show()
+        Assert.False(ctl(form, "btnSetStartingValues").Enabled)
+
+        Assert.Equal("PASS", runStep(form, "btnUSBTest", "btnUSBsetupResult", New DialogAnswers().Answer("frmEEPROM", "")))
+        Assert.Equal("PASS", runStep(form, "btnSetStartingValues", "btnStartingValuesResult", New DialogAnswers() _
+            .Answer("frmProductionTicBuildType", "HR320 Standard").Answer("Starting Values", "Save")))
+        Assert.True(cmd.splashSaved(True) And cmd.splashSaved(False))
+        Assert.Equal(Date.Now.Year, cmd.getRTC().Years)
+        Assert.Equal("PASS", runStep(form, "btnResetRunTime", "btnResetCntrResult", New DialogAnswers().Answer("", "Yes")))
+        Assert.Equal("PASS", runStep(form, "btnViewReport", "btnViewReportResult", New DialogAnswers() _
+            .Answer("View Report", "View Status Report").Answer("frmStatusReport", "").Answer("View Report", "PASS")))
+        Assert.Equal("PASS", runStep(form, "btnStreamVideo", "btnStreamVideoResult", New DialogAnswers().Answer("Graphics Check", "Yes")))
+        Assert.StartsWith("rtsp://", File.ReadAllText(playerLog))
+        Assert.Equal("PASS", runStep(form, "btnFocusCamera", "btnFocusCameraResult", New DialogAnswers().Answer("Measure Focus", "PASS")))
+        Assert.Equal("PASS", runStep(form, "btnMode0SensorSetup", "btnMode0SensorSetupResult", New DialogAnswers().Answer("Sensor Setup", "PASS")))
+        Assert.Equal("PASS", runStep(form, "btnMode0Test", "btnMode0Result", New DialogAnswers() _
+            .Answer("Mode 0", "OK").Answer("Mode 0", "OK").Answer("", "OK").Answer("Are you sure?", "No")))
+        Assert.Equal("PASS", runStep(form, "btnSelectShutterMotor", "btnSelectShutterMotorResult", New DialogAnswers().Answer("frmSelectShutterMotor", "Apply to camera")))
+        ctl(form, "btnExit").PerformClick()
+        Assert.True(form.IsDisposed Or Not form.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub SealedCameraCalibratesModeZeroAndRunsNormally()
+        Dim cmd As TicCommands = connect()
+        Dim form As New frmProductionSetupSealedCamera
+        form.Show()
+        Assert.StartsWith("rtsp://", File.ReadAllText(playerLog))
+
+        Assert.Equal("PASS", runStep(form, "btnMode0SensorSetup", "btnMode0SensorSetupResult", New DialogAnswers().Answer("Sensor Setup", "PASS")))
+        Assert.Equal(0, cmd.getBuildStatus().currentMode)
+        Assert.Equal("PASS", runStep(form, "btnMode0Test", "btnMode0Result", New DialogAnswers() _
+            .Answer("Mode 0", "OK").Answer("Mode 0", "OK").Answer("", "OK").Answer("Are you sure?", "No")))
+        Assert.Equal("PASS", runStep(form, "btnNormalRunning", "btnNormalRunningResult", New DialogAnswers()))
+        Assert.True(cmd.getBuildStatus().currentMode = 0)
+        ctl(form, "btnExit").PerformClick()
+        Assert.True(form.IsDisposed Or Not form.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub FinalTestRunsEachStepToItsResult()
+        Dim cmd As TicCommands = connect()
+        cmd.setSerialNumber(4321)
+        Dim form As New frmProductionSetupStandardFinal
+        form.Show()
+
+        ' Letters for the serial number are refused with a message and the dialog stays open.
+        Assert.Equal("PASS", runStep(form, "btnFinalTestStart", "btnStartVerdict", New DialogAnswers() _
+            .Answer("Serial Number Test", "OK", Sub(f) f.Controls("txtSerialNum").Text = "A12") _
+            .Answer("Serial Number", "OK") _
+            .Answer("Serial Number Test", "OK", Sub(f) f.Controls("txtSerialNum").Text = "4321")))
+        Assert.Equal("PASS", runStep(form, "btnFinalTestDownload", "btnDownloadVerdict", New DialogAnswers().Answer("Download Image Test", "PASS")))
+        Assert.Equal(1, cmd.getnumPics())
+        Assert.Equal("PASS", runStep(form, "btnFinalTestSelfTest", "btnSelfTestVerdict", New DialogAnswers() _
+            .Answer("frmResetCounters", "OK", Sub(f) CType(f.Controls.Find("CheckBoxRunTimeCounter", True)(0), CheckBox).Checked = True) _
+            .Answer("Mode - 0", "Yes").Answer("Mode - 1", "Yes").Answer("Mode - 2", "Yes").Answer("Self Test", "Close")))
+        Assert.Equal(0, CInt(cmd.getStatusReport()(11)))
+        Assert.Equal("PASS", runStep(form, "btnFinalTestFocus", "btnFocusVerdict", New DialogAnswers().Answer("Measure Focus", "PASS")))
+        Assert.Equal("PASS", runStep(form, "btnFinalTestClearImg2", "btnClearVerdict2", New DialogAnswers()))
+        Assert.Equal(0, cmd.getnumPics())
+        Assert.Equal("PASS", runStep(form, "btnFinalTestStatusReport", "btnStatusRportVerdict", New DialogAnswers().Answer("frmStatusReport", "")))
+        ctl(form, "btnExit").PerformClick()
+        Assert.True(form.IsDisposed Or Not form.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub LiteFinalTestFailsAWrongSerialNumber()
+        Dim cmd As TicCommands = connect()
+        cmd.setSerialNumber(77)
+        Dim form As New frmProductionSetupLiteFinal
+        form.Show()
+        Assert.Equal("FAIL", runStep(form, "btnFinalTestStart", "btnStartVerdict", New DialogAnswers() _
+            .Answer("Serial Number Test", "OK", Sub(f) f.Controls("txtSerialNum").Text = "78").Answer("Serial Number", "OK")))
+        Assert.Equal("PASS", runStep(form, "btnFinalTestClearImg1", "btnClearVerdict1", New DialogAnswers()))
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub VideoPlayerChoiceIsKeptAndAMissingProgramIsRefused()
+        Dim kept As String = VideoPlayer.Player
+        Try
+            Dim form As New frmProductionVideoPlayer
+            Using answers As New DialogAnswers()
+                answers.Answer("Change Video Player", "OK", Sub(f) f.Controls("txtPlayer").Text = "/no/such/player") _
+                       .Answer("Video Player", "OK") _
+                       .Answer("Change Video Player", "OK", Sub(f) f.Controls("txtPlayer").Text = "/bin/sh")
+                form.ShowDialog()
+                Assert.True(answers.AllUsed, String.Join(", ", answers.Unexpected))
+            End Using
+            Assert.Equal("/bin/sh", VideoPlayer.Player)
+        Finally
+            VideoPlayer.Player = kept
+        End Try
+    End Sub
+End Class
