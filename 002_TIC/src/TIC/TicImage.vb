@@ -57,8 +57,8 @@ Public Class TicImage
 
     Public Sub clear()
         m_image.Dispose()
-        m_pictureData.Remove(m_pictureData)
-        m_rawHeader.Remove(m_rawHeader)
+        m_pictureData.Clear()
+        m_rawHeader.Clear()
     End Sub
 
 #End Region
@@ -223,7 +223,7 @@ Public Class TicImage
         m_ShortFileName = FullPath
         Dim FilePos As Integer
         'Find start of filename
-        FilePos = InStrRev(FullPath, "\")
+        FilePos = InStrRev(FullPath.Replace("/", "\"), "\")
         If FilePos > 0 Then
             'Chop off name at end of path
             m_ShortFileName = Mid(FullPath, FilePos + 1)
@@ -406,8 +406,9 @@ Public Class TicImage
                 'black hot for 8 bpp images
                 For i As Integer = 0 To cp.Entries.Length - 1
                     cp.Entries(i) = Color.FromArgb(i, i, i)
-                    Return image
                 Next
+                image.Palette = cp
+                Return image
         End Select
 
         ' produce 24 bit image for viewing purposes
