@@ -8,6 +8,7 @@ Imports TIC
 ''' </summary>
 <Collection("Camera link")>
 Public Class ProductionTests
+    Implements IDisposable
 
     ''' <summary>
     ''' Answers the modal dialogs a job opens, from a timer that runs inside their message loops.
@@ -46,7 +47,9 @@ Public Class ProductionTests
             If top Is Nothing Then Return
             Dim nextAnswer = If(answers.Count > 0, answers.Peek(), Nothing)
             If nextAnswer Is Nothing OrElse Not (top.Name & "|" & top.Text).Contains(nextAnswer.Item1) Then
-                Unexpected.Add(top.Name & " '" & top.Text & "'")
+                ' A message box keeps its message in a field of its own.
+                Unexpected.Add(top.Name & " '" & top.Text & "' " & String.Join(" ", top.GetType().GetFields(BindingFlags.Instance Or BindingFlags.NonPublic) _
+                    .Where(Function(f) f.FieldType Is GetType(String)).Select(Function(f) CStr(f.GetValue(top)))))
                 top.Close()
                 Return
             End If
@@ -67,9 +70,9 @@ Public Class ProductionTests
             ' while its tick runs).
             pressing = True
             top.BeginInvoke(New MethodInvoker(Sub()
-                                                  pressing = False
-                                                  If target Is Nothing Then top.Close() Else target.PerformClick()
-                                              End Sub))
+                                         pressing = False
+                                         If target Is Nothing Then top.Close() Else target.PerformClick()
+                                     End Sub))
         End Sub
 
         Private Shared Function findButton(parent As Control, text As String) As Button
@@ -89,12 +92,14 @@ Public Class ProductionTests
     End Class
 
     Private Shared ReadOnly playerLog As String = Path.Combine(Path.GetTempPath(), "tic-videoplayer-test.log")
+    Private ReadOnly keptPlayer As String = VideoPlayer.Player
 
     ''' <summary>
-    ''' Connects the main window's notifier to the stand-in and chooses the video player stand-in.
+    ''' Shows the main window as Sub Main does, connects its notifier to the stand-in and chooses
+    ''' the video player stand-in.
     ''' </summary>
     Private Shared Function connect() As TicCommands
-        GuiFactory.getInstance().getNotifier.connect(True)
+        mainWindow().getNotifier.connect(True)
         Assert.Equal(ConnectionState.State.connected, ConnectionState.CurrentState)
         Dim dir As New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
         While Not Directory.Exists(Path.Combine(dir.FullName, "stubs"))
@@ -105,6 +110,25 @@ Public Class ProductionTests
         File.Delete(playerLog)
         Return Notify.TicCmdObj
     End Function
+
+    ''' <summary>
+    ''' What the video player stand-in was asked to show; it runs on its own, so it is waited for.
+    ''' </summary>
+    Private Shared Function playerShows() As String
+        For i As Integer = 1 To 50
+            If File.Exists(playerLog) Then Return File.ReadAllText(playerLog)
+            Threading.Thread.Sleep(100)
+        Next
+        Return ""
+    End Function
+
+    ''' <summary>
+    ''' The program setting and the shared build setting the jobs change go back as they were.
+    ''' </summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        VideoPlayer.Player = keptPlayer
+        Utilities.TicBuild.Config.blockGUIRestart = False
+    End Sub
 
     Private Shared Function ctl(form As Form, name As String) As Button
         Return CType(form.GetType().GetProperty(name, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(form), Button)
@@ -124,100 +148,107 @@ Public Class ProductionTests
 
     <Fact>
     Public Sub CameraFirstSetupRunsEachStepToPass()
-        Dim cmd As TicCommands = connect()
-        Dim form As New frmProductionSetupSubAssembly
-        form.Show()
-        Assert.False(ctl(form, "btnSetStartingValues").Enabled)
+        UiThread.run(Sub()
+            Dim cmd As TicCommands = connect()
+            Dim form As New frmProductionSetupSubAssembly
+            form.Show()
+            Assert.False(ctl(form, "btnSetStartingValues").Enabled)
 
-        Assert.Equal("PASS", runStep(form, "btnUSBTest", "btnUSBsetupResult", New DialogAnswers().Answer("frmEEPROM", "")))
-        Assert.Equal("PASS", runStep(form, "btnSetStartingValues", "btnStartingValuesResult", New DialogAnswers() _
-            .Answer("frmProductionTicBuildType", "HR320 Standard").Answer("Starting Values", "Save")))
-        Assert.True(cmd.splashSaved(True) And cmd.splashSaved(False))
-        Assert.Equal(Date.Now.Year, cmd.getRTC().Years)
-        Assert.Equal("PASS", runStep(form, "btnResetRunTime", "btnResetCntrResult", New DialogAnswers().Answer("", "Yes")))
-        Assert.Equal("PASS", runStep(form, "btnViewReport", "btnViewReportResult", New DialogAnswers() _
-            .Answer("View Report", "View Status Report").Answer("frmStatusReport", "").Answer("View Report", "PASS")))
-        Assert.Equal("PASS", runStep(form, "btnStreamVideo", "btnStreamVideoResult", New DialogAnswers().Answer("Graphics Check", "Yes")))
-        Assert.StartsWith("rtsp://", File.ReadAllText(playerLog))
-        Assert.Equal("PASS", runStep(form, "btnFocusCamera", "btnFocusCameraResult", New DialogAnswers().Answer("Measure Focus", "PASS")))
-        Assert.Equal("PASS", runStep(form, "btnMode0SensorSetup", "btnMode0SensorSetupResult", New DialogAnswers().Answer("Sensor Setup", "PASS")))
-        Assert.Equal("PASS", runStep(form, "btnMode0Test", "btnMode0Result", New DialogAnswers() _
-            .Answer("Mode 0", "OK").Answer("Mode 0", "OK").Answer("", "OK").Answer("Are you sure?", "No")))
-        Assert.Equal("PASS", runStep(form, "btnSelectShutterMotor", "btnSelectShutterMotorResult", New DialogAnswers().Answer("frmSelectShutterMotor", "Apply to camera")))
-        ctl(form, "btnExit").PerformClick()
-        Assert.True(form.IsDisposed Or Not form.Visible)
+            Assert.Equal("PASS", runStep(form, "btnUSBTest", "btnUSBsetupResult", New DialogAnswers().Answer("", "")))
+            ' The serial number starts at 0, out of range: Save refuses it until the operator types one.
+            Assert.Equal("PASS", runStep(form, "btnSetStartingValues", "btnStartingValuesResult", New DialogAnswers() _
+                .Answer("frmProductionTicBuildType", "HR320 Standard").Answer("Starting Values", "Save") _
+                .Answer("Starting Values", "Save", Sub(f) CType(f.Controls.Find("numSerialNum", True)(0), NumericUpDown).Value = 1234)))
+            Assert.Equal(1234, CInt(cmd.getStatusReport()(12)) * 256 + CInt(cmd.getStatusReport()(13)))
+            Assert.True(cmd.splashSaved(True) And cmd.splashSaved(False))
+            Assert.Equal(Date.Now.Year, cmd.getRTC().Years)
+            Assert.Equal("PASS", runStep(form, "btnResetRunTime", "btnResetCntrResult", New DialogAnswers().Answer("", "Yes")))
+            Assert.Equal("PASS", runStep(form, "btnViewReport", "btnViewReportResult", New DialogAnswers() _
+                .Answer("View Report", "View Status Report").Answer("frmStatusReport", "").Answer("View Report", "PASS")))
+            Assert.Equal("PASS", runStep(form, "btnStreamVideo", "btnStreamVideoResult", New DialogAnswers().Answer("Graphics Check", "Yes")))
+            Assert.StartsWith("rtsp://", playerShows())
+            Assert.Equal("PASS", runStep(form, "btnFocusCamera", "btnFocusCameraResult", New DialogAnswers().Answer("Measure Focus", "PASS")))
+            Assert.Equal("PASS", runStep(form, "btnMode0SensorSetup", "btnMode0SensorSetupResult", New DialogAnswers().Answer("Sensor Setup", "PASS")))
+            Assert.Equal("PASS", runStep(form, "btnMode0Test", "btnMode0Result", New DialogAnswers() _
+                .Answer("Mode 0", "OK").Answer("Mode 0", "OK").Answer("App", "OK").Answer("Are you sure?", "No")))
+            Assert.Equal("PASS", runStep(form, "btnSelectShutterMotor", "btnSelectShutterMotorResult", New DialogAnswers().Answer("frmSelectShutterMotor", "Apply to camera")))
+            ctl(form, "btnExit").PerformClick()
+            Assert.True(form.IsDisposed Or Not form.Visible)
+        End Sub)
     End Sub
 
     <Fact>
     Public Sub SealedCameraCalibratesModeZeroAndRunsNormally()
-        Dim cmd As TicCommands = connect()
-        Dim form As New frmProductionSetupSealedCamera
-        form.Show()
-        Assert.StartsWith("rtsp://", File.ReadAllText(playerLog))
+        UiThread.run(Sub()
+            Dim cmd As TicCommands = connect()
+            Dim form As New frmProductionSetupSealedCamera
+            form.Show()
+            Assert.StartsWith("rtsp://", playerShows())
 
-        Assert.Equal("PASS", runStep(form, "btnMode0SensorSetup", "btnMode0SensorSetupResult", New DialogAnswers().Answer("Sensor Setup", "PASS")))
-        Assert.Equal(0, cmd.getBuildStatus().currentMode)
-        Assert.Equal("PASS", runStep(form, "btnMode0Test", "btnMode0Result", New DialogAnswers() _
-            .Answer("Mode 0", "OK").Answer("Mode 0", "OK").Answer("", "OK").Answer("Are you sure?", "No")))
-        Assert.Equal("PASS", runStep(form, "btnNormalRunning", "btnNormalRunningResult", New DialogAnswers()))
-        Assert.True(cmd.getBuildStatus().currentMode = 0)
-        ctl(form, "btnExit").PerformClick()
-        Assert.True(form.IsDisposed Or Not form.Visible)
+            Assert.Equal("PASS", runStep(form, "btnMode0SensorSetup", "btnMode0SensorSetupResult", New DialogAnswers().Answer("Sensor Setup", "PASS")))
+            Assert.Equal(0, cmd.getBuildStatus().currentMode)
+            Assert.Equal("PASS", runStep(form, "btnMode0Test", "btnMode0Result", New DialogAnswers() _
+                .Answer("Mode 0", "OK").Answer("Mode 0", "OK").Answer("App", "OK").Answer("Are you sure?", "No")))
+            Assert.Equal("PASS", runStep(form, "btnNormalRunning", "btnNormalRunningResult", New DialogAnswers()))
+            Assert.True(cmd.getBuildStatus().currentMode = 0)
+            ctl(form, "btnExit").PerformClick()
+            Assert.True(form.IsDisposed Or Not form.Visible)
+        End Sub)
     End Sub
 
     <Fact>
     Public Sub FinalTestRunsEachStepToItsResult()
-        Dim cmd As TicCommands = connect()
-        cmd.setSerialNumber(4321)
-        Dim form As New frmProductionSetupStandardFinal
-        form.Show()
+        UiThread.run(Sub()
+            Dim cmd As TicCommands = connect()
+            cmd.setSerialNumber(4321)
+            Dim form As New frmProductionSetupStandardFinal
+            form.Show()
 
-        ' Letters for the serial number are refused with a message and the dialog stays open.
-        Assert.Equal("PASS", runStep(form, "btnFinalTestStart", "btnStartVerdict", New DialogAnswers() _
-            .Answer("Serial Number Test", "OK", Sub(f) f.Controls("txtSerialNum").Text = "A12") _
-            .Answer("Serial Number", "OK") _
-            .Answer("Serial Number Test", "OK", Sub(f) f.Controls("txtSerialNum").Text = "4321")))
-        Assert.Equal("PASS", runStep(form, "btnFinalTestDownload", "btnDownloadVerdict", New DialogAnswers().Answer("Download Image Test", "PASS")))
-        Assert.Equal(1, cmd.getnumPics())
-        Assert.Equal("PASS", runStep(form, "btnFinalTestSelfTest", "btnSelfTestVerdict", New DialogAnswers() _
-            .Answer("frmResetCounters", "OK", Sub(f) CType(f.Controls.Find("CheckBoxRunTimeCounter", True)(0), CheckBox).Checked = True) _
-            .Answer("Mode - 0", "Yes").Answer("Mode - 1", "Yes").Answer("Mode - 2", "Yes").Answer("Self Test", "Close")))
-        Assert.Equal(0, CInt(cmd.getStatusReport()(11)))
-        Assert.Equal("PASS", runStep(form, "btnFinalTestFocus", "btnFocusVerdict", New DialogAnswers().Answer("Measure Focus", "PASS")))
-        Assert.Equal("PASS", runStep(form, "btnFinalTestClearImg2", "btnClearVerdict2", New DialogAnswers()))
-        Assert.Equal(0, cmd.getnumPics())
-        Assert.Equal("PASS", runStep(form, "btnFinalTestStatusReport", "btnStatusRportVerdict", New DialogAnswers().Answer("frmStatusReport", "")))
-        ctl(form, "btnExit").PerformClick()
-        Assert.True(form.IsDisposed Or Not form.Visible)
+            ' Letters for the serial number are refused with a message and the dialog stays open.
+            Assert.Equal("PASS", runStep(form, "btnFinalTestStart", "btnStartVerdict", New DialogAnswers() _
+                .Answer("Serial Number Test", "OK", Sub(f) f.Controls("txtSerialNum").Text = "A12") _
+                .Answer("Serial Number", "OK") _
+                .Answer("Serial Number Test", "OK", Sub(f) f.Controls("txtSerialNum").Text = "4321")))
+            Assert.Equal("PASS", runStep(form, "btnFinalTestDownload", "btnDownloadVerdict", New DialogAnswers().Answer("Download Image Test", "PASS")))
+            Assert.Equal(1, cmd.getnumPics())
+            Assert.Equal("PASS", runStep(form, "btnFinalTestSelfTest", "btnSelfTestVerdict", New DialogAnswers() _
+                .Answer("frmResetCounters", "OK", Sub(f) CType(f.Controls.Find("CheckBoxRunTimeCounter", True)(0), CheckBox).Checked = True) _
+                .Answer("Mode - 0", "Yes").Answer("Mode - 1", "Yes").Answer("Mode - 2", "Yes").Answer("Self Test", "Close")))
+            Assert.Equal(0, CInt(cmd.getStatusReport()(11)))
+            Assert.Equal("PASS", runStep(form, "btnFinalTestFocus", "btnFocusVerdict", New DialogAnswers().Answer("Measure Focus", "PASS")))
+            Assert.Equal("PASS", runStep(form, "btnFinalTestClearImg2", "btnClearVerdict2", New DialogAnswers()))
+            Assert.Equal(0, cmd.getnumPics())
+            Assert.Equal("PASS", runStep(form, "btnFinalTestStatusReport", "btnStatusRportVerdict", New DialogAnswers().Answer("frmStatusReport", "")))
+            ctl(form, "btnExit").PerformClick()
+            Assert.True(form.IsDisposed Or Not form.Visible)
+        End Sub)
     End Sub
 
     <Fact>
     Public Sub LiteFinalTestFailsAWrongSerialNumber()
-        Dim cmd As TicCommands = connect()
-        cmd.setSerialNumber(77)
-        Dim form As New frmProductionSetupLiteFinal
-        form.Show()
-        Assert.Equal("FAIL", runStep(form, "btnFinalTestStart", "btnStartVerdict", New DialogAnswers() _
-            .Answer("Serial Number Test", "OK", Sub(f) f.Controls("txtSerialNum").Text = "78").Answer("Serial Number", "OK")))
-        Assert.Equal("PASS", runStep(form, "btnFinalTestClearImg1", "btnClearVerdict1", New DialogAnswers()))
-        form.Close()
+        UiThread.run(Sub()
+            Dim cmd As TicCommands = connect()
+            cmd.setSerialNumber(77)
+            Dim form As New frmProductionSetupLiteFinal
+            form.Show()
+            Assert.Equal("FAIL", runStep(form, "btnFinalTestStart", "btnStartVerdict", New DialogAnswers() _
+                .Answer("Serial Number Test", "OK", Sub(f) f.Controls("txtSerialNum").Text = "78").Answer("Serial Number", "OK")))
+            Assert.Equal("PASS", runStep(form, "btnFinalTestClearImg1", "btnClearVerdict1", New DialogAnswers()))
+            form.Close()
+        End Sub)
     End Sub
 
     <Fact>
     Public Sub VideoPlayerChoiceIsKeptAndAMissingProgramIsRefused()
-        Dim kept As String = VideoPlayer.Player
-        Try
-            Dim form As New frmProductionVideoPlayer
+        UiThread.run(Sub()
             Using answers As New DialogAnswers()
                 answers.Answer("Change Video Player", "OK", Sub(f) f.Controls("txtPlayer").Text = "/no/such/player") _
                        .Answer("Video Player", "OK") _
                        .Answer("Change Video Player", "OK", Sub(f) f.Controls("txtPlayer").Text = "/bin/sh")
-                form.ShowDialog()
+                CType(part(mainWindow(), "mnuItemChangeVideoPlayer"), MenuItem).PerformClick()
                 Assert.True(answers.AllUsed, String.Join(", ", answers.Unexpected))
             End Using
             Assert.Equal("/bin/sh", VideoPlayer.Player)
-        Finally
-            VideoPlayer.Player = kept
-        End Try
+        End Sub)
     End Sub
 End Class

@@ -22,7 +22,7 @@ Public Class frmProductionSetupSealedCamera
             Dim usbOn As Boolean = eeprom.isUSBState
             ' Past this block the settings are always saved and the form closes. Only the Retry
             ' choice in the mode 0 check below stops that.
-            If (usbOn And Config.model = "P7225" Or Config.model = "P7250") Then
+            If (usbOn And (Config.model = "P7225" Or Config.model = "P7250")) Then
                 Dim modeParams As New ModeParameters
                 modeParams.refresh()
                 ' A mode 0 Vfid other than 16383 opens the setting error dialog before anything is
@@ -166,7 +166,7 @@ Public Class frmProductionSetupSealedCamera
     End Function
 
     Private Function factCalStateMachine(ByVal curMode As Integer) As Boolean
-        Dim factoryCalibrationTest As New FactoryCalibrationTest(FactoryCalibrationTest.Test_Type.production)
+        Dim factoryCalibrationTest As FactoryCalibrationTest
         Dim modeParams As ModeParameters = New ModeParameters
         Dim status As CAL_STATUS
         Dim tPoint1 As Integer
@@ -189,7 +189,7 @@ Public Class frmProductionSetupSealedCamera
             Notify.TicCmdObj.setCalibTemps(tPoint1, tPoint2)
 
             'Enter Cal Mode
-            factoryCalibrationTest = New FactoryCalibrationTest(FactoryCalibrationTest.Test_Type.engineering)
+            factoryCalibrationTest = New FactoryCalibrationTest(FactoryCalibrationTest.Test_Type.production)
             noError = True
         Catch ex As ValmeRixException
             noError = False
@@ -198,6 +198,7 @@ Public Class frmProductionSetupSealedCamera
             MsgBox("Failed to enter Calibration Mode" & ControlChars.CrLf & _
                     "Calibration Cancelled.", MsgBoxStyle.Exclamation, "Error")
             Me.Close()
+            Return False
         End Try
 
         'Process Scene

@@ -371,7 +371,7 @@ Public Class frmProductionSetupSubAssembly
         Else
             'make sure the SFID value is correct by getting the value readback from mode 0 in eeprom
             bUSB = Eeprom.isUSBState()
-            If bUSB = True And Utilities.TicBuild.Config.model = "P7225" Or Utilities.TicBuild.Config.model = "P7250" Then
+            If bUSB = True And (Utilities.TicBuild.Config.model = "P7225" Or Utilities.TicBuild.Config.model = "P7250") Then
                 modeParam = New ModeParameters()
                 modeParam.refresh()
 
@@ -432,7 +432,7 @@ Public Class frmProductionSetupSubAssembly
         Try
             'See if a custom splash file exists
             If Utilities.TicBuild.Config.model <> "P7130CUSTOM" Then
-                customSplash = Image.FromFile(gui.WorkingDir + "\Production\Splash\CustomSplash.bmp")
+                customSplash = Image.FromFile(IO.Path.Combine(gui.WorkingDir, "Production", "Splash", "CustomSplash.bmp"))
             Else
                 If Utilities.TicBuild.Config.customSplashScreenPath <> "" Then
                     customSplash = Image.FromFile(Utilities.TicBuild.Config.customSplashScreenPath)
@@ -443,13 +443,13 @@ Public Class frmProductionSetupSubAssembly
 
             'get the default splash screenbased on the model of the camera
             If (Utilities.TicBuild.Config.model = "P7130") Or (Utilities.TicBuild.Config.model = "P7130CUSTOM") Then
-                defaultSplash = Image.FromFile(gui.WorkingDir + "\Production\Splash\DefaultSplash_HR320.bmp")
+                defaultSplash = Image.FromFile(IO.Path.Combine(gui.WorkingDir, "Production", "Splash", "DefaultSplash_HR320.bmp"))
             ElseIf (Utilities.TicBuild.Config.model = "P7225") Or (Utilities.TicBuild.Config.model = "P7250") Then
-                defaultSplash = Image.FromFile(gui.WorkingDir + "\Production\Splash\DefaultSplash_SC.bmp")
+                defaultSplash = Image.FromFile(IO.Path.Combine(gui.WorkingDir, "Production", "Splash", "DefaultSplash_SC.bmp"))
             ElseIf Utilities.TicBuild.Config.model = "P7109" Then
-                defaultSplash = Image.FromFile(gui.WorkingDir + "\Production\Splash\DefaultSplash_HR320_9Hz.bmp")
+                defaultSplash = Image.FromFile(IO.Path.Combine(gui.WorkingDir, "Production", "Splash", "DefaultSplash_HR320_9Hz.bmp"))
             Else
-                defaultSplash = Image.FromFile(gui.WorkingDir + "\Production\Splash\CustomSplash.bmp")
+                defaultSplash = Image.FromFile(IO.Path.Combine(gui.WorkingDir, "Production", "Splash", "CustomSplash.bmp"))
             End If
 
 
