@@ -36,6 +36,7 @@ Partial Class frmProductionDownloadImageTest
         Me.picImage.Location = New System.Drawing.Point(8, 8)
         Me.picImage.Name = "picImage"
         Me.picImage.Size = New System.Drawing.Size(320, 240)
+        Me.picImage.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         Me.picImage.TabIndex = 0
         Me.picImage.TabStop = False
         '
