@@ -239,6 +239,28 @@ Public Class ProductionTests
     End Sub
 
     <Fact>
+    Public Sub BuildTypeLoadsTheModelsFileIntoBothDisplaySets()
+        UiThread.run(Sub()
+            Dim cmd As TicCommands = connect()
+            Utilities.TicBuild.Config.model = "P7130_LT_S"
+            Using answers As New DialogAnswers()
+                ' As the self test loads it: a build type form that is never shown.
+                Dim buildType As New frmProductionTicBuildType
+                buildType.loadDisplaySettingConfigFile()
+                Assert.True(CBool(buildType.ticBuildVerdict))
+                Assert.True(answers.AllUsed, String.Join(", ", answers.Unexpected))
+            End Using
+            For Each customer As Boolean In {False, True}
+                Dim display As DisplaySettings = cmd.getDisplaySettings(customer)
+                Assert.True(display.SpotSensorAuthorisation)
+                Assert.False(display.IRColourSchemeAuthorisation)
+                Assert.Equal(4, display.Brightness)
+                Assert.Equal(DisplaySettings.COLOUR.WHITE, display.TextColour)
+            Next
+        End Sub)
+    End Sub
+
+    <Fact>
     Public Sub VideoPlayerChoiceIsKeptAndAMissingProgramIsRefused()
         UiThread.run(Sub()
             Using answers As New DialogAnswers()
