@@ -154,7 +154,7 @@ Public Class ProductionTests
             form.Show()
             Assert.False(ctl(form, "btnSetStartingValues").Enabled)
 
-            Assert.Equal("PASS", runStep(form, "btnUSBTest", "btnUSBsetupResult", New DialogAnswers().Answer("", "")))
+            Assert.Equal("PASS", runStep(form, "btnUSBTest", "btnUSBsetupResult", New DialogAnswers().Answer("USB Settings", "Close")))
             ' The serial number starts at 0, out of range: Save refuses it until the operator types one.
             Assert.Equal("PASS", runStep(form, "btnSetStartingValues", "btnStartingValuesResult", New DialogAnswers() _
                 .Answer("frmProductionTicBuildType", "HR320 Standard").Answer("Starting Values", "Save") _
