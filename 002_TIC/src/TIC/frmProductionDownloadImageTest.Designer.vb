@@ -82,13 +82,13 @@ Partial Class frmProductionDownloadImageTest
         '
         Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
         Me.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.ClientSize = New System.Drawing.Size(336, 344)
         Me.ControlBox = False
         Me.Controls.Add(Me.picImage)
         Me.Controls.Add(Me.lblInfo)
         Me.Controls.Add(Me.btnPass)
         Me.Controls.Add(Me.btnFail)
-        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.Name = "frmProductionDownloadImageTest"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Download Image Test"

@@ -68,12 +68,12 @@ Partial Class frmProductionSetHistogramTest
         '
         Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
         Me.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.ClientSize = New System.Drawing.Size(280, 136)
         Me.ControlBox = False
         Me.Controls.Add(Me.lblHistogram)
         Me.Controls.Add(Me.btnPass)
         Me.Controls.Add(Me.btnFail)
-        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.Name = "frmProductionSetHistogramTest"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Sensor Setup"

@@ -110,6 +110,7 @@ Partial Class frmProductionVideoPlayer
         Me.AcceptButton = Me.btnOK
         Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
         Me.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.ClientSize = New System.Drawing.Size(416, 104)
         Me.ControlBox = False
         Me.Controls.Add(Me.lblPlayer)
@@ -118,7 +119,6 @@ Partial Class frmProductionVideoPlayer
         Me.Controls.Add(Me.btnNoPlayer)
         Me.Controls.Add(Me.btnOK)
         Me.Controls.Add(Me.btnCancel)
-        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.Name = "frmProductionVideoPlayer"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Change Video Player"

@@ -85,13 +85,13 @@ Partial Class frmProductionViewReportTest
         '
         Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
         Me.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.ClientSize = New System.Drawing.Size(280, 160)
         Me.ControlBox = False
         Me.Controls.Add(Me.lblReport)
         Me.Controls.Add(Me.btnViewReport)
         Me.Controls.Add(Me.btnPass)
         Me.Controls.Add(Me.btnFail)
-        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.Name = "frmProductionViewReportTest"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "View Report"
