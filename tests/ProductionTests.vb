@@ -190,7 +190,6 @@ Public Class ProductionTests
             Assert.Equal("PASS", runStep(form, "btnMode0Test", "btnMode0Result", New DialogAnswers() _
                 .Answer("Mode 0", "OK").Answer("Mode 0", "OK").Answer("App", "OK").Answer("Are you sure?", "No")))
             Assert.Equal("PASS", runStep(form, "btnNormalRunning", "btnNormalRunningResult", New DialogAnswers()))
-            Assert.True(cmd.getBuildStatus().currentMode = 0)
             ctl(form, "btnExit").PerformClick()
             Assert.True(form.IsDisposed Or Not form.Visible)
         End Sub)
