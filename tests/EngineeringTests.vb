@@ -35,6 +35,7 @@ Public Class EngineeringTests
         programDir = CStr(workingDir.GetValue(Nothing))
         workingDir.SetValue(Nothing, dir)
         Log.createLog()
+        SaveSettingsPending.State = False
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -351,6 +352,23 @@ Public Class EngineeringTests
                         Assert.Equal(7, dsp().Min_Dynamic_Range)
                         Assert.Equal("Cannot Proceed Value(s) Out of Range", ctl(Of TicControlLibrary.TicButton)("btnDspWrite").BalloonTitle)
                     End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub E10_MtfFocusTestZoomsInForTheVerdictThenOut()
+        answers.Enqueue("PASS")
+        answers.Enqueue("FAIL")
+        engineering(Sub()
+                        showTab("tabDSP")
+                        click("btnDisplayMTF")
+                        Assert.Contains("Pass", popups().Split("|"c))
+                        Assert.False(cmd.getDisplaySettings(True).ZoomX2)
+                        click("btnDisplayMTF")
+                        Assert.Contains("Fail", popups().Split("|"c))
+                        Assert.Equal(FormWindowState.Normal, form.WindowState)
+                        SaveSettingsPending.State = False
+                    End Sub)
+        Assert.Equal({"Measure Focus", "Measure Focus"}, seen)
     End Sub
 
     <Fact>
