@@ -253,6 +253,9 @@ Public Class ViewerTests
                              CType(part(viewer, "mItmClear"), MenuItem).PerformClick()
                              Assert.Equal("", text.Text)
                              Assert.Equal("", File.ReadAllText(Path.Combine(gui.WorkingDir, "log.txt")))
+                             enabled.PerformClick()
+                             Log.write("not logged while disabled")
+                             Assert.Equal("", File.ReadAllText(Path.Combine(gui.WorkingDir, "log.txt")))
                              viewer.Close()
                          Finally
                              Log.Enabled = wasEnabled

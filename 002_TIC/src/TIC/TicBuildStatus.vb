@@ -71,7 +71,7 @@ Public Class TicBuildStatus
     ''' </summary>
     Public Sub populateRichTextBox(ByVal box As RichTextBox)
         If Not isErrorOrWarning() Then
-            box.AppendText("No errors or warnings" & vbCr)
+            box.AppendText("No errors or warnings" & vbCrLf)
             Exit Sub
         End If
         writeByte(box, "Error byte 1", ErrorByte1)
@@ -87,9 +87,9 @@ Public Class TicBuildStatus
             End If
         Next
         If bits.Count = 0 Then
-            box.AppendText(name & ": none" & vbCr)
+            box.AppendText(name & ": none" & vbCrLf)
         Else
-            box.AppendText(name & ": 0x" & value.ToString("X2") & " (bits " & String.Join(", ", bits) & ")" & vbCr)
+            box.AppendText(name & ": 0x" & value.ToString("X2") & " (bits " & String.Join(", ", bits) & ")" & vbCrLf)
         End If
     End Sub
 
