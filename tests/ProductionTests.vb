@@ -1,5 +1,6 @@
 Imports System.IO
 Imports System.Reflection
+Imports System.Runtime.ExceptionServices
 Imports TIC
 
 ''' <summary>
@@ -23,6 +24,8 @@ Public Class ProductionTests
         Private ReadOnly answers As New Queue(Of Tuple(Of String, String, Action(Of Form)))
         Private waited As Integer
         Private pressing As Boolean
+        ' Forms already open (a step's own form) are not this job's dialogs.
+        Private ReadOnly already As Form() = Application.OpenForms.Cast(Of Form)().ToArray()
         Public ReadOnly Unexpected As New List(Of String)
 
         Public Sub New()
@@ -43,7 +46,7 @@ Public Class ProductionTests
 
         Private Sub ticker_Tick(sender As Object, e As EventArgs) Handles ticker.Tick
             If pressing Then Return
-            Dim top As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Visible And f.Modal)
+            Dim top As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Visible And f.Modal And Not already.Contains(f))
             If top Is Nothing Then Return
             Dim nextAnswer = If(answers.Count > 0, answers.Peek(), Nothing)
             If nextAnswer Is Nothing OrElse Not (top.Name & "|" & top.Text).Contains(nextAnswer.Item1) Then
@@ -123,11 +126,10 @@ Public Class ProductionTests
     End Function
 
     ''' <summary>
-    ''' The program setting and the shared build setting the jobs change go back as they were.
+    ''' The program setting the jobs change goes back as it was.
     ''' </summary>
     Public Sub Dispose() Implements IDisposable.Dispose
         VideoPlayer.Player = keptPlayer
-        Utilities.TicBuild.Config.blockGUIRestart = False
     End Sub
 
     Private Shared Function ctl(form As Form, name As String) As Button
@@ -150,31 +152,62 @@ Public Class ProductionTests
     Public Sub CameraFirstSetupRunsEachStepToPass()
         UiThread.run(Sub()
             Dim cmd As TicCommands = connect()
-            Dim form As New frmProductionSetupSubAssembly
-            form.Show()
-            Assert.False(ctl(form, "btnSetStartingValues").Enabled)
-
-            Assert.Equal("PASS", runStep(form, "btnUSBTest", "btnUSBsetupResult", New DialogAnswers().Answer("USB Settings", "Close")))
-            ' The serial number starts at 0, out of range: Save refuses it until the operator types one.
-            Assert.Equal("PASS", runStep(form, "btnSetStartingValues", "btnStartingValuesResult", New DialogAnswers() _
-                .Answer("frmProductionTicBuildType", "HR320 Standard").Answer("Starting Values", "Save") _
-                .Answer("Starting Values", "Save", Sub(f) CType(f.Controls.Find("numSerialNum", True)(0), NumericUpDown).Value = 1234)))
-            Assert.Equal(1234, CInt(cmd.getStatusReport()(12)) * 256 + CInt(cmd.getStatusReport()(13)))
-            Assert.True(cmd.splashSaved(True) And cmd.splashSaved(False))
-            Assert.Equal(Date.Now.Year, cmd.getRTC().Years)
-            Assert.Equal("PASS", runStep(form, "btnResetRunTime", "btnResetCntrResult", New DialogAnswers().Answer("", "Yes")))
-            Assert.Equal("PASS", runStep(form, "btnViewReport", "btnViewReportResult", New DialogAnswers() _
-                .Answer("View Report", "View Status Report").Answer("frmStatusReport", "").Answer("View Report", "PASS")))
-            Assert.Equal("PASS", runStep(form, "btnStreamVideo", "btnStreamVideoResult", New DialogAnswers().Answer("Graphics Check", "Yes")))
-            Assert.StartsWith("rtsp://", playerShows())
-            Assert.Equal("PASS", runStep(form, "btnFocusCamera", "btnFocusCameraResult", New DialogAnswers().Answer("Measure Focus", "PASS")))
-            Assert.Equal("PASS", runStep(form, "btnMode0SensorSetup", "btnMode0SensorSetupResult", New DialogAnswers().Answer("Sensor Setup", "PASS")))
-            Assert.Equal("PASS", runStep(form, "btnMode0Test", "btnMode0Result", New DialogAnswers() _
-                .Answer("Mode 0", "OK").Answer("Mode 0", "OK").Answer("App", "OK").Answer("Are you sure?", "No")))
-            Assert.Equal("PASS", runStep(form, "btnSelectShutterMotor", "btnSelectShutterMotorResult", New DialogAnswers().Answer("frmSelectShutterMotor", "Apply to camera")))
-            ctl(form, "btnExit").PerformClick()
-            Assert.True(form.IsDisposed Or Not form.Visible)
+            Dim g As gui = mainWindow()
+            Dim failure As Exception = Nothing
+            ' Opened from the Production menu; its steps run while it is shown, then EXIT closes it.
+            Using answers As DialogAnswers = New DialogAnswers().Answer("frmProductionSetupSubAssembly", "EXIT", _
+                    Sub(form)
+                        Try
+                            runFirstSetup(form, cmd)
+                        Catch ex As Exception
+                            failure = ex
+                        End Try
+                    End Sub)
+                CType(part(g, "mnuItemNewSubassembly"), MenuItem).PerformClick()
+                If failure IsNot Nothing Then ExceptionDispatchInfo.Capture(failure).Throw()
+                Assert.True(answers.AllUsed, String.Join(", ", answers.Unexpected))
+            End Using
+            ' Afterwards the main window follows the camera leaving and coming back.
+            Environment.SetEnvironmentVariable("TIC_CAMERA", "none")
+            Try
+                pollCamera(g)
+                Assert.False(CType(part(g, "btnLiveCam"), Button).Enabled)
+            Finally
+                Environment.SetEnvironmentVariable("TIC_CAMERA", Nothing)
+            End Try
+            pollCamera(g)
+            Assert.True(CType(part(g, "btnLiveCam"), Button).Enabled)
         End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' The notifier's poll, which sees the camera plugged in or out.
+    ''' </summary>
+    Private Shared Sub pollCamera(g As gui)
+        g.getNotifier.GetType().GetMethod("deviceTimer_Tick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(g.getNotifier, {Nothing, EventArgs.Empty})
+    End Sub
+
+    Private Shared Sub runFirstSetup(form As Form, cmd As TicCommands)
+        Assert.False(ctl(form, "btnSetStartingValues").Enabled)
+
+        Assert.Equal("PASS", runStep(form, "btnUSBTest", "btnUSBsetupResult", New DialogAnswers().Answer("USB Settings", "Close")))
+        ' The serial number starts at 0, out of range: Save refuses it until the operator types one.
+        Assert.Equal("PASS", runStep(form, "btnSetStartingValues", "btnStartingValuesResult", New DialogAnswers() _
+            .Answer("frmProductionTicBuildType", "HR320 Standard").Answer("Starting Values", "Save") _
+            .Answer("Starting Values", "Save", Sub(f) CType(f.Controls.Find("numSerialNum", True)(0), NumericUpDown).Value = 1234)))
+        Assert.Equal(1234, CInt(cmd.getStatusReport()(12)) * 256 + CInt(cmd.getStatusReport()(13)))
+        Assert.True(cmd.splashSaved(True) And cmd.splashSaved(False))
+        Assert.Equal(Date.Now.Year, cmd.getRTC().Years)
+        Assert.Equal("PASS", runStep(form, "btnResetRunTime", "btnResetCntrResult", New DialogAnswers().Answer("", "Yes")))
+        Assert.Equal("PASS", runStep(form, "btnViewReport", "btnViewReportResult", New DialogAnswers() _
+            .Answer("View Report", "View Status Report").Answer("frmStatusReport", "").Answer("View Report", "PASS")))
+        Assert.Equal("PASS", runStep(form, "btnStreamVideo", "btnStreamVideoResult", New DialogAnswers().Answer("Graphics Check", "Yes")))
+        Assert.StartsWith("rtsp://", playerShows())
+        Assert.Equal("PASS", runStep(form, "btnFocusCamera", "btnFocusCameraResult", New DialogAnswers().Answer("Measure Focus", "PASS")))
+        Assert.Equal("PASS", runStep(form, "btnMode0SensorSetup", "btnMode0SensorSetupResult", New DialogAnswers().Answer("Sensor Setup", "PASS")))
+        Assert.Equal("PASS", runStep(form, "btnMode0Test", "btnMode0Result", New DialogAnswers() _
+            .Answer("Mode 0", "OK").Answer("Mode 0", "OK").Answer("App", "OK").Answer("Are you sure?", "No")))
+        Assert.Equal("PASS", runStep(form, "btnSelectShutterMotor", "btnSelectShutterMotorResult", New DialogAnswers().Answer("frmSelectShutterMotor", "Apply to camera")))
     End Sub
 
     <Fact>

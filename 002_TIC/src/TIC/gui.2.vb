@@ -801,6 +801,7 @@ Partial Public Class gui
         Me.WindowState = FormWindowState.Minimized
         ' The main window stays minimised while the modal sub-assembly form is open.
         frmProd.ShowDialog()
+        Utilities.TicBuild.Config.blockGUIRestart = False
         PopupMsgBox("Restoring Main Window", 1000)
         Me.WindowState = FormWindowState.Normal
 
