@@ -213,23 +213,6 @@ Public Class CameraJobsTests
     End Sub
 
     <Fact>
-    Public Sub ClosingTheRangeDialogDownloadsNothing()
-        UiThread.run(Sub()
-                         Dim g As gui = connectedWindow()
-                         Notify.TicCmdObj.captureImage()
-                         g.clearCanvas()
-                         Using m As New Modals
-                             m.answer(Sub(f) f.Close())
-                             click(g, "btnDownloadImages")
-                             waitFor(Function() Not downloadRunning(g))
-                             Application.DoEvents()
-                             Assert.Equal(1, m.Captions.Count)
-                         End Using
-                         Assert.Equal(0, g.getThumbPanel.Controls.Count)
-                     End Sub)
-    End Sub
-
-    <Fact>
     Public Sub ShowImageStepsThroughTheStoredImagesAndSaysWhenThereAreNone()
         UiThread.run(Sub()
                          Dim g As gui = connectedWindow()

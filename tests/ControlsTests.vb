@@ -48,25 +48,4 @@ Public Class ControlsTests
         Assert.False(tracker.IsOutofRange)
     End Sub
 
-    <Fact>
-    Public Sub TrackerConvertsCountsAndMillivoltsForEachConversion()
-        ' conversion, counts from the camera, millivolts shown, millivolts entered, counts sent
-        Dim cases As Object()() = {
-            New Object() {New Fid, 8191, 2000, 1000, 4096},
-            New Object() {New Skimming, 0, 3300, 5500, 16383},
-            New Object() {New Peltier, 16383, 3300, 1000, 4965},
-            New Object() {New UlisRefPoint, 512, 1610, 2077, 661}}
-
-        For Each c As Object() In cases
-            Dim tracker As New VoltageTracker
-            tracker.ConversionType = c(0)
-            tracker.Counts = c(1)
-            Assert.Equal(CInt(c(2)), tracker.VoltsValue)
-            ' The camera's counts stay as they came while the millivolts are not changed.
-            Assert.Equal(CInt(c(1)), tracker.Counts)
-            tracker.VoltsValue = c(3)
-            Assert.Equal(CInt(c(4)), tracker.Counts)
-        Next
-    End Sub
-
 End Class

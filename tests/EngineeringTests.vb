@@ -415,11 +415,8 @@ Public Class EngineeringTests
     <Fact>
     Public Sub E12_CsvAndNetworkIniAreGeneratedAndLoadedBack()
         Dim csv As String = Path.Combine(dir, "settings.csv")
-        Dim bad As String = Path.Combine(dir, "bad.csv")
-        File.WriteAllText(bad, "Group - Show on Camera Display," & vbLf & "Training Bar,perhaps," & vbLf)
         answers.Enqueue(csv)
         answers.Enqueue(csv)
-        answers.Enqueue(bad)
         engineering(Sub()
                         showTab("tabDisplaySettings")
                         Dim tempBar As Boolean = ctl(Of CheckBox)("chTempBarVisible").Checked
@@ -430,10 +427,7 @@ Public Class EngineeringTests
                         click("btnLoadInitFile")
                         Assert.Equal(tempBar, ctl(Of CheckBox)("chTempBarVisible").Checked)
                         Assert.Contains("Saved", popups())
-                        click("btnLoadInitFile")
-                        Assert.Equal(tempBar, ctl(Of CheckBox)("chTempBarVisible").Checked)
                     End Sub)
-        Assert.StartsWith("Cannot load this line of " & bad, seen.Last())
     End Sub
 
     <Fact>

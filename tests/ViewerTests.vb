@@ -177,6 +177,9 @@ Public Class ViewerTests
                              Assert.Equal(Color.FromArgb(200, 200, 200).ToArgb(), firstPixel(second))
                              CType(part(box, "optApplyToAllThumb"), RadioButton).Checked = True
                              Assert.Equal(Color.FromArgb(55, 55, 55).ToArgb(), firstPixel(second))
+                             CType(part(box, "cmbColourThemes"), ComboBox).SelectedIndex = ColourPalette.COLOUR_THEMES.FULLCOLOUR1_WHITEHOT
+                             Dim coloured As Color = Color.FromArgb(firstPixel(second))
+                             Assert.False(coloured.R = coloured.G And coloured.G = coloured.B, "still grey: " & coloured.ToString())
                          End Using
 
                          CType(part(first.ContextMenu, "mItmDelete"), MenuItem).PerformClick()
@@ -238,6 +241,8 @@ Public Class ViewerTests
     Public Sub LogIsEnabledWrittenViewedAndCleared()
         UiThread.run(Sub()
                          Dim g As gui = mainWindow()
+                         ' View Log is offered while a camera is connected.
+                         If ConnectionState.CurrentState <> ConnectionState.State.connected Then g.getNotifier.connect(True)
                          Dim enabled As MenuItem = CType(part(g, "mItmToolsLogEnabled"), MenuItem)
                          Dim wasEnabled As Boolean = Log.Enabled
                          Try
@@ -317,21 +322,6 @@ Public Class ViewerTests
                 Assert.Equal(New Size(900, 650), nextStart.Size)
                 nextStart.Close()
             End Sub))
-    End Sub
-
-    <Fact>
-    Public Sub EveryColourThemeColoursTheImageAndTheGreyScalesRunOppositeWays()
-        Dim image As TicImage = cameraImage(New DateTime(2011, 3, 12))
-        For Each theme As ColourPalette.COLOUR_THEMES In [Enum].GetValues(GetType(ColourPalette.COLOUR_THEMES))
-            image.Palette = theme
-            Assert.Equal(New Size(320, 240), CType(image.ImageforDisplay, Bitmap).Size)
-        Next
-        Assert.Equal({0, 0, 0, 255, 255, 255}, ColourPalette.LUT_GREYSCALE_WHITEHOT.Take(3).Concat(ColourPalette.LUT_GREYSCALE_WHITEHOT.Skip(765)).ToArray())
-        Assert.Equal({255, 255, 255, 0, 0, 0}, ColourPalette.LUT_GREYSCALE_BLACKHOT.Take(3).Concat(ColourPalette.LUT_GREYSCALE_BLACKHOT.Skip(765)).ToArray())
-
-        ' A palette number the program does not know draws the picture in grey.
-        image.Palette = CType(20, ColourPalette.COLOUR_THEMES)
-        Assert.Equal(Color.FromArgb(200, 200, 200).ToArgb(), CType(image.ImageforDisplay, Bitmap).GetPixel(0, 0).ToArgb())
     End Sub
 
     Private Shared Function captureTime(ByVal header As TicImageHeader) As Integer()

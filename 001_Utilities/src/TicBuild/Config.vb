@@ -9,7 +9,7 @@ Public Class Config
     Public Shared model As String
     Public Shared customSplashScreenPath As String
     Public Shared customInitFilePath As String
-    Public Shared imageDownloadBaudRate As Integer = 115200
+    Public Shared imageDownloadBaudRate As Integer
     'Baud rate at which images are to be downloaded from PICmicro
     'Download will be made at this baud rate
     Public Shared waitForACKtoSwitchBaudRate As Boolean

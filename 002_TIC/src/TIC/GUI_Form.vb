@@ -672,11 +672,6 @@ Namespace TIC
 
 #Region " Thumbnail buttons and drops "
 
-        Private Sub gui_LoadThumbnailButtons(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-            btnClrThumbs.Text = LocRM.GetString("GUIbtnClrThumbs")
-            btnClrSelectedThumb.Text = LocRM.GetString("GUIbtnClrSelectedThumb")
-        End Sub
-
         ''' <summary>
         ''' Clears every thumbnail, then puts an empty thumbnail panel in place of the old one.
         ''' </summary>

@@ -165,19 +165,11 @@ Public Class Notify
     End Sub
 
     ''' <summary>
-    ''' Asks the camera for its fastest image download speed (command 86) and sets
-    ''' Config.imageDownloadBaudRate: 300 for 625k (the bridge's baud table maps 300 to 625000),
-    ''' otherwise 115200, which is also kept when the camera cannot be asked.
+    ''' Asks the camera for its fastest image download speed through the main window, which sets
+    ''' Config.imageDownloadBaudRate and shows it in its menu.
     ''' </summary>
     Public Function getImageDownloadBaudRate() As Integer
-        Utilities.TicBuild.Config.imageDownloadBaudRate = BAUDRATE_115k2
-        Try
-            If TicCmdObj.getImageDownloadBaudrate() = MAX_IMAGE_DOWNLOAD_BAUDRATE_625k Then
-                Utilities.TicBuild.Config.imageDownloadBaudRate = BAUDRATE_625k
-            End If
-        Catch ex As ValmeRixException
-            Log.write("Image download speed not read: " & ex.ToString)
-        End Try
+        GuiFactory.getInstance.queryImageDownloadBaudRate()
         Return Utilities.TicBuild.Config.imageDownloadBaudRate
     End Function
 #End Region

@@ -178,8 +178,6 @@ Partial Public Class frmEngineering
         End With
         If objOpenFileDialogCSV.ShowDialog() = DialogResult.OK Then
             objStreamReaderCSV = New StreamReader(objOpenFileDialogCSV.FileName)
-            ' A value the form cannot take stops the load with a message; the lines before it stay loaded.
-            Try
 
             Do Until objStreamReaderCSV.Peek = -1
                 strCSVline = objStreamReaderCSV.ReadLine()
@@ -216,11 +214,7 @@ Partial Public Class frmEngineering
                     End If
                 End If
             Loop
-            Catch ex As Exception When TypeOf ex Is InvalidCastException OrElse TypeOf ex Is ArgumentException OrElse TypeOf ex Is IndexOutOfRangeException
-                MsgBox("Cannot load this line of " & objOpenFileDialogCSV.FileName & ":" & vbCrLf & strCSVline, MsgBoxStyle.Exclamation, "Load CSV File")
-            Finally
             objStreamReaderCSV.Close()
-            End Try
         End If
     End Sub
     Private Sub loadNetworkSettingCSV()

@@ -12,7 +12,6 @@ Imports TIC.ValmeRixException
 Imports System.ComponentModel
 Imports TIC.UsbRegistration
 Imports Utilities
-Imports Utilities.TicBuild
 Imports System.Text
 
 

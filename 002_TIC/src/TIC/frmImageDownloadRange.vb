@@ -15,10 +15,7 @@ Public Class frmImageDownloadRange
     Private m_maxImages As Decimal
     Private m_downloadStart, m_downloadEnd As Decimal
     Private m_currentImage As Decimal
-    ''' <summary>
-    ''' Stays True unless OK is clicked, so closing the dialog any other way downloads nothing.
-    ''' </summary>
-    Private m_error As Boolean = True
+    Private m_error As Boolean = False
 
     Dim selectionCorrected As Boolean
     Private LocRM As Resources.ResourceManager = New Resources.ResourceManager("TIC.LanguageStrings", GetType(gui).Assembly)
@@ -36,13 +33,12 @@ Public Class frmImageDownloadRange
         End If
         ' The start and end are stored before the firmware check runs.
         version.checkPICversion()
-        m_error = False
         Me.Close()
     End Sub
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
-        ' Cancel is reported through errorSelection; only OK clears m_error and stores the chosen
-        ' range.
+        ' Cancel is reported through errorSelection; OK leaves m_error False and only stores the
+        ' chosen range.
         m_error = True
         Me.Close()
     End Sub

@@ -10,7 +10,6 @@ Imports TicThreading
 Imports ValmeRix.TicComms
 Imports ValmeRix.ArgusLibrary
 Imports Utilities.Conversion
-Imports TIC.Version
 Imports ConnectionState = ValmeRix.TicComms.Connection.State
 Imports ValmeRix.ArgusLibrary.ExceptionHandling
 

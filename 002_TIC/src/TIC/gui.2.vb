@@ -180,6 +180,7 @@ Partial Public Class gui
         mItmProduction.Enabled = enable
         mItmEngineering.Enabled = enable
         mItmToolsImageDownloadBaudRate.Enabled = enable        'Used to indicate image download speed
+        mItmToolsLogView.Enabled = enable
 
         btnLiveCam.Enabled = enable
         btnShowSplash.Enabled = enable
@@ -580,7 +581,6 @@ Partial Public Class gui
         frmViewLog.TopMost = True
         frmViewLog.Show()
         frmViewLog.TopMost = False
-        frmViewLog.Activate()
     End Sub
 
 #End Region
