@@ -108,8 +108,8 @@ Public Class BalloonHelp
         tip = New ToolTip()
         tip.IsBalloon = True
         tip.ShowAlways = True
-        tip.ToolTipTitle = If(m_caption, "")
-        tip.ToolTipIcon = If(m_icon Is Nothing, ToolTipIcon.None, ToolTipIcon.Info)
+        If m_caption IsNot Nothing Then tip.ToolTipTitle = m_caption
+        If m_icon IsNot Nothing Then tip.ToolTipIcon = ToolTipIcon.Info
         openBalloon = Me
 
         AddHandler target.Disposed, AddressOf onCloseEvent
@@ -127,7 +127,9 @@ Public Class BalloonHelp
         End If
 
         ' A ToolTip shows nothing for an empty text, so a caption alone gets a blank line.
-        tip.Show(If(String.IsNullOrEmpty(m_content), " ", m_content), target, target.Width \ 2, target.Height)
+        Dim shown As String = m_content
+        If String.IsNullOrEmpty(shown) Then shown = " "
+        tip.Show(shown, target, target.Width \ 2, target.Height)
     End Sub
 
     ''' <summary>

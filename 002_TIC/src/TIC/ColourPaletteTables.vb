@@ -19,47 +19,50 @@ Partial Public Class ColourPalette
     ''' for each picture level 0-63.
     ''' </summary>
     Shared Sub New()
-        LUT_GREYSCALE_WHITEHOT = makeTable(Function(i) Color.FromArgb(i, i, i))
-        LUT_GREYSCALE_BLACKHOT = makeTable(Function(i) Color.FromArgb(255 - i, 255 - i, 255 - i))
-        LUT_GREENSCALE_WHITEHOT = makeTable(Function(i) Color.FromArgb(0, i, 0))
+        For i As Integer = 0 To 255
+            setColour(LUT_GREYSCALE_WHITEHOT, i, Color.FromArgb(i, i, i))
+            setColour(LUT_GREYSCALE_BLACKHOT, i, Color.FromArgb(255 - i, 255 - i, 255 - i))
+            setColour(LUT_GREENSCALE_WHITEHOT, i, Color.FromArgb(0, i, 0))
 
-        ' Heat finders: a grey picture with its hot part in red (soft red: pink).
-        LUT_HEATFINDER_RED_WHITEHOT = makeTable(Function(i) heatFinder(i, i, False))
-        LUT_HEATFINDER_RED_BLACKHOT = makeTable(Function(i) heatFinder(i, 255 - i, False))
-        LUT_HEATFINDER_SOFTRED_WHITEHOT = makeTable(Function(i) heatFinder(i, i, True))
-        LUT_HEATFINDER_SOFTRED_BLACKHOT = makeTable(Function(i) heatFinder(i, 255 - i, True))
+            ' Heat finders: a grey picture with its hot part in red (soft red: pink).
+            setColour(LUT_HEATFINDER_RED_WHITEHOT, i, heatFinder(i, i, False))
+            setColour(LUT_HEATFINDER_RED_BLACKHOT, i, heatFinder(i, 255 - i, False))
+            setColour(LUT_HEATFINDER_SOFTRED_WHITEHOT, i, heatFinder(i, i, True))
+            setColour(LUT_HEATFINDER_SOFTRED_BLACKHOT, i, heatFinder(i, 255 - i, True))
 
-        ' Colour scales, cold to hot: half grey then colour; iron; rainbow; black-red-yellow-white.
-        LUT_HALFCOLOUR_WHITEHOT = makeTable(Function(i) gradient(i, New Integer() {0, 127, 128, 170, 212, 255}, _
-            New Color() {Color.Black, Color.FromArgb(127, 127, 127), Color.Blue, Color.Lime, Color.Yellow, Color.Red}))
-        LUT_FULLCOLOUR1_WHITEHOT = makeTable(Function(i) gradient(i, New Integer() {0, 64, 128, 192, 255}, _
-            New Color() {Color.Black, Color.FromArgb(40, 0, 140), Color.FromArgb(200, 0, 100), Color.FromArgb(255, 150, 0), Color.FromArgb(255, 255, 210)}))
-        LUT_FULLCOLOUR2_WHITEHOT = makeTable(Function(i) gradient(i, New Integer() {0, 64, 128, 192, 255}, _
-            New Color() {Color.Blue, Color.Cyan, Color.Lime, Color.Yellow, Color.Red}))
-        LUT_FULLCOLOUR3_WHITEHOT = makeTable(Function(i) gradient(i, New Integer() {0, 96, 192, 255}, _
-            New Color() {Color.Black, Color.Red, Color.Yellow, Color.White}))
+            ' Colour scales, cold to hot: half grey then colour; iron; rainbow; black-red-yellow-white.
+            setColour(LUT_HALFCOLOUR_WHITEHOT, i, gradient(i, New Integer() {0, 127, 128, 170, 212, 255}, _
+                New Color() {Color.Black, Color.FromArgb(127, 127, 127), Color.Blue, Color.Lime, Color.Yellow, Color.Red}))
+            setColour(LUT_FULLCOLOUR1_WHITEHOT, i, gradient(i, New Integer() {0, 64, 128, 192, 255}, _
+                New Color() {Color.Black, Color.FromArgb(40, 0, 140), Color.FromArgb(200, 0, 100), Color.FromArgb(255, 150, 0), Color.FromArgb(255, 255, 210)}))
+            setColour(LUT_FULLCOLOUR2_WHITEHOT, i, gradient(i, New Integer() {0, 64, 128, 192, 255}, _
+                New Color() {Color.Blue, Color.Cyan, Color.Lime, Color.Yellow, Color.Red}))
+            setColour(LUT_FULLCOLOUR3_WHITEHOT, i, gradient(i, New Integer() {0, 96, 192, 255}, _
+                New Color() {Color.Black, Color.Red, Color.Yellow, Color.White}))
 
-        ' Night seekers: a red or a green scale.
-        LUT_NIGHTSEEKER_RED_WHITEHOT = makeTable(Function(i) Color.FromArgb(i, 0, 0))
-        LUT_NIGHTSEEKER_RED_BLACKHOT = makeTable(Function(i) Color.FromArgb(255 - i, 0, 0))
-        LUT_NIGHTSEEKER_GREEN_WHITEHOT = makeTable(Function(i) Color.FromArgb(0, i, 0))
-        LUT_NIGHTSEEKER_GREEN_BLACKHOT = makeTable(Function(i) Color.FromArgb(0, 255 - i, 0))
+            ' Night seekers: a red or a green scale.
+            setColour(LUT_NIGHTSEEKER_RED_WHITEHOT, i, Color.FromArgb(i, 0, 0))
+            setColour(LUT_NIGHTSEEKER_RED_BLACKHOT, i, Color.FromArgb(255 - i, 0, 0))
+            setColour(LUT_NIGHTSEEKER_GREEN_WHITEHOT, i, Color.FromArgb(0, i, 0))
+            setColour(LUT_NIGHTSEEKER_GREEN_BLACKHOT, i, Color.FromArgb(0, 255 - i, 0))
+        Next
 
         ' Heat markers: a grey picture with the pixels of a hot temperature in red (soft red: pink).
         LUT_HEAMARKER_RED = makeHeatMarkerTable(False)
         LUT_HEATMARKER_SOFTRED = makeHeatMarkerTable(True)
     End Sub
 
-    Private Shared Function makeTable(ByVal colourOf As Func(Of Integer, Color)) As Integer()
-        Dim table(3 * 256 - 1) As Integer
-        For i As Integer = 0 To 255
-            Dim c As Color = colourOf(i)
-            table(3 * i) = c.B
-            table(3 * i + 1) = c.G
-            table(3 * i + 2) = c.R
-        Next
-        Return table
-    End Function
+    ''' <summary>
+    ''' Puts the colour of picture level i in a flat table, making the table at its first colour.
+    ''' </summary>
+    Private Shared Sub setColour(ByRef table() As Integer, ByVal i As Integer, ByVal c As Color)
+        If table Is Nothing Then
+            ReDim table(3 * 256 - 1)
+        End If
+        table(3 * i) = c.B
+        table(3 * i + 1) = c.G
+        table(3 * i + 2) = c.R
+    End Sub
 
     Private Shared Function heatFinder(ByVal level As Integer, ByVal grey As Integer, ByVal soft As Boolean) As Color
         If level < HOT_LEVEL Then

@@ -46,7 +46,8 @@ Public Class Notify
         End Get
         Set(ByVal Value As Boolean)
             If Value And trayIcon.Icon Is Nothing Then
-                trayIcon.Icon = If(GuiFactory.getInstance.Icon, SystemIcons.Application)
+                trayIcon.Icon = GuiFactory.getInstance.Icon
+                If trayIcon.Icon Is Nothing Then trayIcon.Icon = SystemIcons.Application
                 trayIcon.Text = Application.ProductName
             End If
             trayIcon.Visible = Value

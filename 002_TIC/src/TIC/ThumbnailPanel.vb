@@ -21,6 +21,10 @@ Public Class ThumbnailPanel
     Private firstPic As Integer
     Private lastPic As Integer
     ''' <summary>
+    ''' The range dialog of the last range download, made and shown on the window's thread.
+    ''' </summary>
+    Private rangeForm As frmImageDownloadRange
+    ''' <summary>
     ''' The last thumbnail built by a worker. It is written on the background thread and read by the
     ''' completion handler and GetImage.
     ''' </summary>
@@ -139,13 +143,7 @@ Public Class ThumbnailPanel
     '*
     Private Sub singleDownload(ByVal imgNum As Integer)
         language.load()
-        onWindowThread(Sub()
-                           GuiFactory.getInstance.EnableCameraFeatures(False, True)
-                           GuiFactory.getInstance.getCancelLink.Visible = False
-                           GuiFactory.getInstance.setCursor(Cursors.WaitCursor)
-
-                           GuiFactory.getInstance.getProgressBar.Visible = True
-                       End Sub)
+        onWindowThread(AddressOf showSingleDownload)
 
         '
         ' Added for single image transfer whilst connected - 
@@ -190,17 +188,8 @@ Public Class ThumbnailPanel
         ' Get total num pics
         numPics = Notify.TicCmdObj.getnumPics()
         ' The main window's controls and the range dialog belong to the window's thread.
-        onWindowThread(Sub()
-                           GuiFactory.getInstance.EnableCameraFeatures(False, True)
-                           ' Only range downloads show the cancel link; the single download hides it.
-                           GuiFactory.getInstance.getCancelLink.Visible = True
-                           GuiFactory.getInstance.setCursor(Cursors.WaitCursor)
-
-                           Form = New frmImageDownloadRange()
-                           Form.setMaxIamges = numPics
-                           Form.setCurrentImage = GuiFactory.getInstance.ImgNum.Value
-                           Form.ShowDialog()
-                       End Sub)
+        onWindowThread(AddressOf showRangeDialog)
+        Form = rangeForm
 
         firstPic = Form.getImageDownloadStart
         lastPic = Form.getImageDownloadEnd
@@ -217,7 +206,7 @@ Public Class ThumbnailPanel
         'No reason for there to be more than 100 images
         If (GuiFactory.getInstance.getThumbPanel.imageCount + numPics) > 100 Then
             Call Me.cancel(False)
-            onWindowThread(Sub() MsgBox(LocRM.GetString("CANVAS_ERR_MSG1") & vbCrLf & vbCrLf & LocRM.GetString("CANVAS_ERR_MSG2"), MsgBoxStyle.Critical, LocRM.GetString("CANVAS_ERROR_TITLE")))
+            onWindowThread(AddressOf showTooManyImages)
             Exit Sub
         End If
 
@@ -237,7 +226,7 @@ Public Class ThumbnailPanel
 
                 Notify.TicCmdObj.isDSPReady()
 
-                onWindowThread(Sub() GuiFactory.getInstance.getProgressBar.Visible = True)
+                onWindowThread(AddressOf showProgressBar)
 
                 image = New ImageThumbnail(Notify.TicCmdObj.getPicture(cnt), False)
 
@@ -288,6 +277,34 @@ Public Class ThumbnailPanel
         Else
             work()
         End If
+    End Sub
+
+    Private Sub showSingleDownload()
+        GuiFactory.getInstance.EnableCameraFeatures(False, True)
+        GuiFactory.getInstance.getCancelLink.Visible = False
+        GuiFactory.getInstance.setCursor(Cursors.WaitCursor)
+
+        GuiFactory.getInstance.getProgressBar.Visible = True
+    End Sub
+
+    Private Sub showRangeDialog()
+        GuiFactory.getInstance.EnableCameraFeatures(False, True)
+        ' Only range downloads show the cancel link; the single download hides it.
+        GuiFactory.getInstance.getCancelLink.Visible = True
+        GuiFactory.getInstance.setCursor(Cursors.WaitCursor)
+
+        rangeForm = New frmImageDownloadRange()
+        rangeForm.setMaxIamges = numPics
+        rangeForm.setCurrentImage = GuiFactory.getInstance.ImgNum.Value
+        rangeForm.ShowDialog()
+    End Sub
+
+    Private Sub showTooManyImages()
+        MsgBox(LocRM.GetString("CANVAS_ERR_MSG1") & vbCrLf & vbCrLf & LocRM.GetString("CANVAS_ERR_MSG2"), MsgBoxStyle.Critical, LocRM.GetString("CANVAS_ERROR_TITLE"))
+    End Sub
+
+    Private Sub showProgressBar()
+        GuiFactory.getInstance.getProgressBar.Visible = True
     End Sub
 
     '*

@@ -80,7 +80,7 @@ Public Class TicBuildStatus
     End Sub
 
     Private Sub writeByte(ByVal box As RichTextBox, ByVal name As String, ByVal value As Byte)
-        Dim bits As New List(Of String)
+        Dim bits As New ArrayList
         For bit As Integer = 0 To 7
             If (value And (1 << bit)) <> 0 Then
                 bits.Add(bit.ToString())
@@ -89,7 +89,7 @@ Public Class TicBuildStatus
         If bits.Count = 0 Then
             box.AppendText(name & ": none" & vbCrLf)
         Else
-            box.AppendText(name & ": 0x" & value.ToString("X2") & " (bits " & String.Join(", ", bits) & ")" & vbCrLf)
+            box.AppendText(name & ": 0x" & value.ToString("X2") & " (bits " & String.Join(", ", CType(bits.ToArray(GetType(String)), String())) & ")" & vbCrLf)
         End If
     End Sub
 

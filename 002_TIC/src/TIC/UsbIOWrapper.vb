@@ -45,7 +45,7 @@ Public Class UsbIOWrapper
     ''' <summary>
     ''' Bytes read from the connection and not used yet.
     ''' </summary>
-    Private received As New List(Of Byte)
+    Private received As New ArrayList
     Private ioLock As New Object
     Private uploadResult As Integer = NAK
 #End Region
@@ -259,7 +259,7 @@ Public Class UsbIOWrapper
                 Thread.Sleep(1)
             End If
         Loop
-        Dim result As Byte() = received.GetRange(0, n).ToArray()
+        Dim result As Byte() = CType(received.GetRange(0, n).ToArray(GetType(Byte)), Byte())
         received.RemoveRange(0, n)
         Return result
     End Function
@@ -274,13 +274,13 @@ Public Class UsbIOWrapper
             Exit Sub
         End If
         Dim bar As ProgressBar = GuiFactory.getInstance.getProgressBar
-        Dim advance As MethodInvoker = Sub() bar.Value = Math.Min(bar.Maximum, bar.Value + steps)
         If bar.InvokeRequired Then
-            bar.BeginInvoke(advance)
+            bar.BeginInvoke(New advanceProgressCallBack(AddressOf advanceProgress), New Object() {steps})
         Else
-            advance()
+            bar.Value = Math.Min(bar.Maximum, bar.Value + steps)
         End If
     End Sub
+    Private Delegate Sub advanceProgressCallBack(ByVal steps As Integer)
 #End Region
 
 End Class

@@ -70,8 +70,9 @@ Namespace TicControlLibrary
                     m_showingError = True
                 End If
                 BackColor = ERROR_COLOUR
-                rangeTip.SetToolTip(Me, "Out of range: " & limitText(m_lowerLimit) & " to " & limitText(m_upperLimit) & _
-                                    If(String.IsNullOrEmpty(m_units), "", " " & m_units))
+                Dim unitText As String = ""
+                If Not String.IsNullOrEmpty(m_units) Then unitText = " " & m_units
+                rangeTip.SetToolTip(Me, "Out of range: " & limitText(m_lowerLimit) & " to " & limitText(m_upperLimit) & unitText)
             ElseIf m_showingError Then
                 m_showingError = False
                 BackColor = m_normalBackColor
