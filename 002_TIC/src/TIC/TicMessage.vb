@@ -33,16 +33,20 @@ Public Class TicMessage
         frm.ClientSize = New Size(Math.Max(200, lbl.PreferredWidth + 24), lbl.PreferredHeight + 24)
 
         closeTimer.Interval = Math.Max(1, displayMs)
-        AddHandler closeTimer.Tick, Sub(sender As Object, e As EventArgs)
-                                        closeTimer.Stop()
-                                        closeTimer.Dispose()
-                                        ' Dispose, not Close: Mono ignores Close on this window
-                                        ' while a modal dialog is open, and the popup stays.
-                                        frm.Dispose()
-                                    End Sub
+        closeTimer.Tag = frm
+        AddHandler closeTimer.Tick, AddressOf closeTimer_Tick
         frm.Show()
         frm.Refresh()
         closeTimer.Start()
+    End Sub
+
+    Private Shared Sub closeTimer_Tick(ByVal sender As Object, ByVal e As EventArgs)
+        Dim closeTimer As Timer = CType(sender, Timer)
+        closeTimer.Stop()
+        ' Dispose, not Close: Mono ignores Close on this window while a modal dialog is open, and
+        ' the popup stays.
+        CType(closeTimer.Tag, Form).Dispose()
+        closeTimer.Dispose()
     End Sub
 
 End Class
