@@ -432,25 +432,21 @@ Public Class CameraJobsTests
                                  click(report, "mnuFileSaveAs")
                                  Assert.Contains(msg("StatusReportserialNum") & ",4321", File.ReadAllLines(csv))
 
-                                 If PrinterSettings.InstalledPrinters.Count = 0 Then
-                                     invoke(report, "printSelectedTab", part(report, "tabStatusInfo"), False)
-                                     Assert.Equal({msg("MsgBoxPrinterNotConnected")}, m.Messages.ToArray())
-                                 End If
-
-                                 ' A short page takes the status table over more than one page.
+                                 ' File > Print to the machine's printer (CUPS-PDF: each job a PDF in ~/PDF). A
+                                 ' short page takes the status table over more than one page; 20 pages end it.
                                  Dim document As PrintDocument = part(report, "prntStatusReportDocument")
                                  document.DefaultPageSettings.PaperSize = New PaperSize("short", 850, 500)
-                                 report.GetType().GetField("PrintC", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(report, New PrinterClass(document, part(report, "grdStatusInfo")))
                                  Dim pages As Integer = 0
-                                 Using sheet As New Bitmap(850, 500), paper As Graphics = Graphics.FromImage(sheet)
-                                     Dim page As PrintPageEventArgs
-                                     Do
-                                         page = New PrintPageEventArgs(paper, New Rectangle(100, 100, 650, 300), New Rectangle(0, 0, 850, 500), document.DefaultPageSettings)
-                                         raise(document, "OnPrintPage", page)
-                                         pages += 1
-                                     Loop While page.HasMorePages And pages < 10
-                                 End Using
-                                 Assert.InRange(pages, 2, 9)
+                                 AddHandler document.PrintPage, Sub(s, e)
+                                                                     pages += 1
+                                                                     e.HasMorePages = e.HasMorePages And pages < 20
+                                                                 End Sub
+                                 Dim jobs As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+                                 Dim before() As String = Directory.CreateDirectory(jobs).GetFiles().Select(Function(j) j.FullName).ToArray()
+                                 m.answer(Sub(f) press(f, "OK"))
+                                 click(report, "mnuFilePrint")
+                                 Assert.InRange(pages, 2, 19)
+                                 waitFor(Function() Directory.GetFiles(jobs).Except(before).Any(Function(j) File.ReadAllText(j).TrimEnd().EndsWith("%%EOF")))
                              End Using
                          End Sub)
         Finally

@@ -40,7 +40,7 @@ Public Class PrinterClass
             Return False
         End If
 
-        Dim pageBottom As Single = g.VisibleClipBounds.Bottom
+        Dim pageBottom As Single = m_document.DefaultPageSettings.PaperSize.Height - m_document.DefaultPageSettings.Margins.Bottom
         Dim font As Font = m_grid.Font
         Dim headerFont As New Font(font, FontStyle.Bold)
         Dim rowHeight As Single = font.GetHeight(g) + 2 * CELL_PADDING

@@ -1244,6 +1244,9 @@ Public Class frmStatusReport
         ' The PrintPage handler reads PrintC, so this assignment must come before Print and
         ' ShowDialog. A new PrinterClass is bound to the chosen grid for each job.
         PrintC = New PrinterClass(prntStatusReportDocument, reportGrid)
+        ' Mono's print dialog and preview leave their controllers on the document, which would send
+        ' a print to the preview and a preview to the printer.
+        prntStatusReportDocument.PrintController = New StandardPrintController
 
         Try
             If printPreview = False Then
