@@ -22,11 +22,11 @@ Public Class CalibrationParameters
 
     Public Sub refresh()
         Dim table As ArrayList = TicIICTypes.readTable(TicIICTypes.DSP.TIC1)
-        ShutterMotor = CInt(IIf((CInt(table(4)) And &H10) = &H10, 1, 0))
-        Dynamic_rate_one = CInt(table(5))
-        Dynamic_rate_two = CInt(table(6))
-        Dynamic_rate_three = CInt(table(7))
-        Dynamic_rate_four = CInt(table(8))
+        ShutterMotor = CInt(IIf((CInt(table(3)) And &H10) = &H10, 1, 0))
+        Dynamic_rate_one = CInt(table(4))
+        Dynamic_rate_two = CInt(table(5))
+        Dynamic_rate_three = CInt(table(6))
+        Dynamic_rate_four = CInt(table(7))
     End Sub
 
 End Class

@@ -1,3 +1,5 @@
+Imports Utilities.Conversion.DataType
+
 Namespace TIC
 ''' <summary>
 ''' The DSP's image processing settings and the camera's network settings, read from parameter
@@ -62,47 +64,47 @@ Public Class DSPParameters
 
     Public Sub refresh()
         Dim table As ArrayList = TicIICTypes.readTable(TicIICTypes.DSP.TIC3)
-        Mode0_upper_threshold = TicIICTypes.word(table, 0)
-        Mode1_upper_threshold = TicIICTypes.word(table, 2)
-        Mode2_upper_threshold = TicIICTypes.word(table, 4)
-        Mode2_return_threshold = TicIICTypes.word(table, 6)
-        Mode1_return_threshold = TicIICTypes.word(table, 8)
-        Mode0_return_threshold = TicIICTypes.word(table, 10)
-        Histogram_Range_High = CInt(table(13))
-        Histogram_Range_Low = CInt(table(14))
-        Saturated_Pixel_A = CInt(table(15))
-        Saturated_Pixel_B = CInt(table(16))
-        ZoneSize_A = CInt(table(17))
-        ZoneSize_B = CInt(table(18))
-        Min_Dynamic_Range = CInt(table(19))
-        Equalisation_Threshold = CInt(table(20))
-        CentreArea_indication = CInt(table(21))
-        SpotArea_indication = CInt(table(22))
-        Dim flags As Integer = CInt(table(23))
-        Use_correction_tables = (flags And 1) <> 0
-        Enable_dead_pixel_correction = (flags And 2) <> 0
-        Enable_range_optimisation = (flags And 4) <> 0
-        SpatialFilterEnabled = (flags And 8) <> 0
-        TemporalFilterEnabled = (flags And 16) <> 0
-        GammaFilterEnabled = (flags And 32) <> 0
-        Spatial_filter_mode_setting = CInt(table(24))
-        Temporal_filter_mode_setting = CInt(table(25))
-        Gamma_filter_mode_setting = CInt(table(26))
-        ColourTempParameterWord0 = TicIICTypes.word(table, 26)
-        ColourTempParameterWord1 = TicIICTypes.word(table, 28)
-        ColourTempParameterWord2 = TicIICTypes.word(table, 30)
-        ColourTempParameterWord3 = TicIICTypes.word(table, 32)
-        Mac_address_byte0_MSB = CInt(table(35))
-        Mac_address_byte1 = CInt(table(36))
-        Mac_address_byte2 = CInt(table(37))
-        Mac_address_byte3 = CInt(table(38))
-        Mac_address_byte4 = CInt(table(39))
-        Mac_address_byte5_LSB = CInt(table(40))
-        IP_address_byte0_MSB = CInt(table(41))
-        IP_address_byte1 = CInt(table(42))
-        IP_address_byte2 = CInt(table(43))
-        IP_address_byte3_LSB = CInt(table(44))
-        MPEG4StreamingVideo = CInt(table(45)) <> 0
+        Mode0_upper_threshold = unsignedWordToInt(table(0), table(1))
+        Mode1_upper_threshold = unsignedWordToInt(table(2), table(3))
+        Mode2_upper_threshold = unsignedWordToInt(table(4), table(5))
+        Mode2_return_threshold = unsignedWordToInt(table(6), table(7))
+        Mode1_return_threshold = unsignedWordToInt(table(8), table(9))
+        Mode0_return_threshold = unsignedWordToInt(table(10), table(11))
+        Histogram_Range_High = CInt(table(12))
+        Histogram_Range_Low = CInt(table(13))
+        Saturated_Pixel_A = CInt(table(14))
+        Saturated_Pixel_B = CInt(table(15))
+        ZoneSize_A = CInt(table(16))
+        ZoneSize_B = CInt(table(17))
+        Min_Dynamic_Range = CInt(table(18))
+        Equalisation_Threshold = CInt(table(19))
+        CentreArea_indication = CInt(table(20))
+        SpotArea_indication = CInt(table(21))
+        Dim flags As Integer = CInt(table(22))
+        Use_correction_tables = getBitFromByte(flags, 0)
+        Enable_dead_pixel_correction = getBitFromByte(flags, 1)
+        Enable_range_optimisation = getBitFromByte(flags, 2)
+        SpatialFilterEnabled = getBitFromByte(flags, 3)
+        TemporalFilterEnabled = getBitFromByte(flags, 4)
+        GammaFilterEnabled = getBitFromByte(flags, 5)
+        Spatial_filter_mode_setting = CInt(table(23))
+        Temporal_filter_mode_setting = CInt(table(24))
+        Gamma_filter_mode_setting = CInt(table(25))
+        ColourTempParameterWord0 = unsignedWordToInt(table(26), table(27))
+        ColourTempParameterWord1 = unsignedWordToInt(table(28), table(29))
+        ColourTempParameterWord2 = unsignedWordToInt(table(30), table(31))
+        ColourTempParameterWord3 = unsignedWordToInt(table(32), table(33))
+        Mac_address_byte0_MSB = CInt(table(34))
+        Mac_address_byte1 = CInt(table(35))
+        Mac_address_byte2 = CInt(table(36))
+        Mac_address_byte3 = CInt(table(37))
+        Mac_address_byte4 = CInt(table(38))
+        Mac_address_byte5_LSB = CInt(table(39))
+        IP_address_byte0_MSB = CInt(table(40))
+        IP_address_byte1 = CInt(table(41))
+        IP_address_byte2 = CInt(table(42))
+        IP_address_byte3_LSB = CInt(table(43))
+        MPEG4StreamingVideo = CInt(table(44)) <> 0
     End Sub
 
 End Class

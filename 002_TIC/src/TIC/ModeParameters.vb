@@ -1,3 +1,5 @@
+Imports Utilities.Conversion.DataType
+
 Namespace TIC
 ''' <summary>
 ''' The camera's current mode and the sensor settings of each mode, read from parameter table
@@ -35,21 +37,21 @@ Public Class ModeParameters
 
     Public Sub refresh()
         Dim table As ArrayList = TicIICTypes.readTable(TicIICTypes.DSP.TIC2)
-        Vfid_mode0 = TicIICTypes.word(table, 0)
-        Vskimming_mode0 = TicIICTypes.word(table, 2)
-        Vfid_mode1 = TicIICTypes.word(table, 4)
-        Vskimming_mode1 = TicIICTypes.word(table, 6)
-        Vfid_mode2 = TicIICTypes.word(table, 8)
-        Vskimming_mode2 = TicIICTypes.word(table, 10)
-        Vfid_mode3 = TicIICTypes.word(table, 12)
-        Vskimming_mode3 = TicIICTypes.word(table, 14)
-        Dim integration As Integer = CInt(table(17))
-        Long_integration_mode_0 = (integration And 1) <> 0
-        Long_integration_mode_1 = (integration And 2) <> 0
-        Long_integration_mode_2 = (integration And 4) <> 0
-        Long_integration_mode_3 = (integration And 8) <> 0
-        Sensitivity_mode_auto = CInt(table(18)) <> 0
-        Peltier_set_point = TicIICTypes.word(table, 19)
+        Vfid_mode0 = unsignedWordToInt(table(0), table(1))
+        Vskimming_mode0 = unsignedWordToInt(table(2), table(3))
+        Vfid_mode1 = unsignedWordToInt(table(4), table(5))
+        Vskimming_mode1 = unsignedWordToInt(table(6), table(7))
+        Vfid_mode2 = unsignedWordToInt(table(8), table(9))
+        Vskimming_mode2 = unsignedWordToInt(table(10), table(11))
+        Vfid_mode3 = unsignedWordToInt(table(12), table(13))
+        Vskimming_mode3 = unsignedWordToInt(table(14), table(15))
+        Dim integration As Integer = CInt(table(16))
+        Long_integration_mode_0 = getBitFromByte(integration, 0)
+        Long_integration_mode_1 = getBitFromByte(integration, 1)
+        Long_integration_mode_2 = getBitFromByte(integration, 2)
+        Long_integration_mode_3 = getBitFromByte(integration, 3)
+        Sensitivity_mode_auto = CInt(table(17)) <> 0
+        Peltier_set_point = unsignedWordToInt(table(19), table(20))
 
         CurrentMode = Notify.TicCmdObj.getBuildStatus().currentMode
     End Sub

@@ -22,7 +22,7 @@ Public Class PixelCorrection
         Dim table As DataTable = newTable("Kill Pixel Table")
         Dim data As ArrayList = cmd.getKilledPixels()
         For i As Integer = 0 To data.Count \ 3 - 1
-            table.Rows.Add(i + 1, CInt(data(3 * i)), CInt(data(3 * i + 1)) * 256 + CInt(data(3 * i + 2)))
+            table.Rows.Add(i + 1, CInt(data(3 * i)), Utilities.Conversion.DataType.unsignedWordToInt(data(3 * i + 1), data(3 * i + 2)))
         Next
         Return table
     End Function

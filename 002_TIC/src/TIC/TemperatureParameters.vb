@@ -1,3 +1,5 @@
+Imports Utilities.Conversion.DataType
+
 Namespace TIC
 ''' <summary>
 ''' The camera's temperatures (command 11) and temperature control settings, read from parameter
@@ -37,28 +39,28 @@ Public Class TemperatureParameters
 
     Public Sub refresh()
         Dim temps As ArrayList = Notify.TicCmdObj.getAllTemperatures()
-        AmbientTemp = Utilities.Conversion.DataType.signedWordToInt(CByte(temps(0)), CByte(temps(1)))
+        AmbientTemp = signedWordToInt(CByte(temps(0)), CByte(temps(1)))
         SensorTemp = Utilities.Conversion.Temperature.tempOffsetToInt(CByte(temps(2)))
         LensTemp = Utilities.Conversion.Temperature.tempOffsetToInt(CByte(temps(3)))
         HeatsinkTemp = Utilities.Conversion.Temperature.tempOffsetToInt(CByte(temps(4)))
-        SpotTemp = Utilities.Conversion.DataType.signedWordToInt(CByte(temps(5)), CByte(temps(6)))
+        SpotTemp = signedWordToInt(CByte(temps(5)), CByte(temps(6)))
         Calibration_Temp = Utilities.Conversion.Temperature.tempOffsetToInt(CByte(temps(7)))
 
         Dim table As ArrayList = TicIICTypes.readTable(TicIICTypes.DSP.TIC4)
-        Peltier_on = CInt(table(1)) <> 0
-        Peltier_too_hot_temp = Utilities.Conversion.Temperature.tempOffsetToInt(CByte(table(2)))
-        Heatsink_too_hot_temp = CInt(table(3))
-        Ulis_30deg_ref_val = TicIICTypes.word(table, 3)
-        HumidityWarningThreshold = CInt(table(6))
-        HumidityResetThreshold = CInt(table(7))
-        Dim status As Integer = CInt(table(8))
-        isPowerDown = (status And 1) <> 0
-        isDisplayWarning = (status And 2) <> 0
-        isDisplayThermometer = (status And 4) <> 0
+        Peltier_on = CInt(table(0)) <> 0
+        Peltier_too_hot_temp = Utilities.Conversion.Temperature.tempOffsetToInt(CByte(table(1)))
+        Heatsink_too_hot_temp = CInt(table(2))
+        Ulis_30deg_ref_val = unsignedWordToInt(table(3), table(4))
+        HumidityWarningThreshold = CInt(table(5))
+        HumidityResetThreshold = CInt(table(6))
+        Dim status As Integer = CInt(table(7))
+        isPowerDown = getBitFromByte(status, 0)
+        isDisplayWarning = getBitFromByte(status, 1)
+        isDisplayThermometer = getBitFromByte(status, 2)
 
         table = TicIICTypes.readTable(TicIICTypes.DSP.TIC1)
-        Target_temp_first_point = CInt(table(1))
-        Target_temp_second_point = CInt(table(2))
+        Target_temp_first_point = CInt(table(0))
+        Target_temp_second_point = CInt(table(1))
     End Sub
 
 End Class

@@ -1,3 +1,5 @@
+Imports Utilities.Conversion.DataType
+
 Namespace TIC
 ''' <summary>
 ''' The camera's build status, as TicCommands.getBuildStatus reads it (command 1): code versions
@@ -52,13 +54,13 @@ Public Class TicBuildStatus
 
     Public ReadOnly Property DspPollingActive() As Boolean
         Get
-            Return (InternalFlags And 1) = 0
+            Return Not getBitFromByte(InternalFlags, 0)
         End Get
     End Property
 
     Public ReadOnly Property DspAutoReset() As Boolean
         Get
-            Return (InternalFlags And 2) = 0
+            Return Not getBitFromByte(InternalFlags, 1)
         End Get
     End Property
 
@@ -82,7 +84,7 @@ Public Class TicBuildStatus
     Private Sub writeByte(ByVal box As RichTextBox, ByVal name As String, ByVal value As Byte)
         Dim bits As New ArrayList
         For bit As Integer = 0 To 7
-            If (value And (1 << bit)) <> 0 Then
+            If getBitFromByte(value, bit) Then
                 bits.Add(bit.ToString())
             End If
         Next

@@ -18,21 +18,14 @@ Public Class TicIICTypes
     End Enum
 
     ''' <summary>
-    ''' Reads a table; the reply's entry 0 is the table number ("group name"), so entry i of the
-    ''' table is item i + 1 of the list returned.
+    ''' Reads a table without the reply's first byte, the table number ("group name"), so item i of
+    ''' the list returned is entry i of the table.
     ''' </summary>
     Friend Shared Function readTable(ByVal table As DSP) As ArrayList
         Dim list As New ArrayList
         Notify.TicCmdObj.getParameterTable(table, list)
+        list.RemoveAt(0)
         Return list
-    End Function
-
-    ''' <summary>
-    ''' The 16-bit value (high byte first) at table entries i and i + 1 of a list read by
-    ''' readTable.
-    ''' </summary>
-    Friend Shared Function word(ByVal list As ArrayList, ByVal i As Integer) As Integer
-        Return CInt(list(i + 1)) * 256 + CInt(list(i + 2))
     End Function
 
 End Class
