@@ -106,8 +106,8 @@ Public Class frmEEPROM
     ''' Shows the IDs the bridge holds and picks the model they belong to, if any.
     ''' </summary>
     Private Sub readIDs()
-        lblVID.Text = conn.eepromGetVendorID
-        lblPID.Text = conn.eepromGetProductID
+        lblVID.Text = Eeprom.VID
+        lblPID.Text = Eeprom.PID
         If lblVID.Text = USB_DEVICE_VID Then
             cmbModel.SelectedIndex = Array.IndexOf(modelPIDs, lblPID.Text)
         End If
