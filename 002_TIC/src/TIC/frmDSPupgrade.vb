@@ -130,7 +130,7 @@ Public Class frmDSPupgrade
         End Try
 
         ' returnedStatus holds the reply's payload, then the ACK or NAK that came with it.
-        Return returnedStatus.Count >= 2 AndAlso returnedStatus(0) = DSP_BLOCK_STORED _
+        Return returnedStatus(0) = DSP_BLOCK_STORED _
             AndAlso returnedStatus(returnedStatus.Count - 1) = ACK_CHARACTER
     End Function
 
