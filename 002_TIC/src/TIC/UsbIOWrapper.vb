@@ -27,8 +27,6 @@ Namespace TIC
 Public Class UsbIOWrapper
 
 #Region "Constants"
-    Private Const ACK As Byte = &H6
-    Private Const NAK As Byte = &H15
     Private Const HEADER_LENGTH As Integer = 6
     Private Const FOOTER_LENGTH As Integer = 3
     Private Const PARITY_LENGTH As Integer = 2
@@ -47,7 +45,7 @@ Public Class UsbIOWrapper
     ''' </summary>
     Private received As New ArrayList
     Private ioLock As New Object
-    Private uploadResult As Integer = NAK
+    Private uploadResult As Integer = NAK_CHARACTER
 #End Region
 
     Public Sub New(ByVal connection As UsbConnection)
@@ -63,18 +61,17 @@ Public Class UsbIOWrapper
     ''' </summary>
     Public Sub writeRead(ByVal writePayload As ArrayList, ByRef readPayload As ArrayList, ByVal patience As Integer, ByVal bulk As Boolean, ByVal count As Integer)
         SyncLock ioLock
-            Dim type As Byte = toByte(writePayload(0))
+            Dim type As Byte = CByte(writePayload(0))
             Dim frame As New ArrayList
             For i As Integer = 1 To writePayload.Count - 1
-                frame.Add(toByte(writePayload(i)))
+                frame.Add(CByte(writePayload(i)))
             Next
             addRS232Header(type, frame)
             addRS232Footer(frame)
             addParity(frame)
 
             ' A reply left over from an earlier failed call must not be taken for this one.
-            received.Clear()
-            connection.flushReadBuffer()
+            discard()
             readPayload.Clear()
             connection.writeData(frame)
 
@@ -95,9 +92,9 @@ Public Class UsbIOWrapper
     Public Sub readData(ByRef payload As ArrayList, ByVal type As Integer, ByVal bulk As Boolean, ByVal count As Integer)
         SyncLock ioLock
             payload.Clear()
-            uploadResult = NAK
+            uploadResult = NAK_CHARACTER
             waitForAck(UPLOAD_PATIENCE)
-            uploadResult = ACK
+            uploadResult = ACK_CHARACTER
             readFrame(payload, CByte(type), UPLOAD_PATIENCE)
         End SyncLock
     End Sub
@@ -109,7 +106,7 @@ Public Class UsbIOWrapper
         SyncLock ioLock
             Dim data As New ArrayList
             For Each item As Object In payload
-                data.Add(toByte(item))
+                data.Add(CByte(item))
             Next
             bytesWritten = 0
             If data.Count > 0 Then
@@ -127,8 +124,7 @@ Public Class UsbIOWrapper
 
     Public Sub flushReadBuffer()
         SyncLock ioLock
-            received.Clear()
-            connection.flushReadBuffer()
+            discard()
         End SyncLock
     End Sub
 
@@ -160,21 +156,14 @@ Public Class UsbIOWrapper
         dataList.Add(CByte(x))
         dataList.Add(CByte(255 - x))
     End Sub
-
-    ''' <summary>
-    ''' A list item as the code's values convert to Byte: True gives 255, False 0.
-    ''' </summary>
-    Private Function toByte(ByVal item As Object) As Byte
-        Return CByte(item)
-    End Function
 #End Region
 
 #Region "Reading"
     Private Sub waitForAck(ByVal patience As Integer)
         Dim answer As Byte = take(1, patience)(0)
-        If answer = NAK Then
+        If answer = NAK_CHARACTER Then
             Throw New ValmeRixException(ValmeRixException.Reason.NAK_RECEIVED)
-        ElseIf answer <> ACK Then
+        ElseIf answer <> ACK_CHARACTER Then
             discard()
             Throw New ValmeRixException(ValmeRixException.Reason.INCORRECT_HEADER_RECEIVED)
         End If
@@ -248,9 +237,7 @@ Public Class UsbIOWrapper
             If connection.getReadQueueLength() > 0 Then
                 Dim chunk As New ArrayList
                 connection.readData(chunk)
-                For Each b As Object In chunk
-                    received.Add(CByte(b))
-                Next
+                received.AddRange(chunk)
                 idle.Restart()
             ElseIf idle.ElapsedMilliseconds >= patience * 1000 Then
                 discard()
