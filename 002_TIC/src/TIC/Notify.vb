@@ -47,7 +47,6 @@ Public Class Notify
         Set(ByVal Value As Boolean)
             If Value And trayIcon.Icon Is Nothing Then
                 trayIcon.Icon = GuiFactory.getInstance.Icon
-                If trayIcon.Icon Is Nothing Then trayIcon.Icon = SystemIcons.Application
                 trayIcon.Text = Application.ProductName
             End If
             trayIcon.Visible = Value
@@ -161,7 +160,7 @@ Public Class Notify
             open()
         Else
             closeLink()
-            showConnection("Camera disconnected")
+            showConnection(frmConnect.CAMERA_DISCONNECTED)
         End If
     End Sub
 
