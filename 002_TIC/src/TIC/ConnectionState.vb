@@ -12,16 +12,7 @@ Public Class ConnectionState
         problem
     End Enum
 
-    Private Shared m_state As State = State.disconnected
-
-    Public Shared Property CurrentState() As State
-        Get
-            Return m_state
-        End Get
-        Set(ByVal Value As State)
-            m_state = Value
-        End Set
-    End Property
+    Public Shared CurrentState As State = State.disconnected
 
 End Class
 End Namespace

@@ -14,27 +14,18 @@ Public Class Language
         GERMAN
     End Enum
 
-    Private m_chosen As supportedLanguages = supportedLanguages.ENGLISH
-
-    Public Property chosenLanguage() As supportedLanguages
-        Get
-            Return m_chosen
-        End Get
-        Set(ByVal Value As supportedLanguages)
-            m_chosen = Value
-        End Set
-    End Property
+    Public chosenLanguage As supportedLanguages = supportedLanguages.ENGLISH
 
     Public Sub save()
-        SaveSetting("TIC", "Settings", "Language", m_chosen.ToString())
+        SaveSetting("TIC", "Settings", "Language", chosenLanguage.ToString())
     End Sub
 
     Public Sub load()
         Dim saved As String = GetSetting("TIC", "Settings", "Language", supportedLanguages.ENGLISH.ToString())
-        If Not [Enum].TryParse(saved, m_chosen) Then
-            m_chosen = supportedLanguages.ENGLISH
+        If Not [Enum].TryParse(saved, chosenLanguage) Then
+            chosenLanguage = supportedLanguages.ENGLISH
         End If
-        Select Case m_chosen
+        Select Case chosenLanguage
             Case supportedLanguages.FRENCH
                 Thread.CurrentThread.CurrentUICulture = New CultureInfo("fr-FR")
             Case supportedLanguages.GERMAN
