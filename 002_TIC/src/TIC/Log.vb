@@ -47,7 +47,7 @@ Public Class Log
     ''' Marks the start of a camera command in the log.
     ''' </summary>
     Public Shared Sub writeHeader(ByVal text As String)
-        append(DateTime.Now.ToString("HH:mm:ss.fff") & "  ---- " & text & " ----")
+        write("---- " & text & " ----")
     End Sub
 
     Private Shared Sub append(ByVal line As String)

@@ -1,7 +1,7 @@
 Namespace TIC
 ''' <summary>
 ''' Hosts a control (label, progress bar, link) over one panel of a status bar, inside the given
-''' margin, and keeps it there when the bar or its panels change size.
+''' margin, and keeps it there when the bar changes size.
 ''' </summary>
 Public Class StatusBarChild
 
@@ -17,7 +17,6 @@ Public Class StatusBarChild
         Me.margin = margin
         bar.Controls.Add(child)
         AddHandler bar.Resize, AddressOf place
-        AddHandler bar.PanelClick, AddressOf place
         place(Nothing, Nothing)
     End Sub
 

@@ -32,7 +32,7 @@ Public Class TicMessage
         frm.StartPosition = FormStartPosition.CenterScreen
         frm.ClientSize = New Size(Math.Max(200, lbl.PreferredWidth + 24), lbl.PreferredHeight + 24)
 
-        closeTimer.Interval = Math.Max(1, displayMs)
+        closeTimer.Interval = displayMs
         closeTimer.Tag = frm
         AddHandler closeTimer.Tick, AddressOf closeTimer_Tick
         frm.Show()
