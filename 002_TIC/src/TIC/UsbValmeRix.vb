@@ -394,7 +394,7 @@ Public Class UsbValmeRix
             dataStore.Add(rxBuffer(i))
         Next i
 
-        For i = 0 To UBound(rxBuffer) Step 1
+        For i = 0 To dataStore.Count - 1 Step 1
             readCount += 1 ' not used. the read count that comes direct from the USB device
             rxBuffer(i) = dataStore(i)
         Next
