@@ -271,12 +271,7 @@ Public Class ThumbnailPanel
     ''' (the menu bar first) when another thread does.
     ''' </summary>
     Private Sub onWindowThread(ByVal work As MethodInvoker)
-        Dim window As gui = GuiFactory.getInstance
-        If window.InvokeRequired Then
-            window.Invoke(work)
-        Else
-            work()
-        End If
+        GuiFactory.getInstance.Invoke(work)
     End Sub
 
     Private Sub showSingleDownload()
