@@ -35,10 +35,11 @@ Public Class PrinterClass
     ''' rows are left for another page.
     ''' </summary>
     Public Function Print(ByVal g As Graphics, ByRef x As Single, ByRef y As Single) As Boolean
-        Dim view As DataView = getView()
-        If view Is Nothing Then
+        ' The report binds each grid it fills to a DataView; a grid it could not fill has no rows.
+        If Not TypeOf m_grid.DataSource Is DataView Then
             Return False
         End If
+        Dim view As DataView = CType(m_grid.DataSource, DataView)
 
         Dim pageBottom As Single = m_document.DefaultPageSettings.PaperSize.Height - m_document.DefaultPageSettings.Margins.Bottom
         Dim font As Font = m_grid.Font
@@ -69,18 +70,6 @@ Public Class PrinterClass
         Loop
 
         Return False
-    End Function
-
-    ''' <summary>
-    ''' The rows as the grid shows them: its DataView, or the default view of its DataTable.
-    ''' </summary>
-    Private Function getView() As DataView
-        If TypeOf m_grid.DataSource Is DataView Then
-            Return CType(m_grid.DataSource, DataView)
-        ElseIf TypeOf m_grid.DataSource Is DataTable Then
-            Return CType(m_grid.DataSource, DataTable).DefaultView
-        End If
-        Return Nothing
     End Function
 
     ''' <summary>
