@@ -31,12 +31,11 @@ Public Class frmCustomMsgBox
         ' Stays empty unless Yes or No is clicked.
         m_btnPressed = ""
 
-        filename = Environment.ExpandEnvironmentVariables("%SystemRoot%\system32\user32.dll")
+        filename = "%SystemRoot%\system32\user32.dll"
         ' Where the system has no shell32.dll or no such icon, the standard warning icon is shown.
         Try
             ExtractIconEx(filename, 1, largeIcon, smallIcon, 1)
         Catch ex As DllNotFoundException
-        Catch ex As EntryPointNotFoundException
         End Try
 
         If largeIcon <> IntPtr.Zero Then
