@@ -55,10 +55,13 @@ typedef struct {
 
 typedef struct { u8 pic[W * H]; time_t when; int spot, ambient, gain, serial; } picture_t;
 
+/* A baud table entry in the layout of UsbValmeRix.baudConfig: UInt16, UInt16, Byte, Int32. */
+typedef struct { unsigned short gen, reload; u8 pre; int rate; } baud_t;
+
 static struct {
     int present, opened, cp_opened, kind;           /* kind 0 none, 1 programmed, 2 blank */
     int vid, pid;
-    struct { unsigned short gen, reload; u8 pre; int rate; } baud[32];
+    baud_t baud[32];
     int baudrate;
     u8 *rx; size_t rxlen, rxcap;                     /* bytes waiting for the PC */
     u8 *in; size_t inlen, incap;                     /* bytes the camera has not parsed yet */
@@ -220,7 +223,7 @@ static int sensorFlags(void)
     return (HEATSINK >= t3[2] ? 1 : 0) | (HUMIDITY >= t3[5] ? 2 : 0) | (SENSOR + 50 >= t3[1] ? 4 : 0);
 }
 
-static int tableLen(int t) { static const int n[4] = {8, 31, 45, 8}; return t >= 0 && t < 4 ? n[t] : 0; }
+static int tableLen(int t) { static const int n[4] = {8, 31, 45, 8}; return n[t]; }
 static u8 *table(settings_t *s, int t) { u8 *p[4] = {s->t0, s->t1, s->t2, s->t3}; return p[t]; }
 
 /* Ranges the camera accepts; a set command with a value outside them is NAKed. */
@@ -510,7 +513,7 @@ static void command(int type, const u8 *p, int n)
         b[3] = bcd(t.tm_mday); b[4] = bcd(t.tm_mon + 1); b[5] = bcd(t.tm_year % 100);
         reply(52, b, 6); return;
     }
-    case 53: NEED(2); RANGE(get16(p) <= 65535); s->serial = get16(p); OK(); return;
+    case 53: NEED(2); s->serial = get16(p); OK(); return;
     case 54: NEED(2); memcpy(b, s->t3, 8); b[5] = p[0]; b[6] = p[1]; RANGE(commit(3, b)); OK(); return;
     case 55: statusReport(); return;
     case 56: cam.runStart = time(NULL); OK(); return;
@@ -687,27 +690,6 @@ int CP210x_SetPid(int h, unsigned short pid) { CP_HANDLE(h); cam.pid = pid; retu
 /* The bridge restarts with its programmed IDs and comes back at once. */
 int CP210x_Reset(int h) { CP_HANDLE(h); cam.rxlen = cam.inlen = 0; return SI_OK; }
 
-/* The 32-entry table in the layout of UsbValmeRix.baudConfig: UInt16, UInt16, Byte, Int32. */
-typedef struct { unsigned short gen, reload; u8 pre; int rate; } baud_t;
-
-int CP210x_GetBaudRateConfig(int h, baud_t *cfg)
-{
-    int i;
-    CP_HANDLE(h);
-    for (i = 0; i < 32; i++) {
-        cfg[i].gen = cam.baud[i].gen; cfg[i].reload = cam.baud[i].reload;
-        cfg[i].pre = cam.baud[i].pre; cfg[i].rate = cam.baud[i].rate;
-    }
-    return SI_OK;
-}
-
-int CP210x_SetBaudRateConfig(int h, const baud_t *cfg)
-{
-    int i;
-    CP_HANDLE(h);
-    for (i = 0; i < 32; i++) {
-        cam.baud[i].gen = cfg[i].gen; cam.baud[i].reload = cfg[i].reload;
-        cam.baud[i].pre = cfg[i].pre; cam.baud[i].rate = cfg[i].rate;
-    }
-    return SI_OK;
-}
+/* The 32-entry table, read and written whole. */
+int CP210x_GetBaudRateConfig(int h, baud_t *cfg) { CP_HANDLE(h); memcpy(cfg, cam.baud, sizeof cam.baud); return SI_OK; }
+int CP210x_SetBaudRateConfig(int h, const baud_t *cfg) { CP_HANDLE(h); memcpy(cam.baud, cfg, sizeof cam.baud); return SI_OK; }
