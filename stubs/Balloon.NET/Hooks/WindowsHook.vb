@@ -3,7 +3,6 @@
 ' is a WinForms message filter on the thread that creates it, and a mouse click or key press there
 ' closes the open balloon (BalloonHelp). Only the members the program uses.
 Imports System.ComponentModel
-Imports System.Threading
 Imports System.Windows.Forms
 
 Namespace Hooks
@@ -36,7 +35,8 @@ Namespace Hooks
         End Sub
 
         ''' <summary>
-        ''' The managed thread whose input is watched; 0 is the thread that created the hook.
+        ''' Kept for the designer, which sets 0: a message filter sees only the input of the thread
+        ''' that created it.
         ''' </summary>
         Public Property ThreadID() As Integer
             Get
@@ -50,9 +50,7 @@ Namespace Hooks
         Public Function PreFilterMessage(ByRef m As Message) As Boolean Implements IMessageFilter.PreFilterMessage
             Select Case m.Msg
                 Case WM_KEYDOWN, WM_SYSKEYDOWN, WM_LBUTTONDOWN, WM_RBUTTONDOWN, WM_MBUTTONDOWN, WM_NCLBUTTONDOWN
-                    If m_threadID = 0 OrElse m_threadID = Thread.CurrentThread.ManagedThreadId Then
-                        BalloonHelp.closeOpenBalloon()
-                    End If
+                    BalloonHelp.closeOpenBalloon()
             End Select
             ' The input goes on to its window as usual.
             Return False
