@@ -1,4 +1,3 @@
-Imports System.Collections
 Imports Utilities.Conversion
 Imports Utilities.Network
 
