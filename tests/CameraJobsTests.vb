@@ -1,7 +1,6 @@
 Imports System.Drawing.Imaging
 Imports System.Drawing.Printing
 Imports System.IO
-Imports System.Reflection
 Imports System.Threading
 Imports TIC
 Imports Utilities.TicBuild
@@ -46,8 +45,8 @@ Public Class CameraJobsTests
                 If f.Modal AndAlso Not handled.Contains(f) Then
                     handled.Add(f)
                     Captions.Add(f.Text)
-                    Dim text As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-                    If text IsNot Nothing Then Messages.Add(CStr(text.GetValue(f)))
+                    Dim text As Object = part(f, "msgbox_text")
+                    If text IsNot Nothing Then Messages.Add(CStr(text))
                     If answers.Count = 0 Then
                         f.DialogResult = DialogResult.Cancel
                     Else
@@ -82,37 +81,8 @@ Public Class CameraJobsTests
         If TypeOf target Is MenuItem Then
             CType(target, MenuItem).PerformClick()
         Else
-            raise(target, "OnClick", EventArgs.Empty)
+            invoke(target, "OnClick", EventArgs.Empty)
         End If
-    End Sub
-
-    Private Shared Sub raise(ByVal target As Object, ByVal method As String, ByVal args As Object)
-        invoke(target, method, args)
-    End Sub
-
-    Private Shared Function invoke(ByVal target As Object, ByVal method As String, ByVal ParamArray args() As Object) As Object
-        Dim m As MethodInfo = target.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance)
-        Return m.Invoke(target, args)
-    End Function
-
-    Private Shared Sub press(ByVal f As Form, ByVal caption As String)
-        For Each b As Button In f.Controls.OfType(Of Button)()
-            If b.Text.Replace("&", "") = caption Then
-                b.PerformClick()
-                Return
-            End If
-        Next
-        Throw New InvalidOperationException("No button " & caption & " on " & f.Text)
-    End Sub
-
-    ''' <summary>
-    ''' Chooses a file in the open file dialog (Mono's own: its folder and name, then Open/Save).
-    ''' </summary>
-    Private Shared Sub chooseFile(ByVal f As Form, ByVal file As String)
-        Dim flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
-        Dim dialog As Object = f.GetType().GetField("owner", flags).GetValue(f)
-        GetType(FileDialog).GetMethod("SetFileAndDirectory", flags).Invoke(dialog, New Object() {file})
-        CType(GetType(FileDialog).GetField("openSaveButton", flags).GetValue(dialog), Button).PerformClick()
     End Sub
 
     ''' <summary>
@@ -388,7 +358,7 @@ Public Class CameraJobsTests
                                               Notify.TicCmdObj.getPicture(1).save(tic)
                                               Dim captured As Image = picture.Image
                                               Dim drop As New DataObject(DataFormats.FileDrop, New String() {tic})
-                                              raise(picture, "OnDragDrop", New DragEventArgs(drop, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
+                                              invoke(picture, "OnDragDrop", New DragEventArgs(drop, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
                                               Assert.NotSame(captured, picture.Image)
                                               f.Close()
                                           End Sub)

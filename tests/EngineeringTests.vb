@@ -66,7 +66,7 @@ Public Class EngineeringTests
                          AddHandler answerTimer.Tick, AddressOf answer
                          AddHandler start.Tick, Sub()
                                                     start.Stop()
-                                                    form = CType(GetType(gui).GetField("frmEngineering", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(g), frmEngineering)
+                                                    form = CType(part(g, "frmEngineering"), frmEngineering)
                                                     Try
                                                         job()
                                                         If form.Visible Then menu("MenuItem2")
@@ -106,13 +106,6 @@ Public Class EngineeringTests
         ctl(Of NumericUpDown)(spinner).Value = value
     End Sub
 
-    ''' <summary>
-    ''' Raises a control's event as the user's mouse or click would (OnMouseUp, OnClick ...).
-    ''' </summary>
-    Private Shared Sub raise(ByVal target As Control, ByVal handler As String, ByVal e As EventArgs)
-        target.GetType().GetMethod(handler, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(target, New Object() {e})
-    End Sub
-
     Private Sub showTab(ByVal tab As String)
         ctl(Of TabControl)("engineeringTab").SelectedTab = ctl(Of TabPage)(tab)
     End Sub
@@ -148,11 +141,10 @@ Public Class EngineeringTests
     Private Sub answer(ByVal sender As Object, ByVal e As EventArgs)
         Dim dialog As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Modal AndAlso f.Visible AndAlso Not TypeOf f Is frmEngineering)
         If dialog Is Nothing Then Exit Sub
-        Dim text As FieldInfo = dialog.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
-        seen.Add(If(text Is Nothing, dialog.Text, CStr(text.GetValue(dialog))))
+        Dim text As Object = part(dialog, "msgbox_text")
+        seen.Add(If(text Is Nothing, dialog.Text, CStr(text)))
         Dim answer As Object = If(answers.Count > 0, answers.Dequeue(), Nothing)
-        Dim buttons = dialog.Controls.OfType(Of Button)()
-        If TypeOf answer Is String AndAlso Not CStr(answer).Contains("/") AndAlso Not buttons.Any(Function(b) b.Text.Replace("&", "") = CStr(answer)) Then
+        If TypeOf answer Is String AndAlso Not CStr(answer).Contains("/") AndAlso findButton(dialog, CStr(answer)) Is Nothing Then
             seen.Add("no " & CStr(answer) & " button")
             answer = Nothing
         End If
@@ -160,12 +152,12 @@ Public Class EngineeringTests
             Dim act As Action(Of Form) = CType(answer, Action(Of Form))
             dialog.BeginInvoke(New MethodInvoker(Sub() act(dialog)))
         ElseIf TypeOf answer Is String AndAlso CStr(answer).Contains("/") Then
-            dialog.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = CStr(answer)
-            buttons.First(Function(b) b.Text = "Save" OrElse b.Text = "Open").PerformClick()
+            chooseFile(dialog, CStr(answer))
         ElseIf answer IsNot Nothing Then
-            buttons.First(Function(b) b.Text.Replace("&", "") = CStr(answer)).PerformClick()
+            press(dialog, CStr(answer))
         Else
-            Dim button As Button = buttons.FirstOrDefault(Function(b) b.Text = "No" OrElse b.Text = "OK")
+            Dim button As Button = findButton(dialog, "No")
+            If button Is Nothing Then button = findButton(dialog, "OK")
             If button Is Nothing Then dialog.Close() Else button.PerformClick()
         End If
     End Sub
@@ -463,16 +455,16 @@ Public Class EngineeringTests
                         Assert.True(ctl(Of GroupBox)("grpEdit").Enabled)
                         number("numRows", 10)
                         number("numCols", 20)
-                        raise(ctl(Of Panel)("pnlEast"), "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+                        invoke(ctl(Of Panel)("pnlEast"), "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
                         Assert.Equal(21, CInt(ctl(Of NumericUpDown)("numCols").Value))
                         number("numRows", 0)
-                        raise(ctl(Of Panel)("pnlNorth"), "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+                        invoke(ctl(Of Panel)("pnlNorth"), "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
                         number("numRows", 10)
                         click("btnKillPixel")
                         Dim killed As DataGrid = ctl(Of DataGrid)("killPixDataGrid")
                         Assert.Equal(New Object() {10, 21}, {killed.Item(0, 1), killed.Item(0, 2)})
                         Dim cell As Rectangle = killed.GetCellBounds(0, 1)
-                        raise(killed, "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, cell.X + 2, cell.Y + 2, 0))
+                        invoke(killed, "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, cell.X + 2, cell.Y + 2, 0))
                         ctl(Of MenuItem)("mnuRestore").PerformClick()
                         Assert.Equal(0, cmd.getKilledPixels().Count)
                         click("readDeadpix")
@@ -545,7 +537,7 @@ Public Class EngineeringTests
 
     <Fact>
     Public Sub E18_SerialNumberWithItsGeneratedMacAddress()
-        answers.Enqueue(New Action(Of Form)(Sub(dialog) raise(dialog.Controls.OfType(Of CheckBox)().First(Function(c) c.Text = "HR320"), "OnClick", EventArgs.Empty)))
+        answers.Enqueue(New Action(Of Form)(Sub(dialog) invoke(dialog.Controls.OfType(Of CheckBox)().First(Function(c) c.Text = "HR320"), "OnClick", EventArgs.Empty)))
         engineering(Sub()
                         showTab("tabSystem")
                         number("numSerialNum", &H123)
@@ -595,7 +587,7 @@ Public Class EngineeringTests
 
     <Fact>
     Public Sub E21_BootloaderStartsThePicProgrammerThenSwitchesTheCamera()
-        Dim programmer As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "stubs", "picprogrammer", "P1618QP"))
+        Dim programmer As String = stub("picprogrammer", "P1618QP")
         Dim started As String = Path.Combine(dir, "programmer.log")
         Environment.SetEnvironmentVariable("TIC_PIC_PROGRAMMER_LOG", started)
         answers.Enqueue("Yes")
@@ -612,11 +604,7 @@ Public Class EngineeringTests
                             Assert.Contains("Successfully Entered Bootloader Mode", popups())
                             Assert.True(Utilities.TicBuild.Config.enteredBootloaderMode)
                         End Sub)
-            Dim limit As Date = Now.AddSeconds(5)
-            Do Until File.Exists(started) OrElse Now > limit
-                Threading.Thread.Sleep(50)
-            Loop
-            Assert.Contains("P1618QP started", File.ReadAllText(started))
+            Assert.Contains("P1618QP started", logText(started))
             Assert.Equal("PIC18F/PIC16F Quick Programmer could not be executed from " & Path.Combine(dir, "P1618QP.exe"), seen(1))
         Finally
             Utilities.TicBuild.Config.enteredBootloaderMode = False
@@ -738,7 +726,7 @@ Public Class EngineeringTests
                         menu("mItmEnableLog")
                         Assert.NotEqual(wasEnabled, Log.Enabled)
                         menu("mItmLog")
-                        Dim viewer As Form = CType(GetType(frmEngineering).GetField("frmViewLog", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(form), Form)
+                        Dim viewer As Form = CType(part(form, "frmViewLog"), Form)
                         Assert.True(viewer.Visible)
                         viewer.Close()
                     End Sub)

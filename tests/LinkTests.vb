@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports TIC
 
 ''' <summary>
@@ -15,8 +14,7 @@ Public Class LinkTests
     End Function
 
     Private Shared Function featuresEnabled() As Boolean
-        Dim button As PropertyInfo = GetType(gui).GetProperty("btnDownloadImages", BindingFlags.Instance Or BindingFlags.NonPublic)
-        Return CType(button.GetValue(GuiFactory.getInstance()), Button).Enabled
+        Return CType(part(GuiFactory.getInstance(), "btnDownloadImages"), Button).Enabled
     End Function
 
     <Fact>

@@ -78,16 +78,6 @@ Public Class ProductionTests
                                      End Sub))
         End Sub
 
-        Private Shared Function findButton(parent As Control, text As String) As Button
-            For Each c As Control In parent.Controls
-                Dim b As Button = TryCast(c, Button)
-                If b IsNot Nothing AndAlso b.Visible AndAlso b.Text.Replace("&", "").Trim() = text Then Return b
-                Dim inner As Button = findButton(c, text)
-                If inner IsNot Nothing Then Return inner
-            Next
-            Return Nothing
-        End Function
-
         Public Sub Dispose() Implements IDisposable.Dispose
             ticker.Stop()
             ticker.Dispose()
@@ -104,25 +94,10 @@ Public Class ProductionTests
     Private Shared Function connect() As TicCommands
         mainWindow().getNotifier.connect(True)
         Assert.Equal(ConnectionState.State.connected, ConnectionState.CurrentState)
-        Dim dir As New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
-        While Not Directory.Exists(Path.Combine(dir.FullName, "stubs"))
-            dir = dir.Parent
-        End While
-        VideoPlayer.Player = Path.Combine(dir.FullName, "stubs", "videoplayer", "videoplayer.sh")
+        VideoPlayer.Player = stub("videoplayer", "videoplayer.sh")
         Environment.SetEnvironmentVariable("TIC_VIDEOPLAYER_LOG", playerLog)
         File.Delete(playerLog)
         Return Notify.TicCmdObj
-    End Function
-
-    ''' <summary>
-    ''' What the video player stand-in was asked to show; it runs on its own, so it is waited for.
-    ''' </summary>
-    Private Shared Function playerShows() As String
-        For i As Integer = 1 To 50
-            If File.Exists(playerLog) Then Return File.ReadAllText(playerLog)
-            Threading.Thread.Sleep(100)
-        Next
-        Return ""
     End Function
 
     ''' <summary>
@@ -133,7 +108,7 @@ Public Class ProductionTests
     End Sub
 
     Private Shared Function ctl(form As Form, name As String) As Button
-        Return CType(form.GetType().GetProperty(name, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(form), Button)
+        Return CType(part(form, name), Button)
     End Function
 
     ''' <summary>
@@ -170,21 +145,14 @@ Public Class ProductionTests
             ' Afterwards the main window follows the camera leaving and coming back.
             Environment.SetEnvironmentVariable("TIC_CAMERA", "none")
             Try
-                pollCamera(g)
+                invoke(g.getNotifier, "deviceTimer_Tick", Nothing, EventArgs.Empty)
                 Assert.False(CType(part(g, "btnLiveCam"), Button).Enabled)
             Finally
                 Environment.SetEnvironmentVariable("TIC_CAMERA", Nothing)
             End Try
-            pollCamera(g)
+            invoke(g.getNotifier, "deviceTimer_Tick", Nothing, EventArgs.Empty)
             Assert.True(CType(part(g, "btnLiveCam"), Button).Enabled)
         End Sub)
-    End Sub
-
-    ''' <summary>
-    ''' The notifier's poll, which sees the camera plugged in or out.
-    ''' </summary>
-    Private Shared Sub pollCamera(g As gui)
-        g.getNotifier.GetType().GetMethod("deviceTimer_Tick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(g.getNotifier, {Nothing, EventArgs.Empty})
     End Sub
 
     Private Shared Sub runFirstSetup(form As Form, cmd As TicCommands)
@@ -202,7 +170,7 @@ Public Class ProductionTests
         Assert.Equal("PASS", runStep(form, "btnViewReport", "btnViewReportResult", New DialogAnswers() _
             .Answer("View Report", "View Status Report").Answer("frmStatusReport", "").Answer("View Report", "PASS")))
         Assert.Equal("PASS", runStep(form, "btnStreamVideo", "btnStreamVideoResult", New DialogAnswers().Answer("Graphics Check", "Yes")))
-        Assert.StartsWith("rtsp://", playerShows())
+        Assert.StartsWith("rtsp://", logText(playerLog))
         Assert.Equal("PASS", runStep(form, "btnFocusCamera", "btnFocusCameraResult", New DialogAnswers().Answer("Measure Focus", "PASS")))
         Assert.Equal("PASS", runStep(form, "btnMode0SensorSetup", "btnMode0SensorSetupResult", New DialogAnswers().Answer("Sensor Setup", "PASS")))
         Assert.Equal("PASS", runStep(form, "btnMode0Test", "btnMode0Result", New DialogAnswers() _
@@ -216,7 +184,7 @@ Public Class ProductionTests
             Dim cmd As TicCommands = connect()
             Dim form As New frmProductionSetupSealedCamera
             form.Show()
-            Assert.StartsWith("rtsp://", playerShows())
+            Assert.StartsWith("rtsp://", logText(playerLog))
 
             Assert.Equal("PASS", runStep(form, "btnMode0SensorSetup", "btnMode0SensorSetupResult", New DialogAnswers().Answer("Sensor Setup", "PASS")))
             Assert.Equal(0, cmd.getBuildStatus().currentMode)

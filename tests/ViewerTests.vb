@@ -1,7 +1,6 @@
 Imports System.Collections.Concurrent
 Imports System.Globalization
 Imports System.IO
-Imports System.Reflection
 Imports System.Runtime.ExceptionServices
 Imports System.Threading
 Imports TIC
@@ -53,13 +52,6 @@ Public Module UiThread
         Dim g As gui = GuiFactory.getInstance()
         If Not g.Visible Then g.setVisible()
         Return g
-    End Function
-
-    ''' <summary>
-    ''' A designer field (Friend) of a window or menu.
-    ''' </summary>
-    Public Function part(ByVal owner As Object, ByVal name As String) As Object
-        Return owner.GetType().GetProperty(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(owner, Nothing)
     End Function
 
 End Module
@@ -135,7 +127,7 @@ Public Class ViewerTests
         UiThread.run(Sub()
                          Dim g As gui = mainWindow()
                          g.clearCanvas()
-                         GetType(gui).GetMethod("loadImagesFromFolder", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(g, {folder})
+                         invoke(g, "loadImagesFromFolder", folder)
                          Assert.Equal({"b", "c", "a"}, thumbs(g).Select(Function(t) t.getImage.Name).ToArray())
                      End Sub)
     End Sub
@@ -148,7 +140,7 @@ Public Class ViewerTests
                          g.clearCanvas()
                          Dim drop As New DragEventArgs(New DataObject(DataFormats.FileDrop, files), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)
                          ' Dropped onto the thumbnail panel, which covers the display panel.
-                         GetType(Control).GetMethod("OnDragDrop", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(g.getThumbPanel, {drop})
+                         invoke(g.getThumbPanel, "OnDragDrop", drop)
                          Assert.Equal({"one", "two"}, thumbs(g).Select(Function(t) t.getImage.Name).ToArray())
                      End Sub)
     End Sub
