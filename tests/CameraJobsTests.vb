@@ -379,8 +379,15 @@ Public Class CameraJobsTests
             UiThread.run(Sub()
                              connectedWindow()
                              Notify.TicCmdObj.setSerialNumber(4321)
+                             Using settings As New frmCustomerSettings
+                                 settings.Show()
+                                 part(settings, "cmbTextColour").SelectedIndex = DisplaySettings.COLOUR.BLACK
+                                 click(settings, "btnWrite")
+                             End Using
                              Using report As New frmStatusReport, m As New Modals
                                  report.Show()
+                                 Dim customer As DataView = part(report, "grdCustomerDisplaySettings").DataSource
+                                 Assert.Equal(msg("TextColourBlack"), customer.Cast(Of DataRowView)().Single(Function(r) r(0).Equals(msg("StatusReportTextColour")))(1))
                                  m.answer(Sub(f) chooseFile(f, csv))
                                  click(report, "mnuFileSaveAs")
                                  Assert.Contains(msg("StatusReportserialNum") & ",4321", File.ReadAllLines(csv))

@@ -830,7 +830,7 @@ Public Class frmStatusReport
         displaySettingValues.Add(boolToString(settings.TempBar))
         displaySettingValues.Add(boolToString(settings.DateTime))
         displaySettingValues.Add(boolToString(settings.CustomSplash))
-        displaySettingValues.Add(IIf(settings.TextColour = DisplaySettings.COLOUR.BLACK, LocRM.GetString("TextColourWhite"), LocRM.GetString("TextColourBlack")))
+        displaySettingValues.Add(IIf(settings.TextColour = DisplaySettings.COLOUR.BLACK, LocRM.GetString("TextColourBlack"), LocRM.GetString("TextColourWhite")))
         displaySettingValues.Add(boolToString(settings.DateFormatUS))
         displaySettingValues.Add(boolToString(settings.ModeSymbolAuthorisation))
         displaySettingValues.Add(boolToString(settings.ButtonMenu))
