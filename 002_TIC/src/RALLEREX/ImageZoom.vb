@@ -39,6 +39,10 @@ Public Class ImageZoom
 
         Me.thumb = thumb ' needed for chain to edit form
         ' The menu holds the same thumb, and True is passed as this is the zoom view.
+        If Not thumbMenu Is Nothing Then
+            Me.picBox.ContextMenu = Nothing
+            thumbMenu.Dispose()
+        End If
         thumbMenu = New ThumbMenu(thumb, True)
 
         Dim imgZoom As TicImage = thumb.getImage()
