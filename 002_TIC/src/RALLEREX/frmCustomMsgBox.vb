@@ -3,6 +3,7 @@ Public Class frmCustomMsgBox
     Inherits System.Windows.Forms.Form
     Private m_btnPressed As String
     Private Declare Function ExtractIconEx Lib "shell32.dll" Alias "ExtractIconExA" (ByVal lpszFile As String, ByVal nIconIndex As Integer, ByRef phiconLarge As IntPtr, ByRef phiconSmall As IntPtr, ByVal nIcons As Integer) As Integer
+    Private Declare Function DestroyIcon Lib "user32.dll" (ByVal hIcon As IntPtr) As Boolean
 
     Private Sub btnYes_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnYes.Click
         ' Callers get the button's Text, so renaming a button changes the value they must compare
@@ -40,6 +41,8 @@ Public Class frmCustomMsgBox
 
         If largeIcon <> IntPtr.Zero Then
             picMsgIcon.Image = System.Drawing.Icon.FromHandle(largeIcon).ToBitmap
+            DestroyIcon(largeIcon)
+            DestroyIcon(smallIcon)
         Else
             picMsgIcon.Image = SystemIcons.Warning.ToBitmap
         End If
