@@ -41,14 +41,14 @@ Public Class Eeprom
         Dim usbConn As UsbConnection = GuiFactory.getInstance().getNotifier.USBConnectionObj
 
         Try
+            Utilities.TicBuild.Config.model = ""
+
             'Get product ID
             Dim vendorId As String = usbConn.eepromGetVendorID
             Dim productId As String = usbConn.eepromGetProductID
 
 
             'Main idea. Check to see if any of the models uses the model being regonised. If yes, then break out of the loop and set the model.
-
-            Utilities.TicBuild.Config.model = ""
 
             ' IDs are compared as exact strings, so the text the connection returns must use this
             ' same form. Any other vendor ID leaves the model empty.
