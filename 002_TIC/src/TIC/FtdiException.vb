@@ -79,6 +79,18 @@ Public Class FtdiException
                 ToString = "FT_DEVICE_NOT_OPENED_FOR_WRITE"
             Case Reason.FT_FAILED_TO_WRITE_DEVICE
                 ToString = "FT_FAILED_TO_WRITE_DEVICE"
+            Case Reason.FT_IO_ERROR
+                ToString = "FT_IO_ERROR"
+            Case Reason.FT_EEPROM_READ_FAILED
+                ToString = "FT_EEPROM_READ_FAILED"
+            Case Reason.FT_EEPROM_WRITE_FAILED
+                ToString = "FT_EEPROM_WRITE_FAILED"
+            Case Reason.FT_EEPROM_ERASE_FAILED
+                ToString = "FT_EEPROM_ERASE_FAILED"
+            Case Reason.FT_EEPROM_NOT_PRESENT
+                ToString = "FT_EEPROM_NOT_PRESENT"
+            Case Reason.FT_EEPROM_NOT_PROGRAMMED
+                ToString = "FT_EEPROM_NOT_PROGRAMMED"
             Case Reason.FT_INVALID_ARGS
                 ToString = "FT_INVALID_ARGS"
             Case Reason.FT_OTHER_ERROR
