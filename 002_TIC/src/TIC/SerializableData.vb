@@ -29,8 +29,11 @@ Namespace TIC
 
             Dim writer As New FileStream(tempFilename, FileMode.Create)
 
-            save(CType(writer, Stream))
-            writer.Close()
+            Try
+                save(CType(writer, Stream))
+            Finally
+                writer.Close()
+            End Try
 
             ' then overwrite the permenant version
 
@@ -54,10 +57,27 @@ Namespace TIC
                 Return Nothing
             End If
 
-            Dim reader As New FileStream(filename, FileMode.Open)
-
-            Dim obj As Object = load(CType(reader, Stream), newType)
-            reader.Close()
+            Dim obj As Object
+            Try
+                Dim reader As New FileStream(filename, FileMode.Open)
+                Try
+                    obj = load(CType(reader, Stream), newType)
+                Finally
+                    reader.Close()
+                End Try
+            Catch ex As InvalidOperationException
+                ' The target may be incomplete if a save stopped during the copy; use the temp copy.
+                Dim tempFilename As String = filename + ".temp"
+                If Not File.Exists(tempFilename) Then
+                    Throw
+                End If
+                Dim tempReader As New FileStream(tempFilename, FileMode.Open)
+                Try
+                    obj = load(CType(tempReader, Stream), newType)
+                Finally
+                    tempReader.Close()
+                End Try
+            End Try
             Return obj
         End Function
 
