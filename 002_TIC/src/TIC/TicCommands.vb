@@ -135,7 +135,7 @@ Public Class TicCommands
             isStreaming = tempParams.MPEG4StreamingVideo
             setStreamingStatus(False)
         Catch ex As Exception
-            setStreamingStatus(isStreaming)
+            Throw
         End Try
         ' standardMode is True when optStandard is not checked.
         standardMode = Not GuiFactory.getInstance.optStandard.Checked  'ignore _dspParams.SystemMode
@@ -1372,7 +1372,7 @@ Public Class TicCommands
     End Sub
 
     Public Function isConnected() As Boolean
-        Return (usbIO Is Nothing)
+        Return (usbIO IsNot Nothing)
     End Function
 
     Public Sub flushWriteBuffer()
