@@ -198,6 +198,8 @@ Public Class TicImageHeader
                 northAmerica = False
             End If
         Else
+            countryDisplay = Convert.ToString(System.Globalization.CultureInfo.CurrentCulture)
+            northAmerica = (countryDisplay = "en-US") Or (countryDisplay = "en-CA")
             Try
                 Cursor.Current = Cursors.WaitCursor
                 displaySettings = Notify.TicCmdObj.getDisplaySettings(True)
