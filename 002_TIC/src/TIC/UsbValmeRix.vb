@@ -162,8 +162,8 @@ Public Class UsbValmeRix
     Private Const SI_RX_NO_OVERRUN As Integer = &H0
     Private Const SI_RX_EMPTY As Integer = &H0
     ''' <summary>
-    ''' readData, flushReadBuffer, flushWriteBuffer and writeData compare call statuses with this
-    ''' value (1) and do not throw for it.
+    ''' readData, flushReadBuffer and flushWriteBuffer compare call statuses with this value (1)
+    ''' and do not throw for it; writeData flushes the transmit buffer and throws it.
     ''' </summary>
     Private Const SI_RX_OVERRUN As Integer = &H1
     Private Const SI_RX_READY As Integer = &H2
@@ -394,9 +394,9 @@ Public Class UsbValmeRix
             dataStore.Add(rxBuffer(i))
         Next i
 
-        For i = 0 To dataStore.Count - 1 Step 1
+        For i = 0 To UBound(rxBuffer) Step 1
             readCount += 1 ' not used. the read count that comes direct from the USB device
-            rxBuffer(i) = dataStore(i)
+            rxBuffer(i) = dataStore(dataStore.Count - rxBuffer.Length + i)
         Next
 
     End Sub
@@ -492,10 +492,10 @@ Public Class UsbValmeRix
                 Return bytesWritten
             End If
         Else
-            ' On an overrun status the transmit buffer is flushed and nothing is thrown; the
-            ' function then returns 0.
+            ' On a status of 1 the transmit buffer is flushed and that status is then thrown.
             If status = SI_RX_OVERRUN Then
                 flushWriteBuffer()
+                Throw New ValmeRixException(CType(SI_RX_OVERRUN, ValmeRixException.Reason))
             Else
                 Throw New ValmeRixException(CType(status, ValmeRixException.Reason))
             End If
