@@ -104,9 +104,9 @@ Namespace TIC
         ''' </summary>
         ''' <returns></returns>
         Public Shared Function GetWindowsRunningMode() As Integer
-            ' IntPtr.Size is the pointer size of this process, so a 32-bit process on 64-bit
-            ' Windows returns 32.
-            If System.IntPtr.Size = 8 Then
+            ' Is64BitOperatingSystem reports the OS bitness, so a 32-bit process on 64-bit
+            ' Windows returns 64.
+            If System.Environment.Is64BitOperatingSystem Then
                 Return 64
 
             Else
