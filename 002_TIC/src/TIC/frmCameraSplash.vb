@@ -25,7 +25,7 @@ Public Class frmCameraSplash
     ''' </summary>
     Dim pixelData, colPalette As ArrayList
     ''' <summary>
-    ''' Filled only for 24bpp images, with one byte per channel per pixel.
+    ''' Filled for all images other than 8bpp indexed, as 24bpp data with one byte per channel per pixel.
     ''' </summary>
     Dim rArray, gArray, bArray As ArrayList
     Private Const QUARTER0 As Integer = 0
@@ -88,13 +88,14 @@ Public Class frmCameraSplash
 
         Try
 
-            image = Image.FromFile(openDialog.FileName.ToString())
+            Dim loaded As Image = Image.FromFile(openDialog.FileName.ToString())
             ' The camera splash is fixed at 320×240. The byte counts in splitRgbData and the row
             ' layout assumed in getImageData both depend on this size.
-            If (image.Size.Width <> 320) Or (image.Size.Height <> 240) Then
+            If (loaded.Size.Width <> 320) Or (loaded.Size.Height <> 240) Then
                 MsgBox(LocRM.GetString("MsgBoxSplashNotCorrectSize"), 64, LocRM.GetString("ImageFormatErrorTitle"))
                 Return
             Else
+                image = loaded
                 splashBox.Image = image
                 ' Both send items start disabled and are enabled only here, after an image of the
                 ' correct size has loaded.
@@ -149,20 +150,22 @@ Public Class frmCameraSplash
         If (ConnectionState.CurrentState = ConnectionState.State.connected) Then
 
             Dim i As Integer
+            Dim failed As Boolean = False
             For i = 0 To 3
                 ' Each quarter has its own Try, so a failed quarter shows an error and the loop
                 ' moves on to the next one.
                 Try
 
                     sendSplash(i, True)
-                    ' The success popup appears only if quarter 3 was sent without an exception.
-                    If i = 3 Then
+                    ' The success popup appears only if every quarter was sent without an exception.
+                    If i = 3 AndAlso Not failed Then
                         System.Windows.Forms.Cursor.Current = Cursors.Default
                         TicMessage.PopupMsgBox(LocRM.GetString("SavedToCamera"), 1000)
                     End If
 
                 Catch ex As ValmeRixException
 
+                    failed = True
                     System.Windows.Forms.Cursor.Current = Cursors.Default
                     MsgBox(ex.ToString, 48, LocRM.GetString("MsgBoxStandardErrorHeader"))
 
@@ -232,46 +235,51 @@ Public Class frmCameraSplash
         bArray = New ArrayList
 
         ' convert the image to a bitmap stream
-        Dim bmp As New Bitmap(convertImageToStream(image))
+        Using stream As MemoryStream = convertImageToStream(image), bmp As New Bitmap(stream)
 
-        ' erase the current splash screen, if any
-        If Notify.TicCmdObj.splashSaved(custom) Then
-            Notify.TicCmdObj.eraseDSPSplash(custom)
-        End If
+            ' erase the current splash screen, if any
+            If Notify.TicCmdObj.splashSaved(custom) Then
+                Notify.TicCmdObj.eraseDSPSplash(custom)
+            End If
 
-        GuiFactory.getInstance().getProgInfoBar().Text = LocRM.GetString("SendingSplash")
-        GuiFactory.getInstance.Refresh()
-        GuiFactory.getInstance().getProgressBar().Visible = True
+            GuiFactory.getInstance().getProgInfoBar().Text = LocRM.GetString("SendingSplash")
+            GuiFactory.getInstance.Refresh()
+            GuiFactory.getInstance().getProgressBar().Visible = True
 
-        ' set cursor to wait
-        System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
+            ' set cursor to wait
+            System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
 
-        ' These are the only two formats that get read. For any other format the arrays stay
-        ' empty, so rgbData and every quarter are empty.
-        If bmp.PixelFormat = Imaging.PixelFormat.Format8bppIndexed Then
-            getImageData(bmp, pixelData, colPalette)
-        ElseIf bmp.PixelFormat = Imaging.PixelFormat.Format24bppRgb Then
-            getImageData(bmp, rArray, gArray, bArray)
-        End If
+            ' 8bpp indexed and 24bpp images are read directly. Any other format is first converted
+            ' to 24bpp and then read into the same arrays.
+            If bmp.PixelFormat = Imaging.PixelFormat.Format8bppIndexed Then
+                getImageData(bmp, pixelData, colPalette)
+            ElseIf bmp.PixelFormat = Imaging.PixelFormat.Format24bppRgb Then
+                getImageData(bmp, rArray, gArray, bArray)
+            Else
+                Using bmp24 As Bitmap = bmp.Clone(New Rectangle(0, 0, bmp.Width, bmp.Height), Imaging.PixelFormat.Format24bppRgb)
+                    getImageData(bmp24, rArray, gArray, bArray)
+                End Using
+            End If
 
-        ' convert to 16bpp 5-6-5 format
-        convert16bppRgb565(bmp.PixelFormat)
+            ' convert to 16bpp 5-6-5 format
+            convert16bppRgb565(bmp.PixelFormat)
 
-        ' send rgbData to camera
-        splitRgbData()
-        ' The whole image is converted on every call, but only the requested quarter is sent.
-        If quarter = QUARTER0 Then
-            Notify.TicCmdObj.setSplashScreen(quarter, custom, rgbData0)
-        ElseIf quarter = QUARTER1 Then
-            Notify.TicCmdObj.setSplashScreen(quarter, custom, rgbData1)
-        ElseIf quarter = QUARTER2 Then
-            Notify.TicCmdObj.setSplashScreen(quarter, custom, rgbData2)
-        Else
-            Notify.TicCmdObj.setSplashScreen(quarter, custom, rgbData3)
+            ' send rgbData to camera
+            splitRgbData()
+            ' The whole image is converted on every call, but only the requested quarter is sent.
+            If quarter = QUARTER0 Then
+                Notify.TicCmdObj.setSplashScreen(quarter, custom, rgbData0)
+            ElseIf quarter = QUARTER1 Then
+                Notify.TicCmdObj.setSplashScreen(quarter, custom, rgbData1)
+            ElseIf quarter = QUARTER2 Then
+                Notify.TicCmdObj.setSplashScreen(quarter, custom, rgbData2)
+            Else
+                Notify.TicCmdObj.setSplashScreen(quarter, custom, rgbData3)
 
-            ' set cursor to default
-            System.Windows.Forms.Cursor.Current = Cursors.Default
-        End If
+                ' set cursor to default
+                System.Windows.Forms.Cursor.Current = Cursors.Default
+            End If
+        End Using
 
     End Sub
 
