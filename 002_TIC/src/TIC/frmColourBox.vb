@@ -131,8 +131,11 @@ Public Class frmColourBox
     End Sub
     Private Sub showCurrentColourTheme()
         ' The combo index is used directly as the palette value, so combo items must stay in the
-        ' same order as the palette values. Removing entries above a palette shifts its index.
-        cmbColourThemes.SelectedIndex = thumb.getImage.Palette
+        ' same order as the palette values. The night seeker palettes, removed from the end of the
+        ' combo, keep its first theme.
+        If thumb.getImage.Palette < cmbColourThemes.Items.Count Then
+            cmbColourThemes.SelectedIndex = thumb.getImage.Palette
+        End If
 
         TicBuild.colourBox.firstTimePopUp = False
     End Sub
