@@ -178,49 +178,52 @@ Partial Public Class frmEngineering
         End With
         If objOpenFileDialogCSV.ShowDialog() = DialogResult.OK Then
             objStreamReaderCSV = New StreamReader(objOpenFileDialogCSV.FileName)
+            Try
 
-            Do Until objStreamReaderCSV.Peek = -1
-                strCSVline = objStreamReaderCSV.ReadLine()
-                splitcsvLine = Split(strCSVline, ",")
-                ' Lines with an empty first column are skipped. Every other line is read at index
-                ' 1, so it needs at least one comma.
-                If (splitcsvLine(0) <> "") Then 'essentially holds all the lines containing error messages or blank lines
-                    ' "Group - End" closes the current group, and the next recognised "Group -
-                    ' ..." line opens a new one. Lines outside a recognised group are skipped.
-                    If (splitcsvLine(0) = "Group - End") Then
-                        GroupHeading = ""
-                    ElseIf (GroupHeading = "") Then
-                        'determine the group heading setup into a keyword variable (GroupHeading) in order for the next function call
-                        ' to go and process the subsequent parameters that follow on from the heading (until the "Group - End" in the CSV file) ***** HIGHLY DEPENDENT ON THE GSS TOOL EXPORT EXCEL SHEET AND MORE PARTICULARALY THE SUBSEQUENT CSV PRODUCED
-                        If (splitcsvLine(0) = "Group - Show on Camera Display") Then
-                            GroupHeading = splitcsvLine(0)
-                        ElseIf (splitcsvLine(0) = "Group - Screen Colour Settings") Then
-                            GroupHeading = splitcsvLine(0)
-                        ElseIf (splitcsvLine(0) = "Group - Authorisation") Then
-                            GroupHeading = splitcsvLine(0)
-                        ElseIf (splitcsvLine(0) = "Group - Misc") Then
-                            GroupHeading = splitcsvLine(0)
+                Do Until objStreamReaderCSV.Peek = -1
+                    strCSVline = objStreamReaderCSV.ReadLine()
+                    splitcsvLine = Split(strCSVline, ",")
+                    ' Lines with an empty first column are skipped. Every other line is read at index
+                    ' 1, so it needs at least one comma.
+                    If (splitcsvLine(0) <> "") Then 'essentially holds all the lines containing error messages or blank lines
+                        ' "Group - End" closes the current group, and the next recognised "Group -
+                        ' ..." line opens a new one. Lines outside a recognised group are skipped.
+                        If (splitcsvLine(0) = "Group - End") Then
+                            GroupHeading = ""
+                        ElseIf (GroupHeading = "") Then
+                            'determine the group heading setup into a keyword variable (GroupHeading) in order for the next function call
+                            ' to go and process the subsequent parameters that follow on from the heading (until the "Group - End" in the CSV file) ***** HIGHLY DEPENDENT ON THE GSS TOOL EXPORT EXCEL SHEET AND MORE PARTICULARALY THE SUBSEQUENT CSV PRODUCED
+                            If (splitcsvLine(0) = "Group - Show on Camera Display") Then
+                                GroupHeading = splitcsvLine(0)
+                            ElseIf (splitcsvLine(0) = "Group - Screen Colour Settings") Then
+                                GroupHeading = splitcsvLine(0)
+                            ElseIf (splitcsvLine(0) = "Group - Authorisation") Then
+                                GroupHeading = splitcsvLine(0)
+                            ElseIf (splitcsvLine(0) = "Group - Misc") Then
+                                GroupHeading = splitcsvLine(0)
+                            End If
+                        End If
+                        'next call the transfer procedure passing the sub group heading with the equivalent parameter value
+                        If (GroupHeading = "Group - Show on Camera Display") Then
+                            ShowOnCameraDisplay(splitcsvLine, splitcsvLine(1))
+                        ElseIf (GroupHeading = "Group - Screen Colour Settings") Then
+                            ScreenColourSettings(splitcsvLine, splitcsvLine(1))
+                        ElseIf (GroupHeading = "Group - Authorisation") Then
+                            Authorisation(splitcsvLine, splitcsvLine(1))
+                        ElseIf (GroupHeading = "Group - Misc") Then
+                            otherOptions(splitcsvLine, splitcsvLine(1))
                         End If
                     End If
-                    'next call the transfer procedure passing the sub group heading with the equivalent parameter value
-                    If (GroupHeading = "Group - Show on Camera Display") Then
-                        ShowOnCameraDisplay(splitcsvLine, splitcsvLine(1))
-                    ElseIf (GroupHeading = "Group - Screen Colour Settings") Then
-                        ScreenColourSettings(splitcsvLine, splitcsvLine(1))
-                    ElseIf (GroupHeading = "Group - Authorisation") Then
-                        Authorisation(splitcsvLine, splitcsvLine(1))
-                    ElseIf (GroupHeading = "Group - Misc") Then
-                        otherOptions(splitcsvLine, splitcsvLine(1))
-                    End If
-                End If
-            Loop
-            objStreamReaderCSV.Close()
+                Loop
+            Finally
+                objStreamReaderCSV.Close()
+            End Try
         End If
     End Sub
     Private Sub loadNetworkSettingCSV()
 
         Dim strCSVNetworking As String
-        Dim objStreamReaderCSV As StreamReader
+        Dim objStreamReaderCSV As StreamReader = Nothing
         Dim strCSVline As String
         Dim splitcsvLine As Array
         Dim GroupHeading As String = "" 'setup a variable so as to group sections of the Camera settings that belong together 
@@ -238,9 +241,12 @@ Partial Public Class frmEngineering
                     Call Network(splitcsvLine, splitcsvLine(1)) 'first call the transfer procedure passing the sub group heading with the equivalent parameter value
                 End If
             Loop
-            objStreamReaderCSV.Close()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "File Not Found")
+        Finally
+            If objStreamReaderCSV IsNot Nothing Then
+                objStreamReaderCSV.Close()
+            End If
         End Try
     End Sub
     Private Sub btnNewDspCode_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNewDspCode.Click
@@ -375,6 +381,8 @@ Partial Public Class frmEngineering
         End If
         'Next we restore the application form as part of the closedown for this procedure
         Me.WindowState = FormWindowState.Normal
+        focusTestResult.Dispose()
+        shutterProductionTestForm.Dispose()
     End Sub
     Private Sub btnTempStreamingVideo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTempStreamingVideo.Click
         ' False applies the setting to the camera without saving it, so it is lost at the next
