@@ -235,6 +235,7 @@ Partial Public Class frmEngineering
             readDspSettings(Nothing)
             TicMessage.PopupMsgBox("Settings successfully applied to the Camera.", 1000)
         Catch caughtEx As ValmeRixException
+            Windows.Forms.Cursor.Current = Cursors.Default
             If caughtEx.getReason = ValmeRixException.Reason.NAK_RECEIVED Then
                 MsgBox("Value out of range.", MsgBoxStyle.Exclamation, LocRM.GetString("MsgBoxStandardErrorHeader"))
             Else
