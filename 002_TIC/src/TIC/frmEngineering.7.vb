@@ -153,24 +153,29 @@ Partial Public Class frmEngineering
                 End If
             End Try
 
-            deadPixelArray = TicCmdObj.getDeadPixelCount()
-            deadPixelGroupCnt = CInt(deadPixelArray(1))
-            ' The count arrives as two bytes, high byte in element 2 and low byte in element 3, so
-            ' elements 1 and 44 give 256 * 1 + 44 = 300.
-            deadPixelCnt = CInt((256 * deadPixelArray(2)) + (deadPixelArray(3)))
-            deadPixelPntr = CInt(deadPixelArray(4))
+            Try
+                deadPixelArray = TicCmdObj.getDeadPixelCount()
+                deadPixelGroupCnt = CInt(deadPixelArray(1))
+                ' The count arrives as two bytes, high byte in element 2 and low byte in element 3, so
+                ' elements 1 and 44 give 256 * 1 + 44 = 300.
+                deadPixelCnt = CInt((256 * deadPixelArray(2)) + (deadPixelArray(3)))
+                deadPixelPntr = CInt(deadPixelArray(4))
 
-            TicMessage.PopupMsgBox("Retrieving Dead Pixel Count", 2000)
+                TicMessage.PopupMsgBox("Retrieving Dead Pixel Count", 2000)
 
-            ' A zero status byte in element 0 means the counts in elements 1 to 4 are valid; any
-            ' other value means the DSP returned an error.
-            If deadPixelArray(0) = 0 Then
-                ' The "Dead Pixel Count" shown is deadPixelGroupCnt plus deadPixelCnt, and the
-                ' "Dead Pixel Groups" shown is deadPixelPntr.
-                MsgBox("Dead Pixel Count = " & CStr(deadPixelGroupCnt + deadPixelCnt) & vbCrLf & "Dead Pixel Groups = " & CStr(deadPixelPntr), MsgBoxStyle.Information, "Dead Pixel Count")
-            Else
-                MsgBox("DSP error: dead pixel count could not be returned.", MsgBoxStyle.Exclamation, "Dead Pixel Count")
-            End If
+                ' A zero status byte in element 0 means the counts in elements 1 to 4 are valid; any
+                ' other value means the DSP returned an error.
+                If deadPixelArray(0) = 0 Then
+                    ' The "Dead Pixel Count" shown is deadPixelGroupCnt plus deadPixelCnt, and the
+                    ' "Dead Pixel Groups" shown is deadPixelPntr.
+                    MsgBox("Dead Pixel Count = " & CStr(deadPixelGroupCnt + deadPixelCnt) & vbCrLf & "Dead Pixel Groups = " & CStr(deadPixelPntr), MsgBoxStyle.Information, "Dead Pixel Count")
+                Else
+                    MsgBox("DSP error: dead pixel count could not be returned.", MsgBoxStyle.Exclamation, "Dead Pixel Count")
+                End If
+            Catch ex As ValmeRixException
+                Cursor.Current = Cursors.Default
+                MsgBox(ex.ToString, MsgBoxStyle.Exclamation, LocRM.GetString("MsgBoxStandardErrorHeader"))
+            End Try
 
             ' The reset runs whether or not the dead pixel count could be read. The earlier
             ' failure paths return before reaching it.
