@@ -153,6 +153,8 @@ Partial Public Class frmEngineering
 
             End Try
         End If
+        userMsg.Dispose()
+        message.Dispose()
     End Sub
 
     Private Sub btnEraseDSP_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnEraseDSP.Click
