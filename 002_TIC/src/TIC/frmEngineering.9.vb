@@ -103,9 +103,9 @@ Namespace TIC
 				numMinutes.Value = rtc.Minutes
 				monthCalendar.SetDate(rtc.getDate)
 			Catch ex As ValmeRixException
-				MsgBox(ex.ToString, MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, LocRM.GetString("MsgBoxStandardErrorHeader"))
 				' Switching the source to the PC stops the timer polling a camera that failed.
 				optComputer.PerformClick()
+				MsgBox(ex.ToString, MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, LocRM.GetString("MsgBoxStandardErrorHeader"))
 			End Try
 		End Sub
 
@@ -317,87 +317,93 @@ Namespace TIC
 			End With
 			If saveDialog.ShowDialog() = DialogResult.OK Then
 
-				' Write the data to a text file
-				Dim csvWriter = New StreamWriter(saveDialog.FileName)
+				Try
+					' Write the data to a text file
+					Dim csvWriter = New StreamWriter(saveDialog.FileName)
 
-				writeHeaderCSV(csvWriter, saveDialog.FileName)
-				csvWriter.WriteLine()
-				' Every data row follows this three-column layout and ends with a trailing comma.
-				csvWriter.WriteLine("Parameter,Setting,Auto generated comment,")
-				csvWriter.WriteLine()
+					writeHeaderCSV(csvWriter, saveDialog.FileName)
+					csvWriter.WriteLine()
+					' Every data row follows this three-column layout and ends with a trailing comma.
+					csvWriter.WriteLine("Parameter,Setting,Auto generated comment,")
+					csvWriter.WriteLine()
 
-				' Display settings
-				csvWriter.WriteLine("Group - " & grpShowOnCameraDisplay.Text & ",")
-				csvWriter.WriteLine(chDateTimeVisible.Text & "," & chDateTimeVisible.Checked & ",")
-				csvWriter.WriteLine(chSpotTempVisible.Text & "," & chSpotTempVisible.Checked & ",")
-				csvWriter.WriteLine(chAmbTempVisible.Text & "," & chAmbTempVisible.Checked & ",")
-				csvWriter.WriteLine(chTempBarVisible.Text & "," & chTempBarVisible.Checked & ",")
-				csvWriter.WriteLine(chSplash.Text & "," & chSplash.Checked & ",")
-				csvWriter.WriteLine(chUSDate.Text & "," & chUSDate.Checked & ",")
-				csvWriter.WriteLine(chZoomx2.Text & "," & chZoomx2.Checked & ",")
-				csvWriter.WriteLine(chZoomx4.Text & "," & chZoomx4.Checked & ",")
-				csvWriter.WriteLine(chButtonMenu.Text & "," & chButtonMenu.Checked & ",")
-				csvWriter.WriteLine("Group - End,")
-				csvWriter.WriteLine()
+					' Display settings
+					csvWriter.WriteLine("Group - " & grpShowOnCameraDisplay.Text & ",")
+					csvWriter.WriteLine(chDateTimeVisible.Text & "," & chDateTimeVisible.Checked & ",")
+					csvWriter.WriteLine(chSpotTempVisible.Text & "," & chSpotTempVisible.Checked & ",")
+					csvWriter.WriteLine(chAmbTempVisible.Text & "," & chAmbTempVisible.Checked & ",")
+					csvWriter.WriteLine(chTempBarVisible.Text & "," & chTempBarVisible.Checked & ",")
+					csvWriter.WriteLine(chSplash.Text & "," & chSplash.Checked & ",")
+					csvWriter.WriteLine(chUSDate.Text & "," & chUSDate.Checked & ",")
+					csvWriter.WriteLine(chZoomx2.Text & "," & chZoomx2.Checked & ",")
+					csvWriter.WriteLine(chZoomx4.Text & "," & chZoomx4.Checked & ",")
+					csvWriter.WriteLine(chButtonMenu.Text & "," & chButtonMenu.Checked & ",")
+					csvWriter.WriteLine("Group - End,")
+					csvWriter.WriteLine()
 
-				' Screen colours
-				csvWriter.WriteLine("Group - " & grpScreenColourSettings.Text & ",")
-				' The first row holds the selected index and option 0. The following rows leave
-				' Parameter and Setting empty and list option i in the comment column.
-				csvWriter.Write(lblColourTheme.Text & "," & cmbColourThemes.SelectedIndex)
-				csvWriter.WriteLine(",0 - " & cmbColourThemes.Items(0) & ",")
-				For i = 1 To cmbColourThemes.Items.Count - 1
-					csvWriter.WriteLine(",," & System.Convert.ToString(i) & " - " & cmbColourThemes.Items(i) & ",")
-				Next
-				csvWriter.WriteLine(lblBrightness.Text & "," & cmbBrightness.SelectedIndex & ",")
-				' Unlike the other combos, text colour is stored as a colour value rather than an
-				' index. Index 0 maps to WHITE and every other index maps to BLACK.
-				csvWriter.Write(lblTextColour.Text & "," & IIf(cmbTextColour.SelectedIndex = 0, DisplaySettings.COLOUR.WHITE, DisplaySettings.COLOUR.BLACK))
-				csvWriter.WriteLine(",0 - " & cmbTextColour.Items(0) & ",")
-				For i = 1 To cmbTextColour.Items.Count - 1
-					csvWriter.WriteLine(",," & System.Convert.ToString(i) & " - " & cmbTextColour.Items(i) & ",")
-				Next
-				csvWriter.WriteLine("Group - End,")
-				csvWriter.WriteLine()
+					' Screen colours
+					csvWriter.WriteLine("Group - " & grpScreenColourSettings.Text & ",")
+					' The first row holds the selected index and option 0. The following rows leave
+					' Parameter and Setting empty and list option i in the comment column.
+					csvWriter.Write(lblColourTheme.Text & "," & cmbColourThemes.SelectedIndex)
+					csvWriter.WriteLine(",0 - " & cmbColourThemes.Items(0) & ",")
+					For i = 1 To cmbColourThemes.Items.Count - 1
+						csvWriter.WriteLine(",," & System.Convert.ToString(i) & " - " & cmbColourThemes.Items(i) & ",")
+					Next
+					csvWriter.WriteLine(lblBrightness.Text & "," & cmbBrightness.SelectedIndex & ",")
+					' Unlike the other combos, text colour is stored as a colour value rather than an
+					' index. Index 0 maps to WHITE and every other index maps to BLACK.
+					csvWriter.Write(lblTextColour.Text & "," & IIf(cmbTextColour.SelectedIndex = 0, DisplaySettings.COLOUR.WHITE, DisplaySettings.COLOUR.BLACK))
+					csvWriter.WriteLine(",0 - " & cmbTextColour.Items(0) & ",")
+					For i = 1 To cmbTextColour.Items.Count - 1
+						csvWriter.WriteLine(",," & System.Convert.ToString(i) & " - " & cmbTextColour.Items(i) & ",")
+					Next
+					csvWriter.WriteLine("Group - End,")
+					csvWriter.WriteLine()
 
-				' Authorisation
-				csvWriter.WriteLine("Group - " & grpAuthorisation.Text & ",")
-				csvWriter.WriteLine(chAuthZoomx2.Text & "," & chAuthZoomx2.Checked & ",")
-				csvWriter.WriteLine(chAuthZoomx4.Text & "," & chAuthZoomx4.Checked & ",")
-				csvWriter.WriteLine(chAuthSpot.Text & "," & chAuthSpot.Checked & ",")
-				csvWriter.WriteLine(chAuthDate.Text & "," & chAuthDate.Checked & ",")
-				csvWriter.WriteLine(chAuthAmbient.Text & "," & chAuthAmbient.Checked & ",")
-				csvWriter.WriteLine(chModeSymbolAuthorisation.Text & "," & chModeSymbolAuthorisation.Checked & ",")
-				csvWriter.WriteLine(chIRColourSchemeAuthorisation.Text & "," & chIRColourSchemeAuthorisation.Checked & ",")
-				csvWriter.WriteLine(chIRImageScrollAuthorisation.Text & "," & chIRImageScrollAuthorisation.Checked & ",")
-				csvWriter.WriteLine(chZoomImageScrollAuth.Text & "," & chZoomImageScrollAuth.Checked & ",")
-				csvWriter.WriteLine(chButtonMenuAuth.Text & "," & chButtonMenuAuth.Checked & ",")
-				csvWriter.WriteLine(chDemoModeAuth.Text & "," & chDemoModeAuth.Checked & ",")
-				csvWriter.WriteLine(chUnallocated4Auth.Text & "," & chUnallocated4Auth.Checked & ",")
-				csvWriter.WriteLine(chUnallocated5Auth.Text & "," & chUnallocated5Auth.Checked & ",")
-				csvWriter.WriteLine(chUnallocated6Auth.Text & "," & chUnallocated6Auth.Checked & ",")
-				csvWriter.WriteLine(chUnallocated7Auth.Text & "," & chUnallocated7Auth.Checked & ",")
-				csvWriter.WriteLine("Group - End,")
-				csvWriter.WriteLine()
+					' Authorisation
+					csvWriter.WriteLine("Group - " & grpAuthorisation.Text & ",")
+					csvWriter.WriteLine(chAuthZoomx2.Text & "," & chAuthZoomx2.Checked & ",")
+					csvWriter.WriteLine(chAuthZoomx4.Text & "," & chAuthZoomx4.Checked & ",")
+					csvWriter.WriteLine(chAuthSpot.Text & "," & chAuthSpot.Checked & ",")
+					csvWriter.WriteLine(chAuthDate.Text & "," & chAuthDate.Checked & ",")
+					csvWriter.WriteLine(chAuthAmbient.Text & "," & chAuthAmbient.Checked & ",")
+					csvWriter.WriteLine(chModeSymbolAuthorisation.Text & "," & chModeSymbolAuthorisation.Checked & ",")
+					csvWriter.WriteLine(chIRColourSchemeAuthorisation.Text & "," & chIRColourSchemeAuthorisation.Checked & ",")
+					csvWriter.WriteLine(chIRImageScrollAuthorisation.Text & "," & chIRImageScrollAuthorisation.Checked & ",")
+					csvWriter.WriteLine(chZoomImageScrollAuth.Text & "," & chZoomImageScrollAuth.Checked & ",")
+					csvWriter.WriteLine(chButtonMenuAuth.Text & "," & chButtonMenuAuth.Checked & ",")
+					csvWriter.WriteLine(chDemoModeAuth.Text & "," & chDemoModeAuth.Checked & ",")
+					csvWriter.WriteLine(chUnallocated4Auth.Text & "," & chUnallocated4Auth.Checked & ",")
+					csvWriter.WriteLine(chUnallocated5Auth.Text & "," & chUnallocated5Auth.Checked & ",")
+					csvWriter.WriteLine(chUnallocated6Auth.Text & "," & chUnallocated6Auth.Checked & ",")
+					csvWriter.WriteLine(chUnallocated7Auth.Text & "," & chUnallocated7Auth.Checked & ",")
+					csvWriter.WriteLine("Group - End,")
+					csvWriter.WriteLine()
 
-				' Misc
-				csvWriter.WriteLine("Group - Misc,")
-				csvWriter.WriteLine(grpTempUnits.Text & "," & IIf(optCelUnits.Checked, "Celsius", "Fahrenheit") & ",")
-				' -   Camera Language - must keep
-				If optLanguageEnglish.Checked = True Then
-					csvWriter.WriteLine(grpCameraLanguage.Text & "," & optLanguageEnglish.Text & ",")
-				ElseIf optLanguageFrench.Checked = True Then
-					csvWriter.WriteLine(grpCameraLanguage.Text & "," & optLanguageFrench.Text & ",")
-				ElseIf optLanguageGerman.Checked = True Then
-					csvWriter.WriteLine(grpCameraLanguage.Text & "," & optLanguageGerman.Text & ",")
-				Else
-					csvWriter.WriteLine(grpCameraLanguage.Text & "," & optLanguageOther.Text & ",")
-				End If
+					' Misc
+					csvWriter.WriteLine("Group - Misc,")
+					csvWriter.WriteLine(grpTempUnits.Text & "," & IIf(optCelUnits.Checked, "Celsius", "Fahrenheit") & ",")
+					' -   Camera Language - must keep
+					If optLanguageEnglish.Checked = True Then
+						csvWriter.WriteLine(grpCameraLanguage.Text & "," & optLanguageEnglish.Text & ",")
+					ElseIf optLanguageFrench.Checked = True Then
+						csvWriter.WriteLine(grpCameraLanguage.Text & "," & optLanguageFrench.Text & ",")
+					ElseIf optLanguageGerman.Checked = True Then
+						csvWriter.WriteLine(grpCameraLanguage.Text & "," & optLanguageGerman.Text & ",")
+					Else
+						csvWriter.WriteLine(grpCameraLanguage.Text & "," & optLanguageOther.Text & ",")
+					End If
 
-				csvWriter.WriteLine("Group - End,")
+					csvWriter.WriteLine("Group - End,")
 
-				' Tidy up
-				csvWriter.Close()
+					' Tidy up
+					csvWriter.Close()
+				Catch ex As UnauthorizedAccessException
+					MsgBox(ex.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, LocRM.GetString("MsgBoxStandardErrorHeader"))
+				Catch ex As IOException
+					MsgBox(ex.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, LocRM.GetString("MsgBoxStandardErrorHeader"))
+				End Try
 			End If
 		End Sub
 
