@@ -11,6 +11,7 @@ Public Class frmProductionSelfTest
     Private m_pass As Boolean
     Private restRunTimeCounter As Boolean
     Private restColdStartCounter As Boolean
+    Private displayDefaultsFailed As Boolean
 
     Public Const AMBIENT_TEMP_RANGE_UPPER As Integer = 35
     Public Const AMBIENT_TEMP_RANGE_LOWER As Integer = 10
@@ -98,6 +99,7 @@ Public Class frmProductionSelfTest
         Dim humidity% 'Stores Humidity value in percentage.
         Dim internaltemp% 'Stores Internal Temperature value.
         Dim ar As New ArrayList
+        Dim autoSensitivityOff As Boolean = False
         Dim resetCounters As New frmResetCounters
         ' Shown before the test starts. The operator's choices are kept in fields so that
         ' selfTestResetRecords resets only the counters that were picked.
@@ -112,6 +114,7 @@ Public Class frmProductionSelfTest
         Else
             restColdStartCounter = False
         End If
+        resetCounters.Dispose()
         resetCounters = Nothing
 
         Try
@@ -225,6 +228,7 @@ Public Class frmProductionSelfTest
 
             'Turn Off Sensitivity Auto
             Call controlAutoSensitivityMode(False)
+            autoSensitivityOff = True
 
             ' Perform Scene Checks for Camera Mode 0...
             Call modeSceneCheck(0, Me.btnMode0SceneCheckResult)
@@ -243,6 +247,7 @@ Public Class frmProductionSelfTest
 
             'Reset Sensitity Auto
             Call controlAutoSensitivityMode(True)
+            autoSensitivityOff = False
 
             'Preparation for Reset...
             Call selfTestresetRecords()
@@ -255,6 +260,14 @@ Public Class frmProductionSelfTest
             System.Windows.Forms.Cursor.Current = Cursors.Default
             MsgBox(soapEx.ToString, MsgBoxStyle.Critical, "Error")
             m_pass = False
+            If autoSensitivityOff Then
+                Try
+                    TicCmdObj.setCameraMode(0)
+                    Call controlAutoSensitivityMode(True)
+                Catch restoreEx As ValmeRixException
+                    MsgBox(restoreEx.ToString, MsgBoxStyle.Critical, "Error")
+                End Try
+            End If
 
         End Try
 
@@ -396,6 +409,7 @@ Public Class frmProductionSelfTest
 
             'Preform a Restore to LCD Display Configuration.
             Call restoreDisplayDefaults()
+            If displayDefaultsFailed Then Exit Sub
 
             ' These models load the display config file, then save both the customer and factory
             ' settings.
@@ -478,6 +492,7 @@ Public Class frmProductionSelfTest
             System.Windows.Forms.Cursor.Current = Cursors.Default
             MsgBox(soapEx.ToString, MsgBoxStyle.Critical, "Error")
             m_pass = False
+            displayDefaultsFailed = True
             Me.Close()
         End Try
 
