@@ -112,8 +112,8 @@ Public Class frmProductionSetupStandardFinal
 
             ' enable spatial filter mode 2
             If (retVal) Then
-                ' Mode 2 is restored only when the zoom and the focus test both passed; otherwise
-                ' the verdict is a fail.
+                ' Mode 2 is restored whatever the outcome; the verdict is a pass only when the zoom,
+                ' the focus test and the restore all succeeded.
                 Try
                     setSpatialFilterMode2(True)
                     retVal = True
@@ -122,6 +122,10 @@ Public Class frmProductionSetupStandardFinal
                 End Try
             Else
                 retVal = False
+                Try
+                    setSpatialFilterMode2(True)
+                Catch excError
+                End Try
             End If
         End If
 
