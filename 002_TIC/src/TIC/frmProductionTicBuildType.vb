@@ -234,7 +234,7 @@ Public Class frmProductionTicBuildType
 
     Private Sub configBuildType(ByVal file As String)
 
-        Dim sr As IO.StreamReader
+        Dim sr As IO.StreamReader = Nothing
         Dim splitout As Array
         Dim currentGroup As String = ""
 
@@ -302,8 +302,8 @@ Public Class frmProductionTicBuildType
                     End If
 
                 Loop
-                ' Only reached when the whole file has been read; any error before this leaves the
-                ' reader open.
+                ' Only reached when the whole file has been read; an error before this closes the
+                ' reader in the handler below.
                 sr.Close() 'close the file
 
 
@@ -317,6 +317,7 @@ Public Class frmProductionTicBuildType
                 m_ticBuildVerdict = True
             Catch ex As Exception
                 Cursor.Current = Cursors.Default  'kill the hour glass
+                If sr IsNot Nothing Then sr.Close() 'close the file
                 ' Every exception ends here whatever its cause, including a value CBool or CInt
                 ' cannot convert and a failure while sending, and the verdict becomes False.
                 MsgBox(ex.Message, MsgBoxStyle.Critical, "File Not Found")
