@@ -145,8 +145,8 @@ Partial Public Class gui
     End Sub
 
     Public Sub ClearDisplay()
-        ' This posts the same delegate as UpdateDisplay.
-        Me.BeginInvoke(callUpdateDisplayPanel)
+        ' This posts ClearDisplayPanel to the UI thread.
+        Me.BeginInvoke(New MethodInvoker(AddressOf ClearDisplayPanel))
     End Sub
 
     Public Sub ClearDisplayPanel()
@@ -219,7 +219,7 @@ Partial Public Class gui
 
         ' Only when enabling: the camera is asked for its image count and the selector becomes
         ' 1..count. With a count of 0 the value stays 0. If the query fails, the value is reset to
-        ' 0.
+        ' the selector minimum.
         If enable = True Then
             Try
                 ImgNum.Maximum = trayNotifier.TicCmdObj.getnumPics()
@@ -227,7 +227,7 @@ Partial Public Class gui
                     ImgNum.Value = 1
                 End If
             Catch ex As Exception
-                ImgNum.Value = 0
+                ImgNum.Value = ImgNum.Minimum
             End Try
         End If
     End Sub
@@ -694,16 +694,20 @@ Partial Public Class gui
             Me.Cursor = Cursors.WaitCursor
 
             ' The loop has no explicit end. It stops when the index runs past the dropped file
-            ' list and the lookup throws. Any exception from loadTICImage also ends the loop, so
-            ' the remaining files are not loaded.
+            ' list and the lookup throws. A file that fails to load is reported and the remaining
+            ' files are still loaded.
             Do
                 Try
                     file = e.Data.GetData(DataFormats.FileDrop)(index)
-                    loadTICImage(file)
-                    index = index + 1
                 Catch ex As Exception
                     Exit Do
                 End Try
+                Try
+                    loadTICImage(file)
+                Catch ex As Exception
+                    MsgBox(LocRM.GetString("MsgBoxLoadImageFromFileError"), MsgBoxStyle.Exclamation, LocRM.GetString("MsgBoxStandardErrorHeader"))
+                End Try
+                index = index + 1
 
             Loop
 
@@ -714,6 +718,10 @@ Partial Public Class gui
 #End Region
 
 #Region "Balloon Help"
+
+    <DllImport("user32.dll")> _
+    Private Shared Function DestroyIcon(ByVal hIcon As IntPtr) As Boolean
+    End Function
 
     Public Sub showBalloonMessage(ByVal title As String, ByVal message As String, ByVal control As Control)
         Dim balloon As New BalloonHelp
@@ -726,7 +734,9 @@ Partial Public Class gui
         balloon.Timeout = 4000
 
         ' This needs at least two images in imageList; index 1 is the second one.
-        balloon.Icon = Icon.FromHandle(CType(imageList.Images(1), Bitmap).GetHicon)
+        Dim hIcon As IntPtr = CType(imageList.Images(1), Bitmap).GetHicon
+        balloon.Icon = CType(Icon.FromHandle(hIcon).Clone(), Icon)
+        DestroyIcon(hIcon)
         balloon.ShowBalloon(control)
     End Sub
 #End Region
