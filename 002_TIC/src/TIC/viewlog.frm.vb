@@ -24,6 +24,7 @@ Public Class frmViewLog
 
     'Private utility objects
     Private firstLoad As Boolean = True
+    Private logFont As Font = New Font("Courier New", 12.0!, FontStyle.Regular)
 
 
     'Constant strings
@@ -37,7 +38,7 @@ Public Class frmViewLog
     ''' file is created and then loaded again.
     ''' </summary>
     Public Sub showLog()
-        txtLog.Font = New Font("Courier New", 12.0!, FontStyle.Regular)
+        txtLog.Font = logFont
         'Try catch block will need to be re-established cause a crash
         'in circumstances where the "log.txt" containing directory 
         'is deleted or its filename changed
