@@ -358,19 +358,14 @@ Partial Public Class frmEngineering
             ' set to Full Image Mode
             ' this will show the full image without any 
             ' digital zoom and distortion correction
-            If mtfResult = True Then
-                ' Full Image Mode is only restored after a pass. After a failure, spatial filter
-                ' mode 2 stays off.
-                Try
-                    shutterProductionTestForm.setSpatialFilterMode2(True)
-                    mtfResult = True
-                Catch ex As Exception
-                    'we have no choice here but to infer that communication failure to the Camera has been lost
-                    mtfResult = False
-                End Try
-            Else
+            ' Full Image Mode is restored whatever the outcome; the verdict is a pass only when the
+            ' zoom, the focus test and the restore all succeeded.
+            Try
+                shutterProductionTestForm.setSpatialFilterMode2(True)
+            Catch ex As Exception
+                'we have no choice here but to infer that communication failure to the Camera has been lost
                 mtfResult = False
-            End If
+            End Try
         End If
 
         'display result
