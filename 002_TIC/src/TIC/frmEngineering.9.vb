@@ -432,6 +432,10 @@ Namespace TIC
 			Catch ex As ValmeRixException
 				Cursor.Current = System.Windows.Forms.Cursors.Default
 				MsgBox(ex.ToString, MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, LocRM.GetString("MsgBoxStandardErrorHeader"))
+			Catch ex As UnauthorizedAccessException
+				MsgBox(ex.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, LocRM.GetString("MsgBoxStandardErrorHeader"))
+			Catch ex As IOException
+				MsgBox(ex.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, LocRM.GetString("MsgBoxStandardErrorHeader"))
 			End Try
 		End Sub
 
