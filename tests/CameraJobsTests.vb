@@ -264,12 +264,14 @@ Public Class CameraJobsTests
     Public Sub SplashEditorSendsA320x240BmpInFourQuartersAndRefusesOtherSizes()
         Dim good As String = Path.Combine(Path.GetTempPath(), "splash-" & Guid.NewGuid().ToString("N") & ".bmp")
         Dim small As String = Path.Combine(Path.GetTempPath(), "small-" & Guid.NewGuid().ToString("N") & ".bmp")
-        Using b As New Bitmap(320, 240, PixelFormat.Format24bppRgb), s As New Bitmap(200, 100, PixelFormat.Format24bppRgb)
+        Dim good32 As String = Path.Combine(Path.GetTempPath(), "splash32-" & Guid.NewGuid().ToString("N") & ".bmp")
+        Using b As New Bitmap(320, 240, PixelFormat.Format24bppRgb), s As New Bitmap(200, 100, PixelFormat.Format24bppRgb), b32 As New Bitmap(320, 240, PixelFormat.Format32bppArgb)
             For x As Integer = 0 To 319
                 b.SetPixel(x, x Mod 240, Color.Red)
             Next
             b.Save(good, ImageFormat.Bmp)
             s.Save(small, ImageFormat.Bmp)
+            b32.Save(good32, ImageFormat.Bmp)
         End Using
         Try
             UiThread.run(Sub()
@@ -287,11 +289,22 @@ Public Class CameraJobsTests
                                  click(editor, "mItmEnableSplash")
                                  Assert.Equal(Not enabled, Notify.TicCmdObj.getDisplaySettings(True).CustomSplash)
                                  Assert.Equal(1, m.Messages.Count)
+
+                                 ' A 32bpp picture is sent whole, and a wrong size opened after it leaves it in place.
+                                 Notify.TicCmdObj.eraseDSPSplash(True)
+                                 m.answer(Sub(f) chooseFile(f, good32))
+                                 click(editor, "mItmOpen")
+                                 m.answer(Sub(f) chooseFile(f, small))
+                                 click(editor, "mItmOpen")
+                                 click(editor, "mItmCustomSend")
+                                 Assert.True(Notify.TicCmdObj.splashSaved(True))
+                                 Assert.Equal(2, m.Messages.Count)
                              End Using
                          End Sub)
         Finally
             File.Delete(good)
             File.Delete(small)
+            File.Delete(good32)
         End Try
     End Sub
 
