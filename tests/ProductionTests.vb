@@ -216,6 +216,11 @@ Public Class ProductionTests
                 .Answer("Mode - 0", "Yes").Answer("Mode - 1", "Yes").Answer("Mode - 2", "Yes").Answer("Self Test", "Close")))
             Assert.Equal(0, CInt(cmd.getStatusReport()(11)))
             Assert.Equal("PASS", runStep(form, "btnFinalTestFocus", "btnFocusVerdict", New DialogAnswers().Answer("Measure Focus", "PASS")))
+            ' A failed focus test also puts spatial filter mode 2 back.
+            Assert.Equal("FAIL", runStep(form, "btnFinalTestFocus", "btnFocusVerdict", New DialogAnswers().Answer("Measure Focus", "FAIL")))
+            Dim dsp As New DSPParameters
+            dsp.refresh()
+            Assert.Equal(2, dsp.Spatial_filter_mode_setting)
             Assert.Equal("PASS", runStep(form, "btnFinalTestClearImg2", "btnClearVerdict2", New DialogAnswers()))
             Assert.Equal(0, cmd.getnumPics())
             Assert.Equal("PASS", runStep(form, "btnFinalTestStatusReport", "btnStatusRportVerdict", New DialogAnswers().Answer("frmStatusReport", "")))
