@@ -4,7 +4,7 @@ Imports System.Runtime.ExceptionServices
 Imports TIC
 
 ''' <summary>
-''' The engineering jobs E1-E29: frmEngineering opened as the main window's Engineering menu opens
+''' The engineering jobs: frmEngineering opened as the main window's Engineering menu opens
 ''' it (New, ShowDialog), driven through its own controls against the camera stand-in, and left
 ''' through File > Exit Engineering. Modal questions are answered from a timer, in order, by the
 ''' answers each test queues; every message box and popup shown is kept in seen.
@@ -199,7 +199,7 @@ Public Class EngineeringTests
 #End Region
 
     <Fact>
-    Public Sub E01_ReadsFillTheShownTabAndCameraRefreshRereadsIt()
+    Public Sub ReadsFillTheShownTabAndCameraRefreshRereadsIt()
         engineering(Sub()
                         Assert.Equal("Currently in Mode " & modes().CurrentMode, ctl(Of Label)("lblCurrentMode").Text)
                         showTab("tabDSP")
@@ -217,7 +217,7 @@ Public Class EngineeringTests
     End Sub
 
     <Fact>
-    Public Sub E02_AutoSensitivityWithDspPollingAndResetReachesTheCamera()
+    Public Sub AutoSensitivityWithDspPollingAndResetReachesTheCamera()
         engineering(Sub()
                         check("chFactAutoMode", False)
                         click("btnCalAutoSense")
@@ -237,7 +237,7 @@ Public Class EngineeringTests
     End Sub
 
     <Fact>
-    Public Sub E03_ChangeModeSwitchesTheCameraMode()
+    Public Sub ChangeModeSwitchesTheCameraMode()
         manualSensitivity()
         engineering(Sub()
                         ctl(Of ComboBox)("cmbModeChange").SelectedIndex = 1
@@ -252,7 +252,7 @@ Public Class EngineeringTests
     End Sub
 
     <Fact>
-    Public Sub E04_BiasAndIntegrationForTheCurrentModeAndForAllModes()
+    Public Sub BiasAndIntegrationForTheCurrentModeAndForAllModes()
         manualSensitivity()
         cmd.setCameraMode(0)
         engineering(Sub()
@@ -273,7 +273,7 @@ Public Class EngineeringTests
     End Sub
 
     <Fact>
-    Public Sub E05_FactoryCalibrationStoresTheTemperaturesAndReportsDeadPixels()
+    Public Sub FactoryCalibrationStoresTheTemperaturesAndReportsDeadPixels()
         manualSensitivity()
         For Each answer As String In {"OK", "OK", "OK", "OK", "OK", "No"}
             answers.Enqueue(answer)
@@ -289,7 +289,7 @@ Public Class EngineeringTests
     End Sub
 
     <Fact>
-    Public Sub E06_DynamicCalibrationRatesInSecondsAndForceNow()
+    Public Sub DynamicCalibrationRatesInSecondsAndForceNow()
         engineering(Sub()
                         number("numDynCalRate1", 10)
                         number("numDynCalRate4", 40)
@@ -306,7 +306,7 @@ Public Class EngineeringTests
     End Sub
 
     <Fact>
-    Public Sub E07_CalibrationHistogramShownAndRemoved()
+    Public Sub CalibrationHistogramShownAndRemoved()
         engineering(Sub()
                         click("btnDisplayHistogram")
                         Assert.Contains("Histogram Displayed", popups())
@@ -316,7 +316,7 @@ Public Class EngineeringTests
     End Sub
 
     <Fact>
-    Public Sub E08_ShutterMotorTypeIsWrittenToTheCamera()
+    Public Sub ShutterMotorTypeIsWrittenToTheCamera()
         engineering(Sub()
                         ctl(Of RadioButton)("radbtnShutterMotorPiezo").Checked = True
                         click("btnPiezoMotorControl")
@@ -328,7 +328,7 @@ Public Class EngineeringTests
     End Sub
 
     <Fact>
-    Public Sub E09_DspImageProcessingParametersAreWritten()
+    Public Sub DspImageProcessingParametersAreWritten()
         engineering(Sub()
                         showTab("tabDSP")
                         number("numMinDynamicRange", 7)
@@ -347,7 +347,7 @@ Public Class EngineeringTests
     End Sub
 
     <Fact>
-    Public Sub E10_MtfFocusTestZoomsInForTheVerdictThenOut()
+    Public Sub MtfFocusTestZoomsInForTheVerdictThenOut()
         answers.Enqueue("PASS")
         answers.Enqueue("FAIL")
         engineering(Sub()
@@ -364,7 +364,7 @@ Public Class EngineeringTests
     End Sub
 
     <Fact>
-    Public Sub E11_DisplaySettingsWrittenCopiedAndRestored()
+    Public Sub DisplaySettingsWrittenCopiedAndRestored()
         engineering(Sub()
                         showTab("tabDisplaySettings")
                         check("chTempBarVisible", Not ctl(Of CheckBox)("chTempBarVisible").Checked)
@@ -386,7 +386,7 @@ Public Class EngineeringTests
     End Sub
 
     <Fact>
-    Public Sub E11_ScModelsShowAndWriteTheCamerasColourTheme()
+    Public Sub ScModelsShowAndWriteTheCamerasColourTheme()
         Dim model As String = Utilities.TicBuild.Config.model
         Dim display As DisplaySettings = cmd.getDisplaySettings(False)
         display.ColourTheme = ColourPalette.COLOUR_THEMES.HEATFINDER_RED_WHITEHOT
@@ -405,7 +405,7 @@ Public Class EngineeringTests
     End Sub
 
     <Fact>
-    Public Sub E12_CsvAndNetworkIniAreGeneratedAndLoadedBack()
+    Public Sub CsvAndNetworkIniAreGeneratedAndLoadedBack()
         Dim csv As String = Path.Combine(dir, "settings.csv")
         answers.Enqueue(csv)
         answers.Enqueue(csv)
@@ -423,7 +423,7 @@ Public Class EngineeringTests
     End Sub
 
     <Fact>
-    Public Sub E13_SettingsSavedAsXmlAndOpenedBack()
+    Public Sub SettingsSavedAsXmlAndOpenedBack()
         Dim xml As String = Path.Combine(dir, "engineering.xml")
         Dim notXml As String = Path.Combine(dir, "engineering.txt")
         File.WriteAllText(notXml, "not settings")
@@ -446,7 +446,7 @@ Public Class EngineeringTests
     End Sub
 
     <Fact>
-    Public Sub E14_PixelCorrectionMovesKillsRestoresAndListsPixels()
+    Public Sub PixelCorrectionMovesKillsRestoresAndListsPixels()
         answers.Enqueue("Yes")
         engineering(Sub()
                         showTab("tabPixel")
@@ -477,7 +477,7 @@ Public Class EngineeringTests
     End Sub
 
     <Fact>
-    Public Sub E15_TemperatureAndHumidityThresholds()
+    Public Sub TemperatureAndHumidityThresholds()
         engineering(Sub()
                         showTab("tabTemp")
                         number("numPeltier_too_hot_temp", 60)
@@ -494,7 +494,7 @@ Public Class EngineeringTests
     End Sub
 
     <Fact>
-    Public Sub E16_CameraDateAndTimeAreSent()
+    Public Sub CameraDateAndTimeAreSent()
         engineering(Sub()
                         showTab("tabTimeDate")
                         check("chUpdate", False)
@@ -517,7 +517,7 @@ Public Class EngineeringTests
     End Sub
 
     <Fact>
-    Public Sub E17_NetworkAddressAndStreamingTemporaryAndPermanent()
+    Public Sub NetworkAddressAndStreamingTemporaryAndPermanent()
         engineering(Sub()
                         showTab("tabNetwork")
                         number("numIPaddress_byte3_LSB", 77)
@@ -536,7 +536,7 @@ Public Class EngineeringTests
     End Sub
 
     <Fact>
-    Public Sub E18_SerialNumberWithItsGeneratedMacAddress()
+    Public Sub SerialNumberWithItsGeneratedMacAddress()
         answers.Enqueue(New Action(Of Form)(Sub(dialog) invoke(dialog.Controls.OfType(Of CheckBox)().First(Function(c) c.Text = "HR320"), "OnClick", EventArgs.Empty)))
         engineering(Sub()
                         showTab("tabSystem")
@@ -549,7 +549,7 @@ Public Class EngineeringTests
     End Sub
 
     <Fact>
-    Public Sub E19_StoredRecordsResetSelectedOrAll()
+    Public Sub StoredRecordsResetSelectedOrAll()
         engineering(Sub()
                         showTab("tabSystem")
                         click("btnResetRecords")
@@ -564,7 +564,7 @@ Public Class EngineeringTests
     End Sub
 
     <Fact>
-    Public Sub E20_MicroResetWaitsForThePowerUpAndDropsUnsavedSettings()
+    Public Sub MicroResetWaitsForThePowerUpAndDropsUnsavedSettings()
         cmd.setDynamicCalRate(21, 8, 9, 10)
         cmd.saveCurrentSettings()
         cmd.setDynamicCalRate(22, 8, 9, 10)
@@ -586,7 +586,7 @@ Public Class EngineeringTests
     End Sub
 
     <Fact>
-    Public Sub E21_BootloaderStartsThePicProgrammerThenSwitchesTheCamera()
+    Public Sub BootloaderStartsThePicProgrammerThenSwitchesTheCamera()
         Dim programmer As String = stub("picprogrammer", "P1618QP")
         Dim started As String = Path.Combine(dir, "programmer.log")
         Environment.SetEnvironmentVariable("TIC_PIC_PROGRAMMER_LOG", started)
@@ -614,7 +614,7 @@ Public Class EngineeringTests
     End Sub
 
     <Fact>
-    Public Sub E22_DspProgramMemoryErased()
+    Public Sub DspProgramMemoryErased()
         answers.Enqueue("Yes")
         engineering(Sub()
                         showTab("tabSystem")
@@ -625,7 +625,7 @@ Public Class EngineeringTests
     End Sub
 
     <Fact>
-    Public Sub E23_NewDspCodeUploadedBlockByBlock()
+    Public Sub NewDspCodeUploadedBlockByBlock()
         Dim code As String = Path.Combine(dir, "dsp.bin")
         Dim bytes(40000) As Byte
         For i As Integer = 0 To bytes.Length - 1
@@ -658,7 +658,7 @@ Public Class EngineeringTests
     End Sub
 
     <Fact>
-    Public Sub E24_MicroDefaultsRestored()
+    Public Sub MicroDefaultsRestored()
         cmd.setDynamicCalRate(50, 50, 50, 50)
         answers.Enqueue("Yes")
         engineering(Sub()
@@ -671,7 +671,7 @@ Public Class EngineeringTests
     End Sub
 
     <Fact>
-    Public Sub E25_LensShutterForcedClosedAndOpen()
+    Public Sub LensShutterForcedClosedAndOpen()
         engineering(Sub()
                         showTab("tabSystem")
                         ctl(Of RadioButton)("RadioButton2").Checked = True
@@ -684,7 +684,7 @@ Public Class EngineeringTests
     End Sub
 
     <Fact>
-    Public Sub E26_NineHertzOperationRequested()
+    Public Sub NineHertzOperationRequested()
         answers.Enqueue("Yes")
         answers.Enqueue("Yes")
         engineering(Sub()
@@ -696,7 +696,7 @@ Public Class EngineeringTests
     End Sub
 
     <Fact>
-    Public Sub E27_BuildStatusAndErrorReportShown()
+    Public Sub BuildStatusAndErrorReportShown()
         engineering(Sub()
                         showTab("tabSystem")
                         Assert.Equal("Micro Code Version:" & vbTab & "1.06", ctl(Of RichTextBox)("txtBuildStatus").Lines(1))
@@ -705,7 +705,7 @@ Public Class EngineeringTests
     End Sub
 
     <Fact>
-    Public Sub E28_SaveSettingsAndTheSavePromptOnClose()
+    Public Sub SaveSettingsAndTheSavePromptOnClose()
         manualSensitivity()
         answers.Enqueue("Yes")
         engineering(Sub()
@@ -720,7 +720,7 @@ Public Class EngineeringTests
     End Sub
 
     <Fact>
-    Public Sub E29_LogEnabledAndViewedFromTheMenu()
+    Public Sub LogEnabledAndViewedFromTheMenu()
         Dim wasEnabled As Boolean = Log.Enabled
         engineering(Sub()
                         menu("mItmEnableLog")
