@@ -474,7 +474,7 @@ Public Class TicCommands
         ' Each reply entry becomes one Integer in a new list, unlike the getters that return
         ' readPayload itself.
         For Each val As Integer In readPayload
-            deadCount = CInt(val)
+            deadCount = val
             listofCount.Add(deadCount)
         Next
 

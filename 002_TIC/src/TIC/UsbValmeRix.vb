@@ -386,7 +386,7 @@ Public Class UsbValmeRix
         ' A short read is reported as READ_TIME_OUT after the receive buffer is flushed.
         If Not (bytesRequested = numBytesInRxQ) Then
             flushReadBuffer()
-            Throw New ValmeRixException(CType(ValmeRixException.Reason.READ_TIME_OUT, ValmeRixException.Reason))
+            Throw New ValmeRixException(ValmeRixException.Reason.READ_TIME_OUT)
         End If
 
         ' Appends to dataStore and keeps whatever it already held.
@@ -487,7 +487,7 @@ Public Class UsbValmeRix
             ' short count.
             If Not (bytesWritten = payload.Count) Then
                 flushWriteBuffer()
-                Throw New ValmeRixException(CType(ValmeRixException.Reason.NOT_ALL_DATA_REQUESTED_WAS_WRITTEN, ValmeRixException.Reason))
+                Throw New ValmeRixException(ValmeRixException.Reason.NOT_ALL_DATA_REQUESTED_WAS_WRITTEN)
             Else
                 Return bytesWritten
             End If

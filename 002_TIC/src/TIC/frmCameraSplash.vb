@@ -358,10 +358,10 @@ Public Class frmCameraSplash
                 Dim rgb() As Byte = {0, 0}
 
                 ' or component bits together
-                rgb(0) = DirectCast(redOut Or greenOutHigh, Byte)
+                rgb(0) = redOut Or greenOutHigh
                 ' For example, (200,100,50) gives red 25, green 25 and blue 6. That makes bytes
                 ' &HCB and &H26, which is 25<<11 | 25<<5 | 6 = &HCB26.
-                rgb(1) = DirectCast(greenOutLow Or blueOut, Byte)
+                rgb(1) = greenOutLow Or blueOut
 
                 ' save image data for sending to the camera
                 rgbData.Add(rgb(0))
@@ -385,8 +385,8 @@ Public Class frmCameraSplash
                 Dim rgb() As Byte = {0, 0}
 
                 ' or component bits together
-                rgb(0) = DirectCast(redOut Or greenOutHigh, Byte)
-                rgb(1) = DirectCast(greenOutLow Or blueOut, Byte)
+                rgb(0) = redOut Or greenOutHigh
+                rgb(1) = greenOutLow Or blueOut
 
                 ' save image data for sending to the camera
                 rgbData.Add(rgb(0))

@@ -122,9 +122,9 @@ Public Class frmProductionSelfTest
             System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
 
             'Get the Actual Camera Settings...
-            settings = CType(TicCmdObj.getDisplaySettings(True), DisplaySettings)
+            settings = TicCmdObj.getDisplaySettings(True)
             customer_ambient_present = settings.AmbientSensor
-            settings = CType(TicCmdObj.getDisplaySettings(False), DisplaySettings)
+            settings = TicCmdObj.getDisplaySettings(False)
             factory_ambient_present = settings.AmbientSensor
 
             ' Must run after the ambient flags are set, because it hides the ambient range when

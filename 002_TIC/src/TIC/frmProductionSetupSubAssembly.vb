@@ -205,7 +205,7 @@ Public Class frmProductionSetupSubAssembly
 
 
         'Exit if the Ticbuild type was not successful
-        If (CObj(ticBuild.ticBuildVerdict) = False) Then
+        If (ticBuild.ticBuildVerdict = False) Then
             Utilities.Test.Fail.failTest(btnStartingValuesResult)
             Exit Sub
         End If
@@ -217,7 +217,7 @@ Public Class frmProductionSetupSubAssembly
 
         ' Checked again after the display setting file is loaded, so a failure recorded there also
         ' stops the step.
-        If CObj(ticBuild.ticBuildVerdict) = False Then
+        If ticBuild.ticBuildVerdict = False Then
             Utilities.Test.Fail.failTest(btnStartingValuesResult)
             Exit Sub
         End If
@@ -803,7 +803,7 @@ Public Class frmProductionSetupSubAssembly
         frm.ShowDialog()
 
         'Verify that the correct setting was selected
-        If CObj(frm.shutterSelectionResult) = True Then
+        If frm.shutterSelectionResult = True Then
             Utilities.Test.Pass.passTest(btnSelectShutterMotorResult)
         Else
             Utilities.Test.Fail.failTest(btnSelectShutterMotorResult)

@@ -371,7 +371,7 @@ Public Class frmProductionTicBuildType
                 'get file path
                 With pgmCSS_FileOpen
                     .DefaultExt = ".bmp".Substring(".bmp".IndexOf(".") + 1)
-                    If (TicBuild.Config.customSplashScreenPath.Length = 3) Or (CStr(TicBuild.Config.customSplashScreenPath) = "") Then 'no file name
+                    If (TicBuild.Config.customSplashScreenPath.Length = 3) Or (TicBuild.Config.customSplashScreenPath = "") Then 'no file name
                         .FileName = ""
                     Else
                         customSplashScreenPath = TicBuild.Config.customSplashScreenPath.LastIndexOf("\") + 1
@@ -380,7 +380,7 @@ Public Class frmProductionTicBuildType
                     End If
                     .Filter = "Custom Splash (*.bmp)|*.bmp"
                     .FilterIndex = 1
-                    .InitialDirectory = IIf(CStr(TicBuild.Config.customSplashScreenPath) = "", "C:\", TicBuild.Config.customSplashScreenPath.Substring(0, TicBuild.Config.customSplashScreenPath.LastIndexOf("\") + 1))
+                    .InitialDirectory = IIf(TicBuild.Config.customSplashScreenPath = "", "C:\", TicBuild.Config.customSplashScreenPath.Substring(0, TicBuild.Config.customSplashScreenPath.LastIndexOf("\") + 1))
                     .Title = "Select Custom Splash Screen"
                 End With
 
