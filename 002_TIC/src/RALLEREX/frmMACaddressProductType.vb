@@ -22,22 +22,22 @@ Public Class frmMACaddressProductType
     Private m_productType As Byte
 
     Private Sub chkHR320_9Hz_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkHR320_9Hz.Click
-        m_productType = 5
+        m_productType = P7109_MAC_ADDRESS_PRODUCT_ID
         Me.Close()
     End Sub
 
     Private Sub chkHR320_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkHR320.Click
-        m_productType = 4
+        m_productType = P7130_MAC_ADDRESS_PRODUCT_ID
         Me.Close()
     End Sub
 
     Private Sub chkHR320_SC25_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkHR320_SC25.Click
-        m_productType = 7
+        m_productType = P7225_MAC_ADDRESS_PRODUCT_ID
         Me.Close()
     End Sub
 
     Private Sub chkHR320_SC50_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkHR320_SC50.Click
-        m_productType = 6
+        m_productType = P7250_MAC_ADDRESS_PRODUCT_ID
         Me.Close()
     End Sub
 
@@ -52,7 +52,7 @@ Public Class frmMACaddressProductType
 
     Private Sub frmMACaddressProductType_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Appends 0 to the designer text, so the label reads "Company ID = 0".
-        lblCompanyID.Text = lblCompanyID.Text + Convert.ToString(0)
+        lblCompanyID.Text = lblCompanyID.Text + Convert.ToString(COMPANY_ID_MAC_ADDRESS)
     End Sub
 End Class
 End Namespace

@@ -22,7 +22,7 @@ Public Class CalibrationParameters
 
     Public Sub refresh()
         Dim table As ArrayList = TicIICTypes.readTable(TicIICTypes.DSP.TIC1)
-        ShutterMotor = CInt(IIf((CInt(table(3)) And &H10) = &H10, 1, 0))
+        ShutterMotor = CInt(IIf((CInt(table(3)) And &H10) = &H10, SHUTTER_MOTOR_PIEZO, SHUTTER_MOTOR_SOLENOID))
         Dynamic_rate_one = CInt(table(4))
         Dynamic_rate_two = CInt(table(5))
         Dynamic_rate_three = CInt(table(6))

@@ -204,7 +204,7 @@ Public Class ThumbnailPanel
         End If
 
         'No reason for there to be more than 100 images
-        If (GuiFactory.getInstance.getThumbPanel.imageCount + numPics) > 100 Then
+        If (GuiFactory.getInstance.getThumbPanel.imageCount + numPics) > MAXIMUM_IMAGES Then
             Call Me.cancel(False)
             onWindowThread(AddressOf showTooManyImages)
             Exit Sub

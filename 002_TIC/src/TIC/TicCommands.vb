@@ -1341,10 +1341,10 @@ Public Class TicCommands
         Dim chkSum As Integer = 0
         'Create Header Bytes
         dataList.Insert(0, 0)                              'Payload expected low byte
-        dataList.Insert(1, 204)
-        dataList.Insert(2, 255)
-        dataList.Insert(3, 47)
-        dataList.Insert(4, 255)  'Set DSP Code Upload mode to Splash screen upload
+        dataList.Insert(1, SPI_HEADER_CC)
+        dataList.Insert(2, SPI_HEADER_FF)
+        dataList.Insert(3, SPI_HEADER_2F)
+        dataList.Insert(4, SPI_HEADER_FF)  'Set DSP Code Upload mode to Splash screen upload
         ' Byte 5 packs the splash target and the quarter. Custom uses even values 2 * quarter and
         ' factory uses odd values 1 + 2 * quarter, so quarter 2 gives 4 for custom and 5 for
         ' factory.
@@ -1364,8 +1364,8 @@ Public Class TicCommands
         dataList.Add(0)
 
         'Add checksum to packet for switch app
-        dataList.Add(204)
-        dataList.Add(240)
+        dataList.Add(SPI_FOOTER_CC)
+        dataList.Add(SPI_FOOTER_F0)
         dataList.Add(chkSum)
         dataList.Add(255 - chkSum)
 
@@ -1448,10 +1448,10 @@ Public Class TicCommands
         Dim chkSum As Integer = 0
 
         dataList.Insert(0, 0)                              'Payload expected low byte
-        dataList.Insert(1, 204)
-        dataList.Insert(2, 255)
-        dataList.Insert(3, 58)  'Sets Binary DSP Code Image Upload
-        dataList.Insert(4, 254)                     'Factory Image
+        dataList.Insert(1, SPI_HEADER_CC)
+        dataList.Insert(2, SPI_HEADER_FF)
+        dataList.Insert(3, SPI_HEADER_3A)  'Sets Binary DSP Code Image Upload
+        dataList.Insert(4, SPI_HEADER_FE)                     'Factory Image
 
         ' The inner checksum covers only the five inserted header bytes and the code image. The
         ' two zeros and 204, 240 appended next are outside the sum.
@@ -1460,8 +1460,8 @@ Public Class TicCommands
         Next
         dataList.Add(0)
         dataList.Add(0)
-        dataList.Add(204)
-        dataList.Add(240)
+        dataList.Add(SPI_FOOTER_CC)
+        dataList.Add(SPI_FOOTER_F0)
         dataList.Add(chkSum)
         dataList.Add(255 - chkSum)
 

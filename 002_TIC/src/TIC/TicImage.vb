@@ -42,7 +42,7 @@ Public Class TicImage
         m_issuenumMajor = CURRENT_ISSUE_MAJOR
         m_issuenumMinor = CURRENT_ISSUE_MINOR
         initialiseCameraData(payload)
-        m_image = createImage(m_pictureData, New Size(320, 240))
+        m_image = createImage(m_pictureData, New Size(IMAGE_WIDTH, IMAGE_HEIGHT))
         m_header = New TicImageHeader(m_rawHeader)
         m_palette = Colourpalette.COLOUR_THEMES.GREYSCALE_WHITEHOT
     End Sub
@@ -51,7 +51,7 @@ Public Class TicImage
         m_filePath = filePath
         initialiseFileData(filePath)
         m_name = ExtractFileName(filePath)
-        m_image = createImage(m_pictureData, New Size(320, 240))
+        m_image = createImage(m_pictureData, New Size(IMAGE_WIDTH, IMAGE_HEIGHT))
         m_header = New TicImageHeader(m_rawHeader)
     End Sub
 
@@ -440,7 +440,7 @@ Public Class TicImage
                 heatMarkerPayload.Add(green)
             Next
             ' create heatmarker image from data in this bitmap
-            m_heatmarkerImage = createImage(heatMarkerPayload, New Size(320, 240), True)
+            m_heatmarkerImage = createImage(heatMarkerPayload, New Size(IMAGE_WIDTH, IMAGE_HEIGHT), True)
         Else
             lutIndex = 0
             For i As Integer = 0 To cp.Entries.Length - 1

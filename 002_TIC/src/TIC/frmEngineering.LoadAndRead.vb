@@ -631,7 +631,7 @@ Namespace TIC
 
             'Begin Modification UM004
             ' shutter motor update
-            If calParams.ShutterMotor = 0 Then
+            If calParams.ShutterMotor = SHUTTER_MOTOR_SOLENOID Then
                 radbtnShutterMotorSolenoid.Checked = True
                 radbtnShutterMotorPiezo.Checked = False
             Else

@@ -27,7 +27,7 @@ Public Class frmProductionSetupSealedCamera
                 modeParams.refresh()
                 ' A mode 0 Vfid other than 16383 opens the setting error dialog before anything is
                 ' saved.
-                If modeParams.Vfid_mode0 <> 16383 Then
+                If modeParams.Vfid_mode0 <> UpdateCameraDefaults.SC_MODE0_FID Then
                     Dim vfid_Mode0Error As New frmSCfidSettingError
                     vfid_Mode0Error.ShowDialog()
                     'VFID mode 0 was not set on a reset camera

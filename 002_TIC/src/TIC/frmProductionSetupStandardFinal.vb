@@ -310,7 +310,7 @@ Public Class frmProductionSetupStandardFinal
             tDSetting = New ModeParameters()
             tDSetting.refresh()
             ' Any value other than 16383 opens the setting error form.
-            If (tDSetting.Vfid_mode0 <> 16383) Then
+            If (tDSetting.Vfid_mode0 <> UpdateCameraDefaults.SC_MODE0_FID) Then
                 ' check for and reset VFID
                 tForm = New frmSCfidSettingError
                 ' Retry is hidden, so only the continue option is offered, and it is moved to sit

@@ -376,7 +376,7 @@ Public Class frmProductionSetupSubAssembly
                 modeParam.refresh()
 
                 'Was the read back SFID EEPROM value correct?
-                If modeParam.Vfid_mode0 <> 16383 Then
+                If modeParam.Vfid_mode0 <> UpdateCameraDefaults.SC_MODE0_FID Then
                     frmError = New frmSCfidSettingError
                     frmError.ShowDialog()
 

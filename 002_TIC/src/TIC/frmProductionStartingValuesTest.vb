@@ -359,13 +359,13 @@ Public Class frmProductionStartingValuesTest
         ' 5.
         Dim cameraNumber As Byte
         If Utilities.TicBuild.Config.model = "P7130" Then
-            cameraNumber = 4
+            cameraNumber = P7130_MAC_ADDRESS_PRODUCT_ID
         ElseIf Utilities.TicBuild.Config.model = "P7225" Then
-            cameraNumber = 7
+            cameraNumber = P7225_MAC_ADDRESS_PRODUCT_ID
         ElseIf Utilities.TicBuild.Config.model = "P7250" Then
-            cameraNumber = 6
+            cameraNumber = P7250_MAC_ADDRESS_PRODUCT_ID
         Else
-            cameraNumber = 5
+            cameraNumber = P7109_MAC_ADDRESS_PRODUCT_ID
         End If
 
         ' macAddressValue starts empty and is passed for the generator to fill.

@@ -19,14 +19,14 @@ Public Class frmSelectShutterMotor
         Dim cp As New CalibrationParameters
         Dim flag As Integer
         If Me.radbtnShutterMotorSolenoid.Checked = True Then
-            flag = 0
+            flag = SHUTTER_MOTOR_SOLENOID
         Else
-            flag = 1
+            flag = SHUTTER_MOTOR_PIEZO
         End If
         Try
             Cursor.Current = Cursors.WaitCursor
             outputList.Clear()
-            Notify.TicCmdObj.getParameterTable(0, outputList)
+            Notify.TicCmdObj.getParameterTable(TicIICTypes.DSP.TIC1, outputList)
             ' Entry 3 is counted after this removal, and the list goes back to the camera without
             ' the group name.
             outputList.RemoveAt(0) ' remove group name
@@ -38,12 +38,12 @@ Public Class frmSelectShutterMotor
                 runPow = runPow Or &H10
             End If
             outputList(3) = runPow
-            Notify.TicCmdObj.setParameterTable(0, outputList)
+            Notify.TicCmdObj.setParameterTable(TicIICTypes.DSP.TIC1, outputList)
 
             ' Read back to confirm; the buttons then show what the camera reports, not what was
             ' picked.
             cp.refresh()
-            If cp.ShutterMotor = 0 Then
+            If cp.ShutterMotor = SHUTTER_MOTOR_SOLENOID Then
                 Me.radbtnShutterMotorSolenoid.Checked = True
             Else
                 Me.radbtnShutterMotorPiezo.Checked = True

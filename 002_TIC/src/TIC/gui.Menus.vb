@@ -347,7 +347,7 @@ Partial Public Class gui
             Try
                 ' The thumbnail panel holds at most 100 images. A single file is refused only when
                 ' exactly 100 are already loaded.
-                If Not getThumbPanel.imageCount = 100 Then
+                If Not getThumbPanel.imageCount = CANVAS_IMG_LIMIT Then
                     Dim imageFileCount As Integer = savedthumbs.createFromFile(filedlg.FileName.ToString)
                 Else
                     MsgBox(canvasErrorMsg, MsgBoxStyle.Critical, canvasErrorTitle)
@@ -368,7 +368,7 @@ Partial Public Class gui
             ' Counts loaded images plus the .tic files in the folder. With 95 loaded, a folder of
             ' 5 is accepted and a folder of 6 is refused outright, with nothing partly loaded.
             imageFileCount = getThumbPanel.imageCount + savedthumbs.getNumTICFilesinFolder(fldlg.SelectedPath.ToString)
-            If imageFileCount <= 100 Then
+            If imageFileCount <= CANVAS_IMG_LIMIT Then
                 loadImagesFromFolder(fldlg.SelectedPath.ToString)
             Else
                 MsgBox(canvasErrorMsg, MsgBoxStyle.Critical, canvasErrorTitle)
@@ -526,7 +526,7 @@ Partial Public Class gui
     Sub indicateImageDownloadBaudrate()
         ' Only exactly 115200 checks the 115k2 item. Every other stored value checks the 625k
         ' item, so exactly one of the two is always checked.
-        If Utilities.TicBuild.Config.imageDownloadBaudRate = 115200 Then
+        If Utilities.TicBuild.Config.imageDownloadBaudRate = BAUDRATE_115k2 Then
             mItmToolsImageDownloadBaudRate115k2.Checked = True
             mItmToolsImageDownloadBaudRate625k.Checked = False
         Else
@@ -552,12 +552,12 @@ Partial Public Class gui
         Try
             If Not mItmToolsImageDownloadBaudRate115k2.Checked Then
                 Dim arr As ArrayList = Notify.TicCmdObj.getCameraUSBIdentification()
-                Utilities.TicBuild.Config.imageDownloadBaudRate = 115200
+                Utilities.TicBuild.Config.imageDownloadBaudRate = BAUDRATE_115k2
             End If
         Catch ex As Exception
             ' Even when the camera call fails, the config is set to 115200 and the menu then shows
             ' 115k2.
-            Utilities.TicBuild.Config.imageDownloadBaudRate = 115200
+            Utilities.TicBuild.Config.imageDownloadBaudRate = BAUDRATE_115k2
             MsgBox(ex.ToString, MsgBoxStyle.Exclamation, "Error")
         End Try
         indicateImageDownloadBaudrate()
@@ -565,20 +565,20 @@ Partial Public Class gui
 
     Sub queryImageDownloadBaudRate()
         ' Defaults to 115200 before the query, so a failed or unrecognised reply leaves 115200.
-        Utilities.TicBuild.Config.imageDownloadBaudRate = 115200
+        Utilities.TicBuild.Config.imageDownloadBaudRate = BAUDRATE_115k2
 
         Try
             Dim USBIndex As Integer = Notify.TicCmdObj.getImageDownloadBaudrate
 
             ' Index 2 stores 300. indicateImageDownloadBaudrate checks the 625k item for any value
             ' other than 115200, so 300 shows as 625k.
-            If USBIndex = 2 Then
-                Utilities.TicBuild.Config.imageDownloadBaudRate = 300
+            If USBIndex = MAX_IMAGE_DOWNLOAD_BAUDRATE_625k Then
+                Utilities.TicBuild.Config.imageDownloadBaudRate = BAUDRATE_625k
             Else
-                Utilities.TicBuild.Config.imageDownloadBaudRate = 115200
+                Utilities.TicBuild.Config.imageDownloadBaudRate = BAUDRATE_115k2
             End If
         Catch ex As Exception
-            Utilities.TicBuild.Config.imageDownloadBaudRate = 115200
+            Utilities.TicBuild.Config.imageDownloadBaudRate = BAUDRATE_115k2
         End Try
         indicateImageDownloadBaudrate()
     End Sub
