@@ -16,7 +16,7 @@ Module Init
     ''' <summary>
     ''' How long (ms) a popup message stays up.
     ''' </summary>
-    Public Const POPUP_MSG_WIDTH As Integer = 3000
+    Public Const POPUP_MSG_TIME As Integer = 3000
 
 End Module
 

@@ -62,7 +62,7 @@ Partial Public Class frmEngineering
     End Sub
 
     Private Sub btnModeWrite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnModeWrite.Click
-        Dim DSPpar As New ModeParameters
+        Dim modeParams As New ModeParameters
 
         Try
             ' Every field is checked before anything is sent. One out-of-range field stops the
@@ -78,14 +78,14 @@ Partial Public Class frmEngineering
             ' The refresh gives the camera's current mode. Only that mode's FID, skim and Peltier
             ' set point go to setBiasLevels. A mode outside 0 to 3 gets the all-mode settings but
             ' no bias update.
-            DSPpar.refresh()
+            modeParams.refresh()
             Windows.Forms.Cursor.Current = Cursors.WaitCursor
             ' These three calls set every mode at once, whichever mode is active.
             TicCmdObj.setIntegrationAllModes(rdLong_int_mode_0.Checked, rdLong_int_mode_1.Checked, rdLong_int_mode_2.Checked, rdLong_int_mode_3.Checked)
             TicCmdObj.setFIDAllModes(FidMode0.Counts, FidMode1.Counts, FidMode2.Counts, FidMode3.Counts)
             TicCmdObj.setSKIMAllModes(SkimMode0.Counts, SkimMode1.Counts, SkimMode2.Counts, SkimMode3.Counts)
 
-            Select Case DSPpar.CurrentMode
+            Select Case modeParams.CurrentMode
                 Case 0
                     TicCmdObj.setBiasLevels(Convert.ToInt32(FidMode0.Counts), Convert.ToInt32(SkimMode0.Counts), Convert.ToInt32(numPeltier_set_point.Counts))
                 Case 1

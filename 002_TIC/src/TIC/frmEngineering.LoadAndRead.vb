@@ -363,7 +363,7 @@ Namespace TIC
                 ' state leaves it unchanged.
                 If ConnectionState.CurrentState = ConnectionState.State.disconnected Then
                     objTabControl.SelectedTab.Enabled = False
-                    TicMessage.PopupErrorMsgBox(frmConnect.CAMERA_DISCONNECTED, POPUP_MSG_WIDTH)
+                    TicMessage.PopupErrorMsgBox(frmConnect.CAMERA_DISCONNECTED, POPUP_MSG_TIME)
                 ElseIf ConnectionState.CurrentState = ConnectionState.State.connected Then
                     objTabControl.SelectedTab.Enabled = True
                 End If
