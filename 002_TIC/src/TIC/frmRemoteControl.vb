@@ -81,6 +81,10 @@ Partial Public Class frmRemoteControl
 
     Public Sub initialisePic(ByVal Thumb As ImageThumbnail)
         selectedThumb = Thumb
+        If Not thumbContextMenu Is Nothing Then
+            Me.picBox.ContextMenu = Nothing
+            thumbContextMenu.Dispose()
+        End If
         thumbContextMenu = New ThumbMenu(Thumb, True) ' true for thumb in a form
         Me.picBox.Image = CType(Thumb.getImage.ImageforDisplay, Image)
         Me.picBox.ContextMenu = thumbContextMenu
