@@ -59,24 +59,14 @@ Namespace TIC
 
             Dim obj As Object
             Try
-                Dim reader As New FileStream(filename, FileMode.Open)
-                Try
+                Using reader As New FileStream(filename, FileMode.Open)
                     obj = load(CType(reader, Stream), newType)
-                Finally
-                    reader.Close()
-                End Try
-            Catch ex As InvalidOperationException
+                End Using
+            Catch ex As InvalidOperationException When File.Exists(filename + ".temp")
                 ' The target may be incomplete if a save stopped during the copy; use the temp copy.
-                Dim tempFilename As String = filename + ".temp"
-                If Not File.Exists(tempFilename) Then
-                    Throw
-                End If
-                Dim tempReader As New FileStream(tempFilename, FileMode.Open)
-                Try
+                Using tempReader As New FileStream(filename + ".temp", FileMode.Open)
                     obj = load(CType(tempReader, Stream), newType)
-                Finally
-                    tempReader.Close()
-                End Try
+                End Using
             End Try
             Return obj
         End Function
