@@ -248,6 +248,12 @@ Public Class EngineeringTests
                         ctl(Of ComboBox)("cmbModes").SelectedIndex = 2
                         click("btnModesApply")
                         Assert.Equal(2, modes().CurrentMode)
+                        ' A mode no combo lists is read as the camera's mode, with no error.
+                        cmd.setCameraMode(3)
+                        menu("mItemRefresh")
+                        showTab("tabCalibration")
+                        Assert.Equal("Currently in Mode 3", ctl(Of Label)("lblCurrentMode").Text)
+                        cmd.setCameraMode(0)
                     End Sub)
     End Sub
 

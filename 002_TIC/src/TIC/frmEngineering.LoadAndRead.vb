@@ -575,9 +575,9 @@ Namespace TIC
             lblCurrentMode.Text = "Currently in Mode " + modeParams.CurrentMode.ToString
             ' The combo index is used as the mode number, which holds only because the items are
             ' added in order Mode 0, Mode 1, Mode 2. A mode with no item (3 on every model, 2
-            ' outside P7130 and P7109) is out of range for SelectedIndex, and refreshTabs catches
-            ' only ValmeRixException. cmbModes in readModeSettings follows the same rule.
-            cmbModeChange.SelectedIndex = modeParams.CurrentMode
+            ' outside P7130 and P7109) leaves the combo's selection as it was. cmbModes in
+            ' readModeSettings follows the same rule.
+            If modeParams.CurrentMode < cmbModeChange.Items.Count Then cmbModeChange.SelectedIndex = modeParams.CurrentMode
 
             'Calibration Tab
             'Update Calibration values when mode changed
@@ -727,7 +727,7 @@ Namespace TIC
             'End MODIFICATION FL004
 
             'add select mode index in ComboBox(cmbModes) of Mode Tab
-            cmbModes.SelectedIndex = modeParams.CurrentMode
+            If modeParams.CurrentMode < cmbModes.Items.Count Then cmbModes.SelectedIndex = modeParams.CurrentMode
 
             'add read DSP flag and AutoReset flag MODIFICATION UM003/UM004
             Dim buildStatus As TicBuildStatus
