@@ -129,11 +129,12 @@ Public Class ProductionTests
             Dim cmd As TicCommands = connect()
             Dim g As gui = mainWindow()
             Dim failure As Exception = Nothing
+            Dim vfid As Integer
             ' Opened from the Production menu; its steps run while it is shown, then EXIT closes it.
             Using answers As DialogAnswers = New DialogAnswers().Answer("frmProductionSetupSubAssembly", "EXIT", _
                     Sub(form)
                         Try
-                            runFirstSetup(form, cmd)
+                            vfid = runFirstSetup(form, cmd)
                         Catch ex As Exception
                             failure = ex
                         End Try
@@ -142,6 +143,11 @@ Public Class ProductionTests
                 If failure IsNot Nothing Then ExceptionDispatchInfo.Capture(failure).Throw()
                 Assert.True(answers.AllUsed, String.Join(", ", answers.Unexpected))
             End Using
+            ' EXIT after the pretest saved the biases from before it: they are kept over a reset.
+            cmd.resetTarget()
+            Dim modes As New ModeParameters
+            modes.refresh()
+            Assert.Equal(vfid, modes.Vfid_mode0)
             ' Afterwards the main window follows the camera leaving and coming back.
             Environment.SetEnvironmentVariable("TIC_CAMERA", "none")
             Try
@@ -155,7 +161,7 @@ Public Class ProductionTests
         End Sub)
     End Sub
 
-    Private Shared Sub runFirstSetup(form As Form, cmd As TicCommands)
+    Private Shared Function runFirstSetup(form As Form, cmd As TicCommands) As Integer
         Assert.False(ctl(form, "btnSetStartingValues").Enabled)
 
         Assert.Equal("PASS", runStep(form, "btnUSBTest", "btnUSBsetupResult", New DialogAnswers().Answer("USB Settings", "Close")))
@@ -171,12 +177,27 @@ Public Class ProductionTests
             .Answer("View Report", "View Status Report").Answer("frmStatusReport", "").Answer("View Report", "PASS")))
         Assert.Equal("PASS", runStep(form, "btnStreamVideo", "btnStreamVideoResult", New DialogAnswers().Answer("Graphics Check", "Yes")))
         Assert.StartsWith("rtsp://", logText(playerLog))
+        ' A failed focus test puts the camera's own authorisation flags back, as a pass does.
+        Dim flags As DisplaySettings = cmd.getDisplaySettings(False)
+        flags.ZoomX4Authorisation = False
+        cmd.setDisplaySettings(False, flags.compile())
+        Assert.Equal("FAIL", runStep(form, "btnFocusCamera", "btnFocusCameraResult", New DialogAnswers().Answer("Measure Focus", "FAIL")))
+        Assert.False(cmd.getDisplaySettings(False).ZoomX4Authorisation)
+        flags.ZoomX4Authorisation = True
+        cmd.setDisplaySettings(False, flags.compile())
         Assert.Equal("PASS", runStep(form, "btnFocusCamera", "btnFocusCameraResult", New DialogAnswers().Answer("Measure Focus", "PASS")))
         Assert.Equal("PASS", runStep(form, "btnMode0SensorSetup", "btnMode0SensorSetupResult", New DialogAnswers().Answer("Sensor Setup", "PASS")))
         Assert.Equal("PASS", runStep(form, "btnMode0Test", "btnMode0Result", New DialogAnswers() _
             .Answer("Mode 0", "OK").Answer("Mode 0", "OK").Answer("App", "OK").Answer("Are you sure?", "No")))
         Assert.Equal("PASS", runStep(form, "btnSelectShutterMotor", "btnSelectShutterMotorResult", New DialogAnswers().Answer("frmSelectShutterMotor", "Apply to camera")))
-    End Sub
+        Dim before As New ModeParameters
+        before.refresh()
+        Assert.Equal("PASS", runStep(form, "btnMode0SenorPretest", "btnMode0SensorPretestResult", New DialogAnswers().Answer("Sensor Setup", "PASS")))
+        ' What the pretest leaves in flash: a real camera's calibration keeps its own biases.
+        cmd.setBiasLevels(before.Vfid_mode0 + 100, before.Vskimming_mode0, before.Peltier_set_point)
+        cmd.saveCurrentSettings()
+        Return before.Vfid_mode0
+    End Function
 
     <Fact>
     Public Sub SealedCameraCalibratesModeZeroAndRunsNormally()

@@ -400,12 +400,13 @@ Public Class frmProductionSetupSubAssembly
             Notify.TicCmdObj.setDynamicCalOn(True)
             TicMessage.PopupMsgBox("Dynamic Calibration Switched On", 1000)
 
-            ' After a pretest the captured biases are written back instead of saving the current
-            ' settings.
+            ' After a pretest the captured biases are written back before the current settings
+            ' are saved.
             If Not ulisSensorPretestEnabled Then
                 Notify.TicCmdObj.saveCurrentSettings()
             Else
                 restoreCurrentMode0SensorSetting()
+                Notify.TicCmdObj.saveCurrentSettings()
             End If
 
             Me.Close()
@@ -580,8 +581,7 @@ Public Class frmProductionSetupSubAssembly
     ''' <summary>
     ''' Saves the EEPROM and RAM copies of the four authorisation flags and enables all four in
     ''' both. It then zooms in, runs the focus dialog and zooms out. The original flags are written
-    ''' back only when the verdict is still True at that point; otherwise both copies keep all four
-    ''' flags enabled.
+    ''' back whatever the verdict.
     ''' </summary>
     Private Sub btnFocusCamera_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFocusCamera.Click
         Dim focusCamera As New frmProductionMeasureFocusTest
@@ -646,38 +646,35 @@ Public Class frmProductionSetupSubAssembly
         zoom(False)
 
 
-        'set the display settings back to the original values
-        If verdict Then
+        'set the display settings back to the original values, whatever the verdict; a failed
+        'restore fails the step
+        Try
+            Cursor.Current = Cursors.WaitCursor
 
-            Try
-                Cursor.Current = Cursors.WaitCursor
+            ' displaySetting still holds the RAM copy read earlier, so this EEPROM write
+            ' restores only these four flags from the EEPROM originals. Every other field is
+            ' written from the RAM values. The same holds for the EEPROM write above that
+            ' enables the flags.
+            displaySetting.SpotSensorAuthorisation = originalDisplaySettings(0)
+            displaySetting.SpotSensor = originalDisplaySettings(1)
+            displaySetting.ZoomX2Authorisation = originalDisplaySettings(2)
+            displaySetting.ZoomX4Authorisation = originalDisplaySettings(3)
+            Notify.TicCmdObj.setDisplaySettings(False, displaySetting.compile())
 
-                ' displaySetting still holds the RAM copy read earlier, so this EEPROM write
-                ' restores only these four flags from the EEPROM originals. Every other field is
-                ' written from the RAM values. The same holds for the EEPROM write above that
-                ' enables the flags.
-                displaySetting.SpotSensorAuthorisation = originalDisplaySettings(0)
-                displaySetting.SpotSensor = originalDisplaySettings(1)
-                displaySetting.ZoomX2Authorisation = originalDisplaySettings(2)
-                displaySetting.ZoomX4Authorisation = originalDisplaySettings(3)
-                Notify.TicCmdObj.setDisplaySettings(False, displaySetting.compile())
+            displaySetting.SpotSensorAuthorisation = displaySettingFlags(0)
+            displaySetting.SpotSensor = displaySettingFlags(1)
+            displaySetting.ZoomX2Authorisation = displaySettingFlags(2)
+            displaySetting.ZoomX4Authorisation = displaySettingFlags(3)
+            Notify.TicCmdObj.setDisplaySettings(True, displaySetting.compile())
 
-                displaySetting.SpotSensorAuthorisation = displaySettingFlags(0)
-                displaySetting.SpotSensor = displaySettingFlags(1)
-                displaySetting.ZoomX2Authorisation = displaySettingFlags(2)
-                displaySetting.ZoomX4Authorisation = displaySettingFlags(3)
-                Notify.TicCmdObj.setDisplaySettings(True, displaySetting.compile())
+            Cursor.Current = Cursors.Default
 
-                verdict = True
-                Cursor.Current = Cursors.Default
+        Catch exp As Exception
+            verdict = False
 
-            Catch exp As Exception
-                verdict = False
-
-                Cursor.Current = Cursors.Default
-                MsgBox(exp.ToString, MsgBoxStyle.Exclamation, LocRM.GetString("MsgBoxStandardErrorHeader"))
-            End Try
-        End If
+            Cursor.Current = Cursors.Default
+            MsgBox(exp.ToString, MsgBoxStyle.Exclamation, LocRM.GetString("MsgBoxStandardErrorHeader"))
+        End Try
 
         If verdict Then
             Utilities.Test.Pass.passTest(btnFocusCameraResult)
