@@ -402,12 +402,10 @@ Public Class frmProductionSetupSubAssembly
 
             ' After a pretest the captured biases are written back before the current settings
             ' are saved.
-            If Not ulisSensorPretestEnabled Then
-                Notify.TicCmdObj.saveCurrentSettings()
-            Else
+            If ulisSensorPretestEnabled Then
                 restoreCurrentMode0SensorSetting()
-                Notify.TicCmdObj.saveCurrentSettings()
             End If
+            Notify.TicCmdObj.saveCurrentSettings()
 
             Me.Close()
         End If
